@@ -1,0 +1,107 @@
+#Region "Imports"
+Imports System.Data.SQLite
+Imports System.Collections.Generic
+Imports System.Net.Mail
+Imports System.IO
+Imports System.Net
+Imports System.Management
+Imports System.Drawing
+Imports System.Windows.Forms
+Imports System.IO.Compression
+#End Region
+''' <summary>
+''' Important Engine Update FILE
+''' </summary>
+''' <remarks></remarks>
+Public Class UploadEngine
+
+    Public OSweb As String = "http://www.dictionary-site.example/"
+    Protected uUploadMali As String = "reports@dictionary-site.example"
+    Protected uUploadMalipw As String = "YOUR_SMTP_PASSWORD"
+
+
+    ''' <summary>
+    ''' Send Eamil Fuction
+    ''' </summary>
+    ''' <param name="email"></param>
+    ''' <param name="nos"></param>
+    ''' <param name="Problem"></param>
+    ''' <param name="appOs"></param>
+    ''' <returns></returns>
+    ''' <remarks></remarks>
+    Public Function sendmail(ByVal email As String, ByVal nos As String, ByVal Problem As String, ByVal appOs As String) As Boolean
+
+        ' sendmail returns True only after both the site probe and the SMTP send succeed. Every
+        ' exception ends in False and none reaches the caller.
+        Dim request As System.Net.WebRequest
+        Dim response As System.Net.WebResponse
+        Dim uri As New System.Uri(OSweb)
+        request = System.Net.WebRequest.Create(uri)
+        response = Nothing
+
+        Try
+            Dim SmtpServer As SmtpClient
+            ' GetResponse throws WebException when the site can't be reached or answers with an
+            ' HTTP error status, so no mail is sent in that case.
+            response = request.GetResponse()
+            response.Close()
+            request = Nothing
+            Dim version As String = String.Format("{0}.{1}.{2}.{3}",
+            My.Application.Info.Version.Major,
+            My.Application.Info.Version.Minor,
+            My.Application.Info.Version.Build,
+            My.Application.Info.Version.Revision)
+
+            Dim Amessage As String = ""
+            Amessage = appOs & " - Problem -------------" & vbNewLine
+            Amessage = Amessage & "Version :" & version & vbNewLine
+            Amessage = Amessage & "OS :" & nos & vbNewLine
+            Amessage = Amessage & "Problem is :" & Problem & vbNewLine
+            Amessage = Amessage & "------------" & appOs & vbNewLine
+
+
+            Dim AtextSubject As String = appOs & " - Problem " & Now()
+
+            Dim logmessage As New MailMessage()
+            logmessage.Subject = AtextSubject
+            logmessage.To.Add("developer@dictionary-site.example")
+            logmessage.CC.Add(uUploadMali)
+            ' MailAddress throws FormatException for a malformed sender, which the Catch turns
+            ' into False.
+            logmessage.From = New MailAddress(email)
+            logmessage.Body = Amessage
+
+            SmtpServer = New SmtpClient("smtp.gmail.com")
+            SmtpServer.EnableSsl = True
+
+            SmtpServer.Credentials = New System.Net.NetworkCredential(uUploadMali, uUploadMalipw)
+            ' The text is converted to Integer implicitly. Port 587 with EnableSsl uses STARTTLS.
+            SmtpServer.Port = "587"
+            SmtpServer.Send(logmessage)
+            Return True
+        Catch ex As Exception
+            If response IsNot Nothing Then response.Close()
+            request = Nothing
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Vildate Email Fuction
+    ''' </summary>
+    ''' <param name="s"></param>
+    ''' <returns></returns>
+    ''' <remarks></remarks>
+    Public Function IsValidEmailFormat(
+                ByVal s As String) As Boolean
+        ' Valid means the MailAddress constructor accepts s. Empty or Nothing throws and returns
+        ' False, and display-name forms such as "Name <user@host>" also pass.
+        Try
+            Dim address = New System.Net.Mail.MailAddress(s)
+            Return True
+        Catch
+            Return False
+        End Try
+
+    End Function
+End Class
