@@ -1,0 +1,17 @@
+#!/bin/bash
+# Builds every part and runs the tests under Mono. Usage: bash build.sh
+set -e
+cd "$(dirname "$0")"
+for p in 003_BrineRix/src/BrineRix.vbproj 001_updater/src/updater.vbproj tests/Tests.vbproj; do
+  dotnet build -nologo -v q "$p"
+done
+set +e
+mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe \
+  tests/bin/Debug/net48/Tests.dll -noshadow -parallel none -xml tests/bin/results.xml
+rc=$?
+python3 - <<'PY'
+import xml.etree.ElementTree as E
+a = E.parse("tests/bin/results.xml").getroot().find("assembly")
+print(f"{a.get('passed')} passed, {int(a.get('failed')) + int(a.get('errors', 0))} failed")
+PY
+exit $rc
