@@ -28,7 +28,7 @@ Module ONScrLanguage
     ''' layout or mode with no matching case leaves nkey exactly as the previous call left it, so
     ''' the keys keep their old labels.
     ''' </summary>
-    Public Sub LanguageKeyLayout(ByVal nKBType As String, ByVal nLanguage As ModelUtilitys.Utilitys.nlanguages, ByVal nSetting As String)
+    Public Sub LanguageKeyLayout(ByVal nKBType As String, ByVal nLanguage As BrineRix.SearchEngine.nlanguages, ByVal nSetting As String)
         ' Clears the layout list before every call. Without this, a language that offers fewer
         ' layouts than the previous one would still show the extra names, for example Japanese
         ' slots 1 and 2 after switching to English. Array.Clear resets the slots to Nothing, not
@@ -36,7 +36,7 @@ Module ONScrLanguage
         Array.Clear(nkeyBoardType, 0, nkeyBoardType.Length)
         ' A language value with no case here clears the layout list and leaves nkey untouched.
         Select Case nLanguage
-            Case ModelUtilitys.Utilitys.nlanguages.EN
+            Case BrineRix.SearchEngine.nlanguages.English
                 ' The layout name is stored before nKBType is checked, so a call with any
                 ' unmatched nKBType still refreshes the list. Each stored name must equal the
                 ' nKBType case string just below, so the caller can pass a listed name straight
@@ -73,7 +73,7 @@ Module ONScrLanguage
                                 Next
                         End Select
                 End Select
-            Case ModelUtilitys.Utilitys.nlanguages.SI
+            Case BrineRix.SearchEngine.nlanguages.Sinhala
                 nkeyBoardType(0) = "Sinhala Keyboard"
                 Select Case nKBType
                     Case "Sinhala Keyboard"
@@ -101,7 +101,7 @@ Module ONScrLanguage
                                 Next
                         End Select
                 End Select
-            Case ModelUtilitys.Utilitys.nlanguages.TAM
+            Case BrineRix.SearchEngine.nlanguages.Tamil
                 nkeyBoardType(0) = "Tamil Keyboard"
                 Select Case nKBType
                     Case "Tamil Keyboard"
@@ -141,7 +141,7 @@ Module ONScrLanguage
                                 Next
                         End Select
                 End Select
-            Case ModelUtilitys.Utilitys.nlanguages.KO
+            Case BrineRix.SearchEngine.nlanguages.Korean
                 nkeyBoardType(0) = "Korean Keyboard"
                 Select Case nKBType
                     Case "Korean Keyboard"
@@ -166,7 +166,7 @@ Module ONScrLanguage
                                 Next
                         End Select
                 End Select
-            Case ModelUtilitys.Utilitys.nlanguages.UR
+            Case BrineRix.SearchEngine.nlanguages.Urdu
                 nkeyBoardType(0) = "Urdu Keyboard"
                 Select Case nKBType
                     Case "Urdu Keyboard"
@@ -190,7 +190,7 @@ Module ONScrLanguage
                                 Next
                         End Select
                 End Select
-            Case ModelUtilitys.Utilitys.nlanguages.HNT
+            Case BrineRix.SearchEngine.nlanguages.Hindi
                 nkeyBoardType(0) = "Hindi Traditional Keyboard"
                 Select Case nKBType
                     Case "Hindi Traditional Keyboard"
@@ -226,7 +226,7 @@ Module ONScrLanguage
                                 Next
                         End Select
                 End Select
-            Case ModelUtilitys.Utilitys.nlanguages.AZE
+            Case BrineRix.SearchEngine.nlanguages.Arabic
                 ' The AZERTY layout has no "Caps Lock" case, so pressing Caps Lock keeps whichever
                 ' mode was shown last.
                 nkeyBoardType(0) = "Arabic (102) AZERTY Keyboard"
@@ -262,7 +262,7 @@ Module ONScrLanguage
                 End Select
             ' Japanese offers three layouts. nKBType picks which one fills nkey, and each supports
             ' only the modes written under it.
-            Case ModelUtilitys.Utilitys.nlanguages.JA
+            Case BrineRix.SearchEngine.nlanguages.Japanese
                 nkeyBoardType(0) = "Japanese Hiragana Keyboard"
                 nkeyBoardType(1) = "Japanese Katakana Fullwidth"
                 nkeyBoardType(2) = "Japanese Katakana Halfwidth"
@@ -319,7 +319,7 @@ Module ONScrLanguage
                                 Next
                         End Select
                 End Select
-            Case ModelUtilitys.Utilitys.nlanguages.TEL
+            Case BrineRix.SearchEngine.nlanguages.Telugu
                 nkeyBoardType(0) = "Telugu Keyboard Layout"
                 Select Case nKBType
                     Case "Telugu Keyboard Layout"
@@ -350,7 +350,7 @@ Module ONScrLanguage
                                 Next
                         End Select
                 End Select
-            Case ModelUtilitys.Utilitys.nlanguages.ES
+            Case BrineRix.SearchEngine.nlanguages.Spanish
                 ' Spanish offers two layouts. Only "Spanish Variation Keyboard" has a Caps Lock
                 ' case, and only "Spanish Keyboard" has an AltGR case.
                 nkeyBoardType(0) = "Spanish Variation Keyboard"
@@ -404,7 +404,7 @@ Module ONScrLanguage
                                 Next
                         End Select
                 End Select
-            Case ModelUtilitys.Utilitys.nlanguages.IT
+            Case BrineRix.SearchEngine.nlanguages.Italian
                 nkeyBoardType(0) = "Italian Keyboard"
                 Select Case nKBType
                     Case "Italian Keyboard"
@@ -440,7 +440,7 @@ Module ONScrLanguage
                                 Next
                         End Select
                 End Select
-            Case ModelUtilitys.Utilitys.nlanguages.FR
+            Case BrineRix.SearchEngine.nlanguages.French
                 nkeyBoardType(0) = "French Keyboard"
                 Select Case nKBType
                     Case "French Keyboard"
@@ -480,7 +480,7 @@ Module ONScrLanguage
                                 Next
                         End Select
                 End Select
-            Case ModelUtilitys.Utilitys.nlanguages.CH
+            Case BrineRix.SearchEngine.nlanguages.Chinese
                 nkeyBoardType(0) = "Chinese ChaJei IME"
                 Select Case nKBType
                     Case "Chinese ChaJei IME"
@@ -508,7 +508,7 @@ Module ONScrLanguage
                         End Select
                 End Select
 
-            Case ModelUtilitys.Utilitys.nlanguages.DE
+            Case BrineRix.SearchEngine.nlanguages.German
                 nkeyBoardType(0) = "German Keyboard"
                 Select Case nKBType
                     Case "German Keyboard"
@@ -533,7 +533,7 @@ Module ONScrLanguage
 
                         End Select
                 End Select
-            Case ModelUtilitys.Utilitys.nlanguages.IND
+            Case BrineRix.SearchEngine.nlanguages.Indonesian
                 nkeyBoardType(0) = "Indonesian Keyboard"
                 Select Case nKBType
                     Case "Indonesian Keyboard"

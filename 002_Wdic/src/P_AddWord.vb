@@ -1,7 +1,7 @@
 Imports System.Data.SQLite
 Imports System.Data.OleDb
-Imports ModelUtilitys
-Imports ModelUtilitys.Utilitys
+Imports Utilitys = BrineRix.SearchEngine
+Imports BrineRix.SearchEngine
 
 Public Class P_AddWord
 
@@ -68,7 +68,7 @@ Public Class P_AddWord
     ''' </summary>
     Private Sub txtSinglish_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSinglish.TextChanged
         'above function WEng calling 
-        txtSinhala.Text = WEngPhonetic.startSinhalaText(txtSinglish.Text)
+        txtSinhala.Text = WEngPhonetic.SinhaleStartText(txtSinglish.Text)
 
     End Sub
 

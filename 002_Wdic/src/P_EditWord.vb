@@ -1,5 +1,5 @@
-Imports ModelUtilitys.Utilitys
-Imports ModelDatabase
+Imports BrineRix.SearchEngine
+Imports BrineRix
 Public Class P_EditWord
 
     Dim Addon As Boolean = False

@@ -104,8 +104,8 @@ Public Class P_History
             Dim nTXT As String = lisFind.Rows(idx).Cells("Word").Value
             ' Language, seclanguage, Time and Count are hidden columns that still carry the data
             ' read here. Their values are converted to nlanguages on assignment.
-            Dim nLang As ModelUtilitys.Utilitys.nlanguages = lisFind.Rows(idx).Cells("Language").Value
-            Dim nseclanguage As ModelUtilitys.Utilitys.nlanguages = lisFind.Rows(idx).Cells("seclanguage").Value
+            Dim nLang As BrineRix.SearchEngine.nlanguages = lisFind.Rows(idx).Cells("Language").Value
+            Dim nseclanguage As BrineRix.SearchEngine.nlanguages = lisFind.Rows(idx).Cells("seclanguage").Value
 
             mAlvodor.WEng.FindSelectedWord(nTXT, listHistory, nLang, nseclanguage)
             lblTxt.Text = nTXT
@@ -130,8 +130,8 @@ Public Class P_History
             Dim ResSearch As String
             ' This tab uses the suffixed column names Word2, Language2, seclanguage2 and Time2.
             Dim nTXT As String = lisDictations.Rows(idx).Cells("Word2").Value
-            Dim nLang As ModelUtilitys.Utilitys.nlanguages = lisDictations.Rows(idx).Cells("Language2").Value
-            Dim nseclanguage As ModelUtilitys.Utilitys.nlanguages = lisDictations.Rows(idx).Cells("seclanguage2").Value
+            Dim nLang As BrineRix.SearchEngine.nlanguages = lisDictations.Rows(idx).Cells("Language2").Value
+            Dim nseclanguage As BrineRix.SearchEngine.nlanguages = lisDictations.Rows(idx).Cells("seclanguage2").Value
 
             mAlvodor.WEng.FindSelectedWord(nTXT, listDictation, nLang, nseclanguage)
             lblDictation.Text = nTXT
@@ -149,8 +149,8 @@ Public Class P_History
         If lisEdit.Rows.Count > 0 Then
             Dim ResSearch As String
             Dim nTXT As String = lisEdit.Rows(idx).Cells("word3").Value
-            Dim nLang As ModelUtilitys.Utilitys.nlanguages = lisEdit.Rows(idx).Cells("language3").Value
-            Dim nseclanguage As ModelUtilitys.Utilitys.nlanguages = lisEdit.Rows(idx).Cells("seclanguage3").Value
+            Dim nLang As BrineRix.SearchEngine.nlanguages = lisEdit.Rows(idx).Cells("language3").Value
+            Dim nseclanguage As BrineRix.SearchEngine.nlanguages = lisEdit.Rows(idx).Cells("seclanguage3").Value
 
             mAlvodor.WEng.FindSelectedWord(nTXT, listEdit, nseclanguage, nLang)
             lbledit.Text = nTXT
@@ -166,8 +166,8 @@ Public Class P_History
         If lisAdd.Rows.Count > 0 Then
             Dim ResSearch As String
             Dim nTXT As String = lisAdd.Rows(idx).Cells("word4").Value
-            Dim nLang As ModelUtilitys.Utilitys.nlanguages = lisAdd.Rows(idx).Cells("language4").Value
-            Dim nseclanguage As ModelUtilitys.Utilitys.nlanguages = lisAdd.Rows(idx).Cells("seclanguage4").Value
+            Dim nLang As BrineRix.SearchEngine.nlanguages = lisAdd.Rows(idx).Cells("language4").Value
+            Dim nseclanguage As BrineRix.SearchEngine.nlanguages = lisAdd.Rows(idx).Cells("seclanguage4").Value
 
             mAlvodor.WEng.FindSelectedWord(nTXT, listNew, 1, nseclanguage)
             lblAdd.Text = nTXT

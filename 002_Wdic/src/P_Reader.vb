@@ -4,7 +4,7 @@ Public Class P_Reader
     Dim nread As Boolean = False
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        Process.Start(ModelUtilitys.Utilitys.OSweb)
+        Process.Start(BrineRix.SearchEngine.OSweb)
     End Sub
 
     Private Sub P_Reader_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -15,35 +15,35 @@ Public Class P_Reader
         Dim sel As String = ""
         ' For a language with no case here, sel stays empty and the button shows no voice name.
         Select Case MyFirstLanguage1
-            Case ModelUtilitys.Utilitys.nlanguages.Spanish
+            Case BrineRix.SearchEngine.nlanguages.Spanish
                 sel = "Alvodor Speak (Spanish,  Male)"
-            Case ModelUtilitys.Utilitys.nlanguages.Sinhala
+            Case BrineRix.SearchEngine.nlanguages.Sinhala
                 sel = "Alvodor Speak (Sinhala,  Male, Sri Lanka)"
-            Case ModelUtilitys.Utilitys.nlanguages.English
+            Case BrineRix.SearchEngine.nlanguages.English
                 sel = "Alvodor Speak (English, Male, US)"
-            Case ModelUtilitys.Utilitys.nlanguages.Tamil
+            Case BrineRix.SearchEngine.nlanguages.Tamil
                 sel = "Alvodor Speak (Tamil, Male, India)"
-            Case ModelUtilitys.Utilitys.nlanguages.Arabic
+            Case BrineRix.SearchEngine.nlanguages.Arabic
                 sel = "Alvodor Speak (Arabic, Male)"
-            Case ModelUtilitys.Utilitys.nlanguages.Chinese
+            Case BrineRix.SearchEngine.nlanguages.Chinese
                 sel = "Alvodor Speak (Mandarin Chinese, Male, Pinyin)"
-            Case ModelUtilitys.Utilitys.nlanguages.France
+            Case BrineRix.SearchEngine.nlanguages.French
                 sel = "Alvodor Speak (France, Male)"
-            Case ModelUtilitys.Utilitys.nlanguages.German
+            Case BrineRix.SearchEngine.nlanguages.German
                 sel = "Alvodor Speak (German, Male)"
-            Case ModelUtilitys.Utilitys.nlanguages.Hindi
+            Case BrineRix.SearchEngine.nlanguages.Hindi
                 sel = "Alvodor Speak (Hindi, Male, India)"
-            Case ModelUtilitys.Utilitys.nlanguages.Indonesian
+            Case BrineRix.SearchEngine.nlanguages.Indonesian
                 sel = "Alvodor Speak (Indonesian, Male)"
-            Case ModelUtilitys.Utilitys.nlanguages.Italian
+            Case BrineRix.SearchEngine.nlanguages.Italian
                 sel = "Alvodor Speak (Italian, Male)"
-            Case ModelUtilitys.Utilitys.nlanguages.Japanese
+            Case BrineRix.SearchEngine.nlanguages.Japanese
                 sel = "Alvodor Speak (English, Male, US)"
-            Case ModelUtilitys.Utilitys.nlanguages.Korian
+            Case BrineRix.SearchEngine.nlanguages.Korean
                 sel = "Alvodor Speak (Korian, Male)"
-            Case ModelUtilitys.Utilitys.nlanguages.Teligu
+            Case BrineRix.SearchEngine.nlanguages.Telugu
                 sel = "Alvodor Speak (Teligu,  Male, India)"
-            Case ModelUtilitys.Utilitys.nlanguages.Urdu
+            Case BrineRix.SearchEngine.nlanguages.Urdu
                 sel = "Alvodor Speak (Urdu,  Male, India)"
         End Select
         Button2.Text = sel
@@ -88,14 +88,14 @@ Public Class P_Reader
             ' A False result exits with no message. An exception shows a message and leaves the
             ' export button enabled.
             If WEngReader.ExportReadEnglish(TextBox1.Text, mAlvodor.nSPvol, mAlvodor.nSPrate) Then
-                MsgBox("Export Complete", MsgBoxStyle.OkOnly + MsgBoxStyle.OkOnly, ModelUtilitys.Utilitys.OSName)
+                MsgBox("Export Complete", MsgBoxStyle.OkOnly + MsgBoxStyle.OkOnly, BrineRix.SearchEngine.OSName)
                 ToolStripButton1.Enabled = False
             Else
                 Exit Sub
             End If
 
         Catch ex As Exception
-            MsgBox("export incomplet", MsgBoxStyle.OkOnly, ModelUtilitys.Utilitys.OSName)
+            MsgBox("export incomplet", MsgBoxStyle.OkOnly, BrineRix.SearchEngine.OSName)
         End Try
         
     End Sub

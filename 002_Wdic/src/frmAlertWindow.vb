@@ -1,4 +1,4 @@
-Imports ModelUtilitys.Utilitys
+Imports BrineRix.SearchEngine
 
 Partial Friend Class frmAlertWindow
     Inherits System.Windows.Forms.Form

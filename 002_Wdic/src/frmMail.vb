@@ -1,4 +1,4 @@
-Imports ModelUtilitys
+Imports Utilitys = BrineRix.SearchEngine
 
 Public Class frmMail
     Dim AppDataPAth As String

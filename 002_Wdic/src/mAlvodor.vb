@@ -12,23 +12,23 @@ Module mAlvodor
 #Region "Function"
 
     Public WithEvents WEng As New BrineRix.SearchEngine
-    Public WithEvents WEngReader As New ModelReader.Reader
-    Public WithEvents WEngPhonetic As New ModelPhonetic.Phonetic
-    Public WithEvents WEngConvert As New ModelFontConverter.FontConverter
-    Public WengAutoComplete As New ModelAutocomplete.Autocomplete
+    Public WithEvents WEngReader As New BrineRix.EnglishReader
+    Public WithEvents WEngPhonetic As New BrineRix.SinhalaKeyAdapt
+    Public WithEvents WEngConvert As New BrineRix.ConverterEngine
+    Public WengAutoComplete As New BrineRix.SearchEngine
 
     Public CMeaning As New ControlMeaning.Meanings
-    Public CHistory As New ControlHistory.Historys
-    Public WithEvents WEngReport As New ModelUpload.Uploads
+    Public CHistory As New BrineRix.SearchEngine
+    Public WithEvents WEngReport As New BrineRix.UploadEngine
 
     Public AutomaticallyStart As Boolean = False
     Public SystemVersion As String = "Build. 1.0.6.1"
-    Public dbHelper As New ModelDatabase.dbHelper
-    Public Utility As New ModelUtilitys.Utilitys
-    Public MyFirstLanguage1 As ModelUtilitys.Utilitys.nlanguages = ModelUtilitys.Utilitys.nlanguages.SinhalaCategory
-    Public MySecondLanguage2 As ModelUtilitys.Utilitys.nlanguages = ModelUtilitys.Utilitys.nlanguages.EnglishCategory
-    Public AddNewLanguage As ModelUtilitys.Utilitys.nlanguages = ModelUtilitys.Utilitys.nlanguages.SinhalaCategory
-    Public EditLanguage As ModelUtilitys.Utilitys.nlanguages = ModelUtilitys.Utilitys.nlanguages.SinhalaCategory
+    Public dbHelper As New BrineRix.SearchEngine
+    Public Utility As New BrineRix.SearchEngine
+    Public MyFirstLanguage1 As BrineRix.SearchEngine.nlanguages = BrineRix.SearchEngine.nlanguages.Sinhala
+    Public MySecondLanguage2 As BrineRix.SearchEngine.nlanguages = BrineRix.SearchEngine.nlanguages.English
+    Public AddNewLanguage As BrineRix.SearchEngine.nlanguages = BrineRix.SearchEngine.nlanguages.Sinhala
+    Public EditLanguage As BrineRix.SearchEngine.nlanguages = BrineRix.SearchEngine.nlanguages.Sinhala
     Public EditMyFirstLanguage1 As String = 1
     Public SClipText As String = ""
     Public HistoryWebTextFox As String = ""
@@ -67,7 +67,7 @@ Module mAlvodor
     Public ntodayDic As String = "welcome"
     Public nDisplayEffect As Boolean = False
     Public nDisplayTime As Integer = 5
-    Public nMotherTongue As ModelUtilitys.Utilitys.nlanguages = ModelUtilitys.Utilitys.nlanguages.SinhalaCategory
+    Public nMotherTongue As BrineRix.SearchEngine.nlanguages = BrineRix.SearchEngine.nlanguages.Sinhala
     Public nGadgetWordRead As Boolean = True
     Public nWebWordRead As Boolean = True
     Public nSearchPattern As String = "First"
@@ -84,6 +84,11 @@ Module mAlvodor
     Public aEditWord As Boolean = False
     Public aSetting As Boolean = False
     Public aUpdate As Boolean = False
+
+    ' Alert windows: the stack slots in use (one bit each) and the next window's size.
+    Public m_iActiveAlertWindows As Integer = 0
+    Public mmWidht As Integer = 300
+    Public mmHigth As Integer = 90
 
     Enum StatusType
         search = 0
@@ -153,7 +158,7 @@ Module mAlvodor
 
     End Function
 
-    Public Sub Masseges(ByVal massege As String, ByVal title As String, ByVal action As String, ByVal nDicLang As ModelUtilitys.Utilitys.nlanguages, ByVal EnglisgTo As Boolean, ByVal txtReader As String)
+    Public Sub Masseges(ByVal massege As String, ByVal title As String, ByVal action As String, ByVal nDicLang As BrineRix.SearchEngine.nlanguages, ByVal EnglisgTo As Boolean, ByVal txtReader As String)
         Dim frmm As New frmAlertWindow
         mmWidht = 300
         mmHigth = 90
@@ -172,7 +177,7 @@ Module mAlvodor
         End If
         frmm.DisplayMessage(title, massege, action, txtReader, nDisplayTime, nDisplayEffect, EnglisgTo, nDicLang)
     End Sub
-    Public Function GetDictation(ByVal myLanguages1 As ModelUtilitys.Utilitys.nlanguages, ByVal myLanguages2 As ModelUtilitys.Utilitys.nlanguages) As String
+    Public Function GetDictation(ByVal myLanguages1 As BrineRix.SearchEngine.nlanguages, ByVal myLanguages2 As BrineRix.SearchEngine.nlanguages) As String
         FirstSetup()
         Dim dayC As New ControlMeaning.Meanings
         dayC = CMeaning.DayWords(myLanguages1, myLanguages2)
@@ -446,7 +451,7 @@ Module mAlvodor
         End Using
     End Sub
 
-    Public Sub UpdateMasseges(ByVal massege As String, ByVal title As String, ByVal action As String, ByVal nDicLang As ModelUtilitys.Utilitys.nlanguages, ByVal EnglisgTo As Boolean)
+    Public Sub UpdateMasseges(ByVal massege As String, ByVal title As String, ByVal action As String, ByVal nDicLang As BrineRix.SearchEngine.nlanguages, ByVal EnglisgTo As Boolean)
         Dim frmm As New frmUpdateWindow
         mmWidht = 300
         mmHigth = 80
@@ -500,37 +505,37 @@ Module mAlvodor
     '///////////////////////////////////////////////////////////////////////////////
 
 
-    Public Function getLanguageCode(ByVal nStrLang As String) As ModelUtilitys.Utilitys.nlanguages
+    Public Function getLanguageCode(ByVal nStrLang As String) As BrineRix.SearchEngine.nlanguages
         ' Any name not listed here, including "English" and "Italian", falls back to Sinhala.
         Select Case nStrLang
             Case "Sinhala"
-                Return ModelUtilitys.Utilitys.nlanguages.SinhalaCategory
+                Return BrineRix.SearchEngine.nlanguages.Sinhala
             Case "Hindi"
-                Return ModelUtilitys.Utilitys.nlanguages.HindiCategory
+                Return BrineRix.SearchEngine.nlanguages.Hindi
             Case "Korean"
-                Return ModelUtilitys.Utilitys.nlanguages.KoreanCategory
+                Return BrineRix.SearchEngine.nlanguages.Korean
             Case "Tamil"
-                Return ModelUtilitys.Utilitys.nlanguages.TamilCategory
+                Return BrineRix.SearchEngine.nlanguages.Tamil
             Case "Indonesian"
-                Return ModelUtilitys.Utilitys.nlanguages.IndonesianCategory
+                Return BrineRix.SearchEngine.nlanguages.Indonesian
             Case "Chinese"
-                Return ModelUtilitys.Utilitys.nlanguages.ChineseCategory
+                Return BrineRix.SearchEngine.nlanguages.Chinese
             Case "French"
-                Return ModelUtilitys.Utilitys.nlanguages.FrenchCategory
+                Return BrineRix.SearchEngine.nlanguages.French
             Case "Japanese"
-                Return ModelUtilitys.Utilitys.nlanguages.JapaneseCategory
+                Return BrineRix.SearchEngine.nlanguages.Japanese
             Case "German"
-                Return ModelUtilitys.Utilitys.nlanguages.GermanCategory
+                Return BrineRix.SearchEngine.nlanguages.German
             Case "Arabic"
-                Return ModelUtilitys.Utilitys.nlanguages.ArabicCategory
+                Return BrineRix.SearchEngine.nlanguages.Arabic
             Case "Telugu"
-                Return ModelUtilitys.Utilitys.nlanguages.TeluguCategory
+                Return BrineRix.SearchEngine.nlanguages.Telugu
             Case "Urdu"
-                Return ModelUtilitys.Utilitys.nlanguages.UrduCategory
+                Return BrineRix.SearchEngine.nlanguages.Urdu
             Case "Spanish"
-                Return ModelUtilitys.Utilitys.nlanguages.SpanishCategory
+                Return BrineRix.SearchEngine.nlanguages.Spanish
             Case Else
-                Return ModelUtilitys.Utilitys.nlanguages.SinhalaCategory
+                Return BrineRix.SearchEngine.nlanguages.Sinhala
         End Select
     End Function
 

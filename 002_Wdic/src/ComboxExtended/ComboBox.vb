@@ -110,4 +110,34 @@ Namespace ComboxExtended
     End Function
 
   End Class
+  ''' <summary>
+  ''' An owner-drawn ComboBox that draws each ComboBoxItem's image before its text.
+  ''' </summary>
+  Public Class ImagedComboBox
+    Inherits ComboBox
+    Private m_Items As New ComboCollection(Of ComboBoxItem)
+
+    Public Sub New()
+      Me.DrawMode = DrawMode.OwnerDrawFixed
+      m_Items.ItemsBase = MyBase.Items
+    End Sub
+
+    Public Shadows ReadOnly Property Items() As ComboCollection(Of ComboBoxItem)
+      Get
+        Return m_Items
+      End Get
+    End Property
+
+    Protected Overrides Sub OnDrawItem(ByVal e As DrawItemEventArgs)
+      e.DrawBackground()
+      If e.Index >= 0 Then
+        Dim item As ComboBoxItem = m_Items(e.Index)
+        Dim side As Integer = e.Bounds.Height - 2
+        If item.Image IsNot Nothing Then e.Graphics.DrawImage(item.Image, e.Bounds.Left + 1, e.Bounds.Top + 1, side, side)
+        TextRenderer.DrawText(e.Graphics, item.ToString, e.Font, New Point(e.Bounds.Left + side + 4, e.Bounds.Top), e.ForeColor)
+      End If
+      e.DrawFocusRectangle()
+      MyBase.OnDrawItem(e)
+    End Sub
+  End Class
 End Namespace

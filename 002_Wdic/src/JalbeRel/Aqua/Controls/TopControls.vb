@@ -307,7 +307,30 @@ Public Class TopControls
     Protected Sub LoadImages()
         ' Throws if the file is absent or not a readable image. GDI+ keeps the file open while
         ' this Bitmap exists.
-        imgICO = New Bitmap(Application.StartupPath + "\Skin\Buttons\ico.png")
+        imgICO = New Bitmap((Application.StartupPath + "\Skin\Buttons\ico.png").Replace("\", IO.Path.DirectorySeparatorChar))
+    End Sub
+
+    ''' <summary>
+    ''' Builds what the drawing code reads: the plain and the brightened image attributes, and the
+    ''' areas of the icon and of the title, details and status lines.
+    ''' </summary>
+    Protected Sub InitializeGraphics()
+        If sIcoSize.IsEmpty Then sIcoSize = imgICO.Size
+        cmNormal = New ColorMatrix()
+        iaNormal = New ImageAttributes()
+        iaNormal.SetColorMatrix(cmNormal)
+        cmDefault = New ColorMatrix()
+        cmDefault.Matrix40 = 0.15F
+        cmDefault.Matrix41 = 0.15F
+        cmDefault.Matrix42 = 0.15F
+        iaDefault = New ImageAttributes()
+        iaDefault.SetColorMatrix(cmDefault)
+        Dim side As Integer = Math.Min(Height, sIcoSize.Height)
+        rcIcon = New Rectangle(0, 0, side, side)
+        Dim lineH As Integer = Math.Max(1, Height \ 3)
+        rcTopText = New Rectangle(side + 4, 0, Math.Max(1, Width - side - 4), lineH)
+        rcSubText = New Rectangle(rcTopText.X, lineH, rcTopText.Width, lineH)
+        rcStateText = New Rectangle(rcTopText.X, lineH * 2, rcTopText.Width, lineH)
     End Sub
 
 #End Region
