@@ -5,7 +5,8 @@ Public Class SinhalaKeyAdapt
                 "එ", "ඒ", "ඓ", "ඔ", "ඕ", "ඖ"}
 
     ''඙-නාසිකය..කෙටි අනුස්වාරය..ජිහ්වාමූලීය අනුසික‍්කය
-    Dim specialConsonantsUni() As String = {"ං", "ඃ", "ඞ", "ඍ", "ර්\u200D", "ර්\u200D"}
+    Dim specialConsonantsUni() As String = {"ං", "ඃ", "ඞ", "ඍ", "ර්" & ChrW(&H200D), "ර්" & ChrW(&H200D)}
+    Dim specialConsonants() As String = {"\n", "\h", "\N", "\R", "R", "\r"}
     ''' <summary>
     ''' consonantsUni(i) is the Sinhala output for the Latin key consonants(i). Both arrays hold 46
     ''' entries, so an insertion must go at the same index in both. "ව" appears twice because v and
@@ -23,6 +24,10 @@ Public Class SinhalaKeyAdapt
                     "r"}
 
     Dim specialCharUni() As String = {"ෲ", "ෘ"}
+    Dim specialChar() As String = {"ruu", "ru"}
+    ''vowels(i) is the Latin key of vowelsUni(i) and of vowelSignsUni(i), its sign after a consonant
+    Dim vowels() As String = {"a", "aa", "A", "Aa", "i", "ii", "u", "uu", "e", "ee", "ai", "o", "oo", "au"}
+    Dim vowelSignsUni() As String = {"", "ා", "ැ", "ෑ", "ි", "ී", "ු", "ූ", "ෙ", "ේ", "ෛ", "ො", "ෝ", "ෞ"}
 
     ''' <summary>
     ''' String Chack Enter
@@ -31,7 +36,40 @@ Public Class SinhalaKeyAdapt
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function SinhaleStartText(ByVal text As String) As String
+        Dim result As String = "", i As Integer = 0, k, v, c As Integer
+        Do While i < Len(text)
+            k = KeyAt(text, i, consonants)
+            If k >= 0 Then
+                result &= consonantsUni(k) : i += consonants(k).Length
+                c = KeyAt(text, i, specialChar) : v = KeyAt(text, i, vowels)
+                If consonantsUni(k).EndsWith("ු", StringComparison.Ordinal) Then ''Lu already carries its vowel
+                ElseIf c >= 0 Then
+                    result &= specialCharUni(c) : i += specialChar(c).Length
+                ElseIf v >= 0 Then
+                    result &= vowelSignsUni(v) : i += vowels(v).Length
+                Else
+                    result &= "්"
+                End If
+                Continue Do
+            End If
+            v = KeyAt(text, i, vowels) : c = KeyAt(text, i, specialConsonants)
+            If v >= 0 Then
+                result &= vowelsUni(v) : i += vowels(v).Length
+            ElseIf c >= 0 Then
+                result &= specialConsonantsUni(c) : i += specialConsonants(c).Length
+            Else
+                result &= text(i) : i += 1
+            End If
+        Loop
+        Return result
+    End Function
 
+    ''' <summary>Index of the longest of keys that text holds at position i, or -1.</summary>
+    Private Function KeyAt(ByVal text As String, ByVal i As Integer, ByVal keys() As String) As Integer
+        KeyAt = -1
+        For j As Integer = 0 To keys.Length - 1
+            If text.Substring(i).StartsWith(keys(j), StringComparison.Ordinal) AndAlso (KeyAt < 0 OrElse keys(j).Length > keys(KeyAt).Length) Then KeyAt = j
+        Next
     End Function
 
 End Class
