@@ -16,6 +16,8 @@ Imports System.IO.Compression
 Public Class UploadEngine
 
     Public OSweb As String = "http://www.dictionary-site.example/"
+    Public SmtpHost As String = "smtp.gmail.com"
+    Public SmtpPort As Integer = 587
     Protected uUploadMali As String = "reports@dictionary-site.example"
     Protected uUploadMalipw As String = "YOUR_SMTP_PASSWORD"
 
@@ -71,12 +73,12 @@ Public Class UploadEngine
             logmessage.From = New MailAddress(email)
             logmessage.Body = Amessage
 
-            SmtpServer = New SmtpClient("smtp.gmail.com")
+            SmtpServer = New SmtpClient(SmtpHost)
             SmtpServer.EnableSsl = True
 
             SmtpServer.Credentials = New System.Net.NetworkCredential(uUploadMali, uUploadMalipw)
-            ' The text is converted to Integer implicitly. Port 587 with EnableSsl uses STARTTLS.
-            SmtpServer.Port = "587"
+            ' Port 587 with EnableSsl uses STARTTLS.
+            SmtpServer.Port = SmtpPort
             SmtpServer.Send(logmessage)
             Return True
         Catch ex As Exception
