@@ -78,6 +78,37 @@ Namespace SpeechLib
         Inherits SpObjectTokenCategory
     End Class
 
+    ' A voice or an audio output: Name is what GetDescription gives, Id what espeak-ng's -v takes.
+    Public Class SpObjectToken
+        Implements ISpeechObjectToken
+        Public Name, Id As String
+        Public Function GetDescription(Optional ByVal Locale As Integer = 0) As String Implements ISpeechObjectToken.GetDescription
+            Return Name
+        End Function
+    End Class
+
+    Public Class SpAudioFormat
+        Public Property Type As SpeechAudioFormatType = SpeechAudioFormatType.SAFT22kHz16BitMono
+    End Class
+
+    ' The default audio device.
+    Public Class SpMMAudioOut
+        Public Property Format As New SpAudioFormat
+    End Class
+
+    ' A WAV file to speak into; espeak-ng writes its own format (22 kHz 16-bit mono), Format.Type is kept only.
+    <ProgId("SAPI.SpFileStream")>
+    Public Class SpFileStream
+        Public Property Format As New SpAudioFormat
+        Public FileName As String
+        Public Sub Open(ByVal FileName As String, Optional ByVal FileMode As Integer = 0, Optional ByVal DoEvents As Boolean = False)
+            Me.FileName = FileName
+        End Sub
+        Public Sub Close()
+        End Sub
+    End Class
+
+    <ProgId("SAPI.SpVoice")>
     Public Class SpVoice
         Public Event StartStream(ByVal StreamNumber As Integer, ByVal StreamPosition As Object)
         Public Event EndStream(ByVal StreamNumber As Integer, ByVal StreamPosition As Object)
@@ -86,19 +117,91 @@ Namespace SpeechLib
         Public Property Rate As Integer
         Public Property Volume As Integer = 100
         Public Property AudioOutput As Object
-        Public Property AudioOutputStream As Object
+        Public Property AudioOutputStream As Object = New SpMMAudioOut
         Public Property AllowAudioOutputFormatChangesOnNextSet As Boolean = True
         Public Property AlertBoundary As SpeechVoiceEvents
-        Public Function GetVoices(Optional ByVal RequiredAttributes As String = "", Optional ByVal OptionalAttributes As String = "") As Object
-            Return Nothing
+
+        Private Shared Voices As List(Of ISpeechObjectToken), HasDevice As Boolean?
+        Private Queue As New Object, Generation, Streams As Integer, Proc As Process
+
+        Private Shared Function Run(ByVal Args As String, ByVal Input As String) As Process
+            Dim p = Process.Start(New ProcessStartInfo("espeak-ng", Args) With {.UseShellExecute = False,
+                .RedirectStandardInput = True, .RedirectStandardOutput = True, .RedirectStandardError = True})
+            Dim b = System.Text.Encoding.UTF8.GetBytes(Input)
+            p.StandardInput.BaseStream.Write(b, 0, b.Length)
+            p.StandardInput.Close()
+            Return p
         End Function
-        Public Function GetAudioOutputs(Optional ByVal RequiredAttributes As String = "", Optional ByVal OptionalAttributes As String = "") As Object
-            Return Nothing
+
+        ' espeak-ng's own voice list, read once per process.
+        Public Function GetVoices(Optional ByVal RequiredAttributes As String = "", Optional ByVal OptionalAttributes As String = "") As List(Of ISpeechObjectToken)
+            If Voices Is Nothing Then
+                Dim l As New List(Of ISpeechObjectToken)
+                For Each line In Run("--voices", "").StandardOutput.ReadToEnd.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Skip(1)
+                    Dim f = line.Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
+                    l.Add(New SpObjectToken With {.Name = f(3).Replace("_", " "), .Id = f(4)})
+                Next
+                Voices = l
+            End If
+            Return New List(Of ISpeechObjectToken)(Voices)
         End Function
+
+        Public Function GetAudioOutputs(Optional ByVal RequiredAttributes As String = "", Optional ByVal OptionalAttributes As String = "") As List(Of ISpeechObjectToken)
+            Return New List(Of ISpeechObjectToken) From {New SpObjectToken With {.Name = "Default audio device"}}
+        End Function
+
+        ' Speaks through espeak-ng (into a temporary WAV file when there is no audio device). An
+        ' asynchronous call raises the events on the caller's SynchronizationContext when it has one.
+        ' Word events are spread over espeak-ng's run at the spoken rate.
         Public Function Speak(ByVal Text As String, Optional ByVal Flags As SpeechVoiceSpeakFlags = SpeechVoiceSpeakFlags.SVSFDefault) As Integer
-            Return 0
+            Streams += 1
+            Dim n = Streams, g = Generation, async = (Flags And SpeechVoiceSpeakFlags.SVSFlagsAsync) <> 0
+            Dim ctx = If(async, SynchronizationContext.Current, Nothing)
+            Dim wpm = CInt(Math.Min(450, Math.Max(80, 175 * 3 ^ (Rate / 10))))
+            Dim args = String.Format("-s {0} -a {1} -b 1 --stdin", wpm, Math.Min(100, Math.Max(0, Volume)))
+            If TypeOf Voice Is SpObjectToken Then args &= " -v " & CType(Voice, SpObjectToken).Id
+            Dim work = Sub()
+                           SyncLock Queue
+                               If g <> Generation Then Return
+                               If HasDevice Is Nothing Then HasDevice = Run("--stdin", " ").StandardError.ReadToEnd = ""
+                               Dim fs = TryCast(AudioOutputStream, SpFileStream), tmp = ""
+                               If fs IsNot Nothing AndAlso fs.FileName <> "" Then
+                                   args &= " -w """ & fs.FileName & """"
+                               ElseIf Not HasDevice.Value Then
+                                   tmp = IO.Path.GetTempFileName()
+                                   args &= " -w """ & tmp & """"
+                               End If
+                               Raise(ctx, g, Sub() RaiseEvent StartStream(n, 0))
+                               Dim sw = Stopwatch.StartNew
+                               Proc = Run(args, Text)
+                               For Each m As Match In Regex.Matches(Text, "[\w\p{M}']+")
+                                   Proc.WaitForExit(CInt(Math.Max(0, 60000 / wpm - sw.ElapsedMilliseconds)))
+                                   sw.Restart()
+                                   Dim pos = m.Index, len = m.Length
+                                   Raise(ctx, g, Sub() RaiseEvent Word(n, 0, pos, len))
+                               Next
+                               Proc.WaitForExit()
+                               If tmp <> "" Then IO.File.Delete(tmp)
+                               Raise(ctx, g, Sub() RaiseEvent EndStream(n, 0))
+                           End SyncLock
+                       End Sub
+            If async Then ThreadPool.QueueUserWorkItem(Sub(o) work()) Else work()
+            Return n
         End Function
+
+        ' Raises an event unless Pause came first.
+        Private Sub Raise(ByVal ctx As SynchronizationContext, ByVal g As Integer, ByVal e As Action)
+            Dim r As SendOrPostCallback = Sub(o) If g = Generation Then e()
+            If ctx Is Nothing Then r(Nothing) Else ctx.Post(r, Nothing)
+        End Sub
+
+        ' Stops the speech: espeak-ng is ended and nothing more is raised for what was queued so far.
         Public Sub Pause()
+            Generation += 1
+            Try
+                Proc.Kill()
+            Catch
+            End Try
         End Sub
     End Class
 
