@@ -152,7 +152,7 @@ Namespace SpeechLib
 
         ' Speaks through espeak-ng (into a temporary WAV file when there is no audio device). An
         ' asynchronous call raises the events on the caller's SynchronizationContext when it has one.
-        ' Word events are spread over espeak-ng's run at the spoken rate.
+        ' Word events follow espeak-ng's run, one word's time apart at the spoken rate.
         Public Function Speak(ByVal Text As String, Optional ByVal Flags As SpeechVoiceSpeakFlags = SpeechVoiceSpeakFlags.SVSFDefault) As Integer
             Streams += 1
             Dim n = Streams, g = Generation, async = (Flags And SpeechVoiceSpeakFlags.SVSFlagsAsync) <> 0
@@ -172,13 +172,11 @@ Namespace SpeechLib
                                    args &= " -w """ & tmp & """"
                                End If
                                Raise(ctx, g, Sub() RaiseEvent StartStream(n, 0))
-                               Dim sw = Stopwatch.StartNew
                                Proc = Run(args, Text)
                                For Each m As Match In Regex.Matches(Text, "[\w\p{M}']+")
-                                   Proc.WaitForExit(CInt(Math.Max(0, 60000 / wpm - sw.ElapsedMilliseconds)))
-                                   sw.Restart()
                                    Dim pos = m.Index, len = m.Length
                                    Raise(ctx, g, Sub() RaiseEvent Word(n, 0, pos, len))
+                                   Proc.WaitForExit(60000 \ wpm)
                                Next
                                Proc.WaitForExit()
                                If tmp <> "" Then IO.File.Delete(tmp)
