@@ -40,21 +40,21 @@ Module mAlvodor
     ''' These flags load when the module is first used, so a missing file under Skin\Flags makes
     ''' that first use fail. Several languages share India.png.
     ''' </summary>
-    Public BmpSinhala As New Bitmap(System.Windows.Forms.Application.StartupPath & "\Skin\Flags\SL.png")
-    Public BmpEnglish As New Bitmap(System.Windows.Forms.Application.StartupPath & "\Skin\Flags\USA.png")
-    Public BmpHindi As New Bitmap(System.Windows.Forms.Application.StartupPath & "\Skin\Flags\India.png")
-    Public BmpKorean As New Bitmap(System.Windows.Forms.Application.StartupPath & "\Skin\Flags\South_Korea.png")
-    Public BmpTamil As New Bitmap(System.Windows.Forms.Application.StartupPath & "\Skin\Flags\India.png")
-    Public BmpIndonesian As New Bitmap(System.Windows.Forms.Application.StartupPath & "\Skin\Flags\Indonezia.png")
-    Public BmpChinese As New Bitmap(System.Windows.Forms.Application.StartupPath & "\Skin\Flags\China.png")
-    Public BmpFrench As New Bitmap(System.Windows.Forms.Application.StartupPath & "\Skin\Flags\France.png")
-    Public BmpJapanese As New Bitmap(System.Windows.Forms.Application.StartupPath & "\Skin\Flags\Japan.png")
-    Public BmpItalian As New Bitmap(System.Windows.Forms.Application.StartupPath & "\Skin\Flags\Italy.png")
-    Public BmpGerman As New Bitmap(System.Windows.Forms.Application.StartupPath & "\Skin\Flags\Germany.png")
-    Public BmpArabic As New Bitmap(System.Windows.Forms.Application.StartupPath & "\Skin\Flags\Saudi_Arabia.png")
-    Public BmpTelugu As New Bitmap(System.Windows.Forms.Application.StartupPath & "\Skin\Flags\India.png")
-    Public BmpUrdu As New Bitmap(System.Windows.Forms.Application.StartupPath & "\Skin\Flags\India.png")
-    Public BmpSpanish As New Bitmap(System.Windows.Forms.Application.StartupPath & "\Skin\Flags\Spain.png")
+    Public BmpSinhala As New Bitmap((System.Windows.Forms.Application.StartupPath & "\Skin\Flags\SL.png").Replace("\", "/"))
+    Public BmpEnglish As New Bitmap((System.Windows.Forms.Application.StartupPath & "\Skin\Flags\USA.png").Replace("\", "/"))
+    Public BmpHindi As New Bitmap((System.Windows.Forms.Application.StartupPath & "\Skin\Flags\India.png").Replace("\", "/"))
+    Public BmpKorean As New Bitmap((System.Windows.Forms.Application.StartupPath & "\Skin\Flags\South_Korea.png").Replace("\", "/"))
+    Public BmpTamil As New Bitmap((System.Windows.Forms.Application.StartupPath & "\Skin\Flags\India.png").Replace("\", "/"))
+    Public BmpIndonesian As New Bitmap((System.Windows.Forms.Application.StartupPath & "\Skin\Flags\Indonezia.png").Replace("\", "/"))
+    Public BmpChinese As New Bitmap((System.Windows.Forms.Application.StartupPath & "\Skin\Flags\China.png").Replace("\", "/"))
+    Public BmpFrench As New Bitmap((System.Windows.Forms.Application.StartupPath & "\Skin\Flags\France.png").Replace("\", "/"))
+    Public BmpJapanese As New Bitmap((System.Windows.Forms.Application.StartupPath & "\Skin\Flags\Japan.png").Replace("\", "/"))
+    Public BmpItalian As New Bitmap((System.Windows.Forms.Application.StartupPath & "\Skin\Flags\Italy.png").Replace("\", "/"))
+    Public BmpGerman As New Bitmap((System.Windows.Forms.Application.StartupPath & "\Skin\Flags\Germany.png").Replace("\", "/"))
+    Public BmpArabic As New Bitmap((System.Windows.Forms.Application.StartupPath & "\Skin\Flags\Saudi_Arabia.png").Replace("\", "/"))
+    Public BmpTelugu As New Bitmap((System.Windows.Forms.Application.StartupPath & "\Skin\Flags\India.png").Replace("\", "/"))
+    Public BmpUrdu As New Bitmap((System.Windows.Forms.Application.StartupPath & "\Skin\Flags\India.png").Replace("\", "/"))
+    Public BmpSpanish As New Bitmap((System.Windows.Forms.Application.StartupPath & "\Skin\Flags\Spain.png").Replace("\", "/"))
 
     Public LodingCompleted As Boolean = False
 
