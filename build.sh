@@ -2,12 +2,13 @@
 # Builds every part and runs the tests under Mono. Usage: bash build.sh
 set -e
 cd "$(dirname "$0")"
-for p in 003_BrineRix/src/BrineRix.vbproj 001_updater/src/updater.vbproj tests/Tests.vbproj; do
+for p in 003_BrineRix/src/BrineRix.vbproj 001_updater/src/updater.vbproj 002_Wdic/src/Wdic.vbproj tests/Tests.vbproj; do
   dotnet build -nologo -v q "$p"
 done
 set +e
-mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe \
-  tests/bin/Debug/net48/Tests.dll -noshadow -parallel none -xml tests/bin/results.xml
+# The runner starts from the tests' own folder, so the program's files (Help, Skin) sit beside it.
+cp ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit* tests/bin/Debug/net48/
+mono tests/bin/Debug/net48/xunit.console.exe tests/bin/Debug/net48/Tests.dll -noshadow -parallel none -xml tests/bin/results.xml
 rc=$?
 python3 - <<'PY'
 import xml.etree.ElementTree as E
