@@ -449,7 +449,7 @@ Partial Public Class SearchEngine
     ''' path first. The password is set before Open so that the encrypted file can be read.
     ''' </summary>
     Public Shared Sub UserLoadDataBase()
-        Dim CnStr As String = String.Format("data source={0};", AppUserDB)
+        Dim CnStr As String = String.Format("data source={0};", AppUserDB.Replace("\", "/"))
         CNu = New SQLiteConnection(CnStr)
         CNu.SetPassword(UserDataBasePassword)
         If CNu.State = ConnectionState.Closed Then

@@ -268,7 +268,7 @@ Partial Public Class SearchEngine
     ''' file, not at the bundled one.
     ''' </summary>
     Public Shared Sub LoadDataBase()
-        Dim cs As String = String.Format("data source={0};", SearchEngine.SystemDataBase)
+        Dim cs As String = String.Format("data source={0};", SearchEngine.SystemDataBase.Replace("\", "/"))
         CN = New SQLiteConnection(cs)
         ' With System.Data.SQLite the password has to be set before Open for an encrypted database
         ' to be readable.
@@ -293,7 +293,7 @@ Partial Public Class SearchEngine
     ''' Opens OriginalDataBase under the same key as the system database.
     ''' </summary>
     Public Sub LoadDataBase2()
-        Dim cs As String = String.Format("data source={0};", OriginalDataBase)
+        Dim cs As String = String.Format("data source={0};", OriginalDataBase.Replace("\", "/"))
         CN2 = New SQLiteConnection(cs)
         CN2.SetPassword("<DATABASE_KEY>")
         If CN2.State = ConnectionState.Closed Then
