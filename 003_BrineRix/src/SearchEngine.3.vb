@@ -524,7 +524,6 @@ Partial Public Class SearchEngine
             If _numOfRec > 0 Then
                 FindSelectedWordAny = True
                 For _RecNumber = 0 To _numOfRec - 1
-                    lis.Items.Clear()
 
                     Dim _aProb() As String
                     Dim i As Integer

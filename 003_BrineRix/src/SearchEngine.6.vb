@@ -579,7 +579,7 @@ Partial Public Class SearchEngine
                     Else
                         'Clear inital value
                         eg_Clip.nFirstTExt = ""
-                        GetClipWord(word.Trim, nlayer, toEnglish)
+                        Return GetClipWord(word.Trim, nlayer, toEnglish)
                     End If
                 End With
 
