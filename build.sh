@@ -6,6 +6,8 @@ for p in 003_BrineRix/src/BrineRix.vbproj 001_updater/src/updater.vbproj 002_Wdi
   dotnet build -nologo -v q "$p"
 done
 set +e
+# A fresh settings folder for each run: the engine copies its databases there, the program its settings.
+export XDG_CONFIG_HOME=$(mktemp -d)
 # The runner starts from the tests' own folder, so the program's files (Help, Skin) sit beside it.
 cp ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit* tests/bin/Debug/net48/
 mono tests/bin/Debug/net48/xunit.console.exe tests/bin/Debug/net48/Tests.dll -noshadow -parallel none -xml tests/bin/results.xml
