@@ -113,8 +113,8 @@ Public Class UpdateMe
             '' Delete the old Update.xml file
             If System.IO.File.Exists(XLocalLocation) Then System.IO.File.Delete(XLocalLocation)
 
-            'Downloading New Update.xml file
-
+            'Downloading New Update.xml file (into update\, made here if missing)
+            System.IO.Directory.CreateDirectory(AppLoca & "\update")
             My.Computer.Network.DownloadFile(urlfile, XLocalLocation)
 
             varFileExist = True
@@ -339,7 +339,8 @@ Public Class UpdateMe
             'Terminating the Parent ProcessID of the curr
             Dim MyParentProcess() As Process
 
-            MyParentProcess = Process.GetProcessesByName(AppExeName)
+            'Under Mono a program runs as "mono Name.exe": look for it in the command line
+            MyParentProcess = Process.GetProcesses.Where(Function(p) p.ProcessName = AppExeName OrElse p.ProcessName.StartsWith("mono") AndAlso File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(AppExeName & ".exe")).ToArray
 
             Dim MyChildProcess As Process
 
@@ -471,7 +472,6 @@ Public Class UpdateMe
                 XLocalLocation = AppLoca & "\Update.xml"
 
                 varFileExist = False
-                urlfile = "http://updates.example/update/dictionary/Update.xml"
 
                 'Connecting To The Server
                 Dim Request As WebRequest
@@ -591,7 +591,7 @@ Public Class UpdateMe
 
 
                             Try
-                                System.Diagnostics.Process.Start(AppLoca)
+                                System.Diagnostics.Process.Start(AppLoca, urlfile)
                             Catch ex As Exception
 
                                 RaiseEvent onStartUpdate(25, "Error : " & ex.Message)
@@ -620,7 +620,7 @@ Public Class UpdateMe
 
                 getPathLocation = Directory.GetParent(AppLoca).ToString
 
-                SubUpdate("http://updates.example/update/dictionary/Update.xml", getPathLocation, AppName, AppVer)
+                SubUpdate(urlfile, getPathLocation, AppName, AppVer)
 
             Catch ex As Exception
 
@@ -647,7 +647,7 @@ Public Class UpdateMe
         XLocalLocation = AppLoca & "\Update.xml"
 
         varFileExist = False
-        urlfile = "http://updates.example/update/dictionary/Update.xml"
+        urlfile = UpdXmlURL
 
         'Connecting To The Server
         Dim Request As WebRequest

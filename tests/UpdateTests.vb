@@ -1,0 +1,87 @@
+Imports System.Diagnostics
+Imports updater
+
+'Runs UpdateMe against a local update server (python3 -m http.server on 127.0.0.1) serving tests/update
+Public Class UpdateTests
+    Implements IDisposable
+
+    Private ReadOnly app As String = Path.Combine(Path.GetTempPath(), "wdic-upd-" & Guid.NewGuid.ToString("N"))
+    Private ReadOnly log As New List(Of String)
+    Private server As Process
+
+    Public Sub New()
+        Directory.CreateDirectory(Path.Combine(app, "data"))
+        File.WriteAllText(Path.Combine(app, "data", "words.txt"), "old words")
+    End Sub
+
+    Private Shared Function FreePort() As Integer
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        FreePort = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+    End Function
+
+    'Starts the server on a free port with the port written into its Update.xml; returns its address
+    Private Function Serve() As String
+        Dim port = FreePort().ToString, root = Path.Combine(app, "srv")
+        Directory.CreateDirectory(root)
+        For Each f In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "update"))
+            File.WriteAllText(Path.Combine(root, Path.GetFileName(f)), File.ReadAllText(f).Replace("PORT", port))
+        Next
+        server = Process.Start(New ProcessStartInfo("python3", "-m http.server " & port & " --bind 127.0.0.1 --directory " & root) With {.UseShellExecute = False, .RedirectStandardError = True, .RedirectStandardOutput = True})
+        For i = 1 To 50
+            Try
+                Using c As New Net.Sockets.TcpClient("127.0.0.1", CInt(port))
+                End Using
+                Exit For
+            Catch ex As Net.Sockets.SocketException
+                Threading.Thread.Sleep(100)
+            End Try
+        Next
+        Return "http://127.0.0.1:" & port & "/Update.xml"
+    End Function
+
+    'An UpdateMe that logs its progress and whose message boxes are answered with OK
+    Private Function Updater() As UpdateMe
+        Dim u As New UpdateMe
+        AddHandler u.onStartUpdate, Sub(ByRef n As String, t As String) log.Add(t)
+        Dim t1 As New Timer With {.Interval = 200, .Enabled = True}
+        AddHandler t1.Tick, Sub()
+                                For Each f In Application.OpenForms.Cast(Of Form).ToList
+                                    If f.GetType.Name = "MessageBoxForm" Then f.DialogResult = DialogResult.OK
+                                Next
+                            End Sub
+        Return u
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If server IsNot Nothing Then server.Kill()
+        Directory.Delete(app, True)
+    End Sub
+
+    <Fact>
+    Public Sub NewerVersionIsDownloadedThenPutInPlaceByWdicup()
+        Updater().SubUpdate(Serve(), app, "Wdic", "Build. 1.0.6.1")
+        Assert.Equal("new words" & vbLf, File.ReadAllText(Path.Combine(app, "update", "words.txt")))
+        Assert.Equal("old words", File.ReadAllText(Path.Combine(app, "data", "words.txt")))
+        'Wdicup's start, with a program name that is neither running nor present
+        Updater().SubRunUpdate(app, "Wdic", "NoSuchProgram")
+        Assert.Equal("new words" & vbLf, File.ReadAllText(Path.Combine(app, "data", "words.txt")))
+        Assert.False(Directory.Exists(Path.Combine(app, "update")))
+    End Sub
+
+    <Fact>
+    Public Sub SameVersionChangesNothing()
+        Updater().SubUpdate(Serve(), app, "Wdic", "Build. 1.0.6.2")
+        Assert.Contains("Server Version Is Equal Newer Local Version.", log)
+        Assert.False(File.Exists(Path.Combine(app, "update", "words.txt")))
+        Assert.Equal("old words", File.ReadAllText(Path.Combine(app, "data", "words.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub NoServerReportsNoConnection()
+        Updater().SubUpdate("http://127.0.0.1:" & FreePort() & "/Update.xml", app, "Wdic", "Build. 1.0.6.1")
+        Assert.Contains(log, Function(s) s.StartsWith("Could Not Connect To Update Server"))
+    End Sub
+
+End Class
