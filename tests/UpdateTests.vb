@@ -7,9 +7,17 @@ Public Class UpdateTests
 
     Private ReadOnly app As String = Path.Combine(Path.GetTempPath(), "wdic-upd-" & Guid.NewGuid.ToString("N"))
     Private ReadOnly log As New List(Of String)
+    Private ReadOnly answer As New Timer With {.Interval = 200}
     Private server As Process
 
+    'Answers every message box with OK
     Public Sub New()
+        AddHandler answer.Tick, Sub()
+                                    For Each f In Application.OpenForms.Cast(Of Form).ToList
+                                        If f.GetType.Name = "MessageBoxForm" Then f.DialogResult = DialogResult.OK
+                                    Next
+                                End Sub
+        answer.Start()
         Directory.CreateDirectory(Path.Combine(app, "data"))
         File.WriteAllText(Path.Combine(app, "data", "words.txt"), "old words")
     End Sub
@@ -41,20 +49,15 @@ Public Class UpdateTests
         Return "http://127.0.0.1:" & port & "/Update.xml"
     End Function
 
-    'An UpdateMe that logs its progress and whose message boxes are answered with OK
+    'An UpdateMe that logs its progress
     Private Function Updater() As UpdateMe
         Dim u As New UpdateMe
         AddHandler u.onStartUpdate, Sub(ByRef n As String, t As String) log.Add(t)
-        Dim t1 As New Timer With {.Interval = 200, .Enabled = True}
-        AddHandler t1.Tick, Sub()
-                                For Each f In Application.OpenForms.Cast(Of Form).ToList
-                                    If f.GetType.Name = "MessageBoxForm" Then f.DialogResult = DialogResult.OK
-                                Next
-                            End Sub
         Return u
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        answer.Dispose()
         If server IsNot Nothing Then server.Kill()
         Directory.Delete(app, True)
     End Sub
