@@ -340,7 +340,13 @@ Public Class UpdateMe
             Dim MyParentProcess() As Process
 
             'Under Mono a program runs as "mono Name.exe": look for it in the command line
-            MyParentProcess = Process.GetProcesses.Where(Function(p) p.ProcessName = AppExeName OrElse p.ProcessName.StartsWith("mono") AndAlso File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(AppExeName & ".exe")).ToArray
+            MyParentProcess = Process.GetProcesses.Where(Function(p)
+                                                             Try
+                                                                 Return p.ProcessName = AppExeName OrElse p.ProcessName.StartsWith("mono") AndAlso File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(AppExeName & ".exe")
+                                                             Catch ex As Exception
+                                                                 Return False 'it has ended meanwhile
+                                                             End Try
+                                                         End Function).ToArray
 
             Dim MyChildProcess As Process
 
