@@ -14,7 +14,7 @@ Public Class UpdateTests
     Public Sub New()
         AddHandler answer.Tick, Sub()
                                     For Each f In Application.OpenForms.Cast(Of Form).ToList
-                                        If f.GetType.Name = "MessageBoxForm" Then f.DialogResult = DialogResult.OK
+                                        If f.GetType.Name = "MessageBoxForm" Then f.Invoke(Sub() f.DialogResult = DialogResult.OK)
                                     Next
                                 End Sub
         answer.Start()
@@ -63,14 +63,38 @@ Public Class UpdateTests
     End Sub
 
     <Fact>
-    Public Sub NewerVersionIsDownloadedThenPutInPlaceByWdicup()
-        Updater().SubUpdate(Serve(), app, "Wdic", "Build. 1.0.6.1")
-        Assert.Equal("new words" & vbLf, File.ReadAllText(Path.Combine(app, "update", "words.txt")))
-        Assert.Equal("old words", File.ReadAllText(Path.Combine(app, "data", "words.txt")))
-        'Wdicup's start, with a program name that is neither running nor present
-        Updater().SubRunUpdate(app, "Wdic", "NoSuchProgram")
-        Assert.Equal("new words" & vbLf, File.ReadAllText(Path.Combine(app, "data", "words.txt")))
-        Assert.False(Directory.Exists(Path.Combine(app, "update")))
+    Public Sub NewerVersionIsPutInPlaceThroughTheUpdatePage()
+        'The program folder is the tests' own: Wdic.exe and Wdicup.exe sit there
+        Dim prog = Application.StartupPath, url = Serve()
+        Dim config = Path.Combine(prog, "Wdic.exe.config")
+        Dim shipped = File.ReadAllText(config)
+        File.WriteAllText(config, shipped.Replace("http://updates.example/update/dictionary/Update.xml", url))
+        Wdic.My.MySettings.Default.UpdateURL = url
+        Dim f As New Form, page As New Wdic.P_Update
+        f.Controls.Add(page)
+        f.Show()
+        Try
+            page.fnUpdate()
+            Dim limit = Now.AddSeconds(60)
+            Do Until (File.Exists(Path.Combine(prog, "data", "words.txt")) AndAlso Not Directory.Exists(Path.Combine(prog, "update"))) OrElse Now > limit
+                Application.DoEvents()
+                Threading.Thread.Sleep(50)
+            Loop
+            Assert.Equal("new words" & vbLf, File.ReadAllText(Path.Combine(prog, "data", "words.txt")))
+            Assert.Contains("Downloading Newer Version.", page.lstInfo.Items.Cast(Of String))
+        Finally
+            'Wdicup starts the program again: close it
+            Threading.Thread.Sleep(2000)
+            For Each d In Directory.GetDirectories("/proc")
+                Try
+                    If File.ReadAllText(Path.Combine(d, "cmdline")).Contains("Wdic.exe") Then Process.GetProcessById(CInt(Path.GetFileName(d))).Kill()
+                Catch ex As Exception
+                End Try
+            Next
+            File.WriteAllText(config, shipped)
+            If Directory.Exists(Path.Combine(prog, "data")) Then Directory.Delete(Path.Combine(prog, "data"), True)
+            f.Close()
+        End Try
     End Sub
 
     <Fact>

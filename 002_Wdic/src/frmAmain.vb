@@ -102,6 +102,18 @@ Public Class frmAmain
         m_Page2Show.Arrangements()
         TimerHelp.Start()
         If nShowDictation Then GetDictation(MyFirstLanguage1, MySecondLanguage2)
+        Dim check As New Threading.Thread(AddressOf CheckUpdate)
+        check.IsBackground = True
+        check.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Asks the update server in the background and shows a notice when it has a newer version.
+    ''' </summary>
+    Private Sub CheckUpdate()
+        If New updater.UpdateMe().SubGetNewUpdatePop(My.Settings.UpdateURL, Application.StartupPath, SystemVersion) Then
+            BeginInvoke(Sub() UpdateMasseges("A new version is ready: press [CTRL+U] to update", OSName, "Update", MyFirstLanguage1, False))
+        End If
     End Sub
 
     Private Sub cmd_lanMy_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd_lanMy.SelectedIndexChanged
@@ -147,6 +159,8 @@ Public Class frmAmain
                 If Not aEditWord Then My.Forms.frmEditWord.ShowDialog(Me)
             Case Keys.F
                 If Not aSetting Then My.Forms.frmSetting.ShowDialog(Me)
+            Case Keys.U
+                If Not aUpdate Then My.Forms.frmUpdate.ShowDialog(Me)
             Case Keys.D : GetDictation(MyFirstLanguage1, MySecondLanguage2)
             Case Keys.D1 : cmd_lanMy.Focus()
             Case Keys.D2 : cmb_Lan.Focus()
