@@ -69,7 +69,7 @@ Public Class UpdateTests
         Dim config = Path.Combine(prog, "Wdic.exe.config")
         Dim shipped = File.ReadAllText(config)
         File.WriteAllText(config, shipped.Replace("http://updates.example/update/dictionary/Update.xml", url))
-        Wdic.My.MySettings.Default.UpdateURL = url
+        Wdic.My.MySettings.Default("UpdateURL") = url
         Dim f As New Form, page As New Wdic.P_Update
         f.Controls.Add(page)
         f.Show()

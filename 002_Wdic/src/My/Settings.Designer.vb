@@ -43,16 +43,13 @@ Namespace My
             End Get
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.DefaultSettingValueAttribute("http://updates.example/update/dictionary/Update.xml")>  _
-        Public Property UpdateURL() As String
+        Public ReadOnly Property UpdateURL() As String
             Get
                 Return CType(Me("UpdateURL"),String)
             End Get
-            Set
-                Me("UpdateURL") = value
-            End Set
         End Property
     End Class
 End Namespace
