@@ -329,7 +329,7 @@ Public Class UpdateMe
 
         Dim varFileExist1 As Boolean = File.Exists(XLocalLocation)
 
-        Dim AppExeLoca As String = AppLoca & "\" & AppExeName & ".exe"
+        Dim AppExeLoca As String = IO.Path.Combine(AppLoca, AppExeName & ".exe")
 
         If varFileExist1 = True Then
 
