@@ -63,7 +63,7 @@ Partial Class frmAlertWindow
         '
         Me.lblTitle.ActiveLinkColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
         Me.lblTitle.BackColor = System.Drawing.Color.Transparent
-        Me.lblTitle.Dock = System.Windows.Forms.DockStyle.Right
+        Me.lblTitle.Dock = System.Windows.Forms.DockStyle.Fill
         Me.lblTitle.Font = New System.Drawing.Font("Arial Unicode MS", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblTitle.LinkColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer))
         Me.lblTitle.Location = New System.Drawing.Point(32, 0)

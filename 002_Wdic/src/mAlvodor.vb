@@ -129,7 +129,7 @@ Module mAlvodor
 
     Public Sub HelpSupp()
         On Error Resume Next
-        Process.Start(Utility.pdfAlvodor)
+        Process.Start(Utility.pdfAlvodor.Replace("\", "/"))
     End Sub
 
     Dim selNobe As Integer = 0

@@ -1,0 +1,120 @@
+Imports BrineRix
+Imports System.Data.SQLite
+Imports L = BrineRix.SearchEngine.nlanguages
+
+' The main window as My.Application starts it (its default instance, shown), its search page and
+' the two pop-ups, on the sample words of 003_BrineRix/src/Help/dictionary.sql.
+Public Class MainWindowTests
+
+    Private Function Started() As Wdic.frmAmain
+        Started = Wdic.My.MyProject.Forms.frmAmain
+        If Not Started.Visible Then Started.Show()
+        Application.DoEvents()
+    End Function
+
+    Private Sub Pump(ByVal ms As Integer, Optional ByVal until As Func(Of Boolean) = Nothing)
+        Dim t As Date = Now.AddMilliseconds(ms)
+        Do While Now < t And Not (until IsNot Nothing AndAlso until())
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+    End Sub
+
+    Private Sub Press(ByVal f As Wdic.frmAmain, ByVal k As Keys)
+        f.GetType().GetMethod("frmAmain_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, New KeyEventArgs(Keys.Control Or k)})
+    End Sub
+
+    Private Function Alert(ByVal title As String) As Wdic.frmAlertWindow
+        Return Application.OpenForms.OfType(Of Wdic.frmAlertWindow).LastOrDefault(Function(a) a.lblTitle.Text = title)
+    End Function
+
+    Private Function UserCount(ByVal word As String, ByVal category As String) As Long
+        SearchEngine.UserLoadDataBase()
+        Dim cmd As New SQLiteCommand("SELECT ifnull(sum(nCount),0) FROM tblWords WHERE nWord=@w AND nCategory=@c", SearchEngine.CNu)
+        cmd.Parameters.AddWithValue("@w", SearchEngine.DEcodeMark(word, L.English))
+        cmd.Parameters.AddWithValue("@c", category)
+        UserCount = CLng(cmd.ExecuteScalar())
+        Wdic.WEng.UserCloseHandle()
+    End Function
+
+    Private Function Search(ByVal word As String) As Wdic.P_Search
+        Dim f = Started()
+        f.cmd_lanMy.Text = "English"
+        f.cmb_Lan.Text = "Sinhala"
+        Search = f.m_Page2Show
+        Search.txtWord.Text = word
+        Search.enterPress()
+    End Function
+
+    <Fact>
+    Public Sub MainWindowOpensEachScreen()
+        Dim f = Started()
+        Dim opened As New List(Of String)
+        Dim closer As New Timer With {.Interval = 300}
+        AddHandler closer.Tick, Sub()
+                                    For Each o As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                        If o IsNot f And TypeOf o IsNot Wdic.frmAlertWindow Then opened.Add(o.Name) : o.Close()
+                                    Next
+                                End Sub
+        closer.Start()
+        Press(f, Keys.H)
+        Assert.True(f.m_Page5Show.Visible And Not f.m_Page2Show.Visible)
+        Press(f, Keys.J)
+        Assert.True(f.m_Page8Show.Visible And Not f.m_Page5Show.Visible)
+        Press(f, Keys.K)
+        Assert.True(f.m_Page9Show.Visible And Not f.m_Page8Show.Visible)
+        Press(f, Keys.A)
+        Press(f, Keys.E)
+        Press(f, Keys.F)
+        closer.Stop()
+        Assert.Equal({"frmAddWord", "frmEditWord", "frmSetting"}, opened)
+        Press(f, Keys.G)
+        Assert.True(f.m_Page2Show.Visible And Not f.m_Page9Show.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub EnterPressListsWordsAndMeaningsAndRecordsHistory()
+        Dim before As Long = UserCount("water", "history")
+        Dim p = Search("water")
+        Assert.Equal("water", p.lstWord.Items(0).Text)
+        Assert.Equal(2, p.lstWord.Items(0).ImageIndex)
+        Assert.NotNull(p.lstWord.SmallImageList.Images(2))
+        Assert.Equal({"n. ජලය", "n. වතුර", "v. වතුර දමනවා"}, p.lstMeaning.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+        Assert.True(UserCount("water", "history") > before)
+    End Sub
+
+    <Fact>
+    Public Sub EmptyOrRejectedWordLeavesTheLists()
+        Dim p = Search("watch")
+        Dim meanings As String = p.lstMeaning.Items(0).Text
+        For Each word As String In {"", "wat%"}
+            p.txtWord.Text = word
+            p.enterPress()
+            Assert.Equal("watch", p.lstWord.Items.Cast(Of ListViewItem).Single().Text)
+            Assert.Equal(meanings, p.lstMeaning.Items(0).Text)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub GetDictationShowsTheDayWordAndRecordsIt()
+        Started()
+        Wdic.GetDictation(L.English, L.Sinhala)
+        Dim a = Application.OpenForms.OfType(Of Wdic.frmAlertWindow).Last()
+        Dim word As String = a.lblTitle.Text
+        Assert.Contains(word, {"water", "watch", "tree", "good morning"})
+        a.Close()
+        Assert.Equal(Wdic.WEng.GetMainWordSelected(word, L.English, L.Sinhala), a.lblReson.Text)
+        Assert.True(UserCount(word, "dic") > 0)
+    End Sub
+
+    <Fact>
+    Public Sub ClipboardTextPopsUpItsMeaning()
+        Started()
+        Clipboard.SetText("tree")
+        Pump(3000, Function() Alert("tree") IsNot Nothing)
+        Dim a = Alert("tree")
+        a.Close()
+        Assert.Equal("n. ගස", a.lblReson.Text)
+    End Sub
+
+End Class
