@@ -95,6 +95,7 @@ Public Class frmAmain
         WEng.TableMaintaince()
         WengAutoComplete.AddAppend()
         WengAutoComplete.AddAppendEng()
+        WEngReader.LoadVoice()
         cmd_lanMy.Text = MyFirstLanguage1.ToString
         cmb_Lan.Text = MySecondLanguage2.ToString
         LodingCompleted = True
