@@ -10,9 +10,10 @@ set +e
 export XDG_CONFIG_HOME=$(mktemp -d)
 # The runner starts from the tests' own folder, so the program's files (Help, Skin) sit beside it.
 cp ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit* tests/bin/Debug/net48/
+rm -f tests/bin/results.xml
 mono tests/bin/Debug/net48/xunit.console.exe tests/bin/Debug/net48/Tests.dll -noshadow -parallel none -xml tests/bin/results.xml
 rc=$?
-python3 - <<'PY'
+python3 - <<'PY' || rc=1
 import xml.etree.ElementTree as E
 a = E.parse("tests/bin/results.xml").getroot().find("assembly")
 print(f"{a.get('passed')} passed, {int(a.get('failed')) + int(a.get('errors', 0))} failed")

@@ -22,7 +22,6 @@ Public Class P_EditWord
     Dim adpU2 As New SQLite.SQLiteDataAdapter
     Dim rcU3 As Integer = Nothing
     Dim rc2U3 As Integer = Nothing
-    Dim cmdU3 As New System.Data.OleDb.OleDbCommand
     Dim adpU3 As New System.Data.OleDb.OleDbDataAdapter
     Dim dtsU As New DataSet
     Dim dtsU2 As New DataSet

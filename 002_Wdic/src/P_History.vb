@@ -9,8 +9,8 @@ Public Class P_History
     ''' </summary>
     Private rc As Integer = Nothing
     Private rc2 As Integer = Nothing
-    Private cmd As New System.Data.OleDb.OleDbCommand
-    Private adp As New OleDbDataAdapter
+    Private cmd As System.Data.OleDb.OleDbCommand
+    Private adp As OleDbDataAdapter
     Private dts As New DataSet
 
     Private TextSearchin As Boolean
@@ -18,18 +18,18 @@ Public Class P_History
 
     Private rcU As Integer = Nothing
     Private rc2U As Integer = Nothing
-    Private cmdU As New System.Data.OleDb.OleDbCommand
-    Private adpU As New OleDbDataAdapter
+    Private cmdU As System.Data.OleDb.OleDbCommand
+    Private adpU As OleDbDataAdapter
 
     Private rcU2 As Integer = Nothing
     Private rc2U2 As Integer = Nothing
-    Private cmdU2 As New System.Data.OleDb.OleDbCommand
-    Private adpU2 As New OleDbDataAdapter
+    Private cmdU2 As System.Data.OleDb.OleDbCommand
+    Private adpU2 As OleDbDataAdapter
 
     Private rcU3 As Integer = Nothing
     Private rc2U3 As Integer = Nothing
-    Private cmdU3 As New System.Data.OleDb.OleDbCommand
-    Private adpU3 As New OleDbDataAdapter
+    Private cmdU3 As System.Data.OleDb.OleDbCommand
+    Private adpU3 As OleDbDataAdapter
     Private dtsU As New DataSet
     Private dtsU2 As New DataSet
     Private dtsU3 As New DataSet
