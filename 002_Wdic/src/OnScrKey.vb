@@ -28,7 +28,7 @@ Partial Public Class OnScrKey
             Dim cp As CreateParams = MyBase.CreateParams
             ' &H20000 is CS_DROPSHADOW, which gives the floating keyboard a drop shadow.
             cp.ClassStyle = cp.ClassStyle Or &H20000
-            cp.ExStyle = cp.ExStyle And WS_EX_NOACTIVATE
+            cp.ExStyle = cp.ExStyle Or WS_EX_NOACTIVATE
             Return cp
         End Get
     End Property
@@ -301,7 +301,6 @@ Partial Public Class OnScrKey
         Dim mt As String
         Dim formWindowActive As IntPtr
         mt = key15.Text
-        MsgBox(mt)
         formWindowActive = FindWindow(vbNullString, ONScrLanguage.WdicActiveFormWindow)
         If formWindowActive <> IntPtr.Zero Then
 
@@ -1187,4 +1186,28 @@ Partial Public Class OnScrKey
     Public Sub ShowCh(ByVal isOn As Boolean)
         RbNone.Checked = isOn
     End Sub
+
+    ''' <summary>
+    ''' Stands for Windows Forms' SendKeys in this keyboard. Mono's SendKeys types only keys of the X
+    ''' keyboard map (a Sinhala letter, "\" or "[" gives nothing or an exception), into whichever
+    ''' control has the focus: a key of this keyboard once the mouse has passed over it. As Windows
+    ''' does on activating a window, the focus goes back to the active window's own control; key
+    ''' names such as {Enter} go on to SendKeys, other text (a "{x}" escape as x) goes into the text
+    ''' box as typed.
+    ''' </summary>
+    Private NotInheritable Class SendKeys
+        Public Shared Sub Send(ByVal keys As String)
+            Dim c As Control = Form.ActiveForm
+            While TypeOf c Is ContainerControl AndAlso CType(c, ContainerControl).ActiveControl IsNot Nothing
+                c = CType(c, ContainerControl).ActiveControl
+            End While
+            If c Is Nothing Then Exit Sub
+            c.Focus()
+            If TypeOf c Is TextBoxBase AndAlso Not (keys.Length > 3 AndAlso keys.StartsWith("{")) Then
+                CType(c, TextBoxBase).SelectedText = If(keys.Length = 3 AndAlso keys.StartsWith("{"), keys.Substring(1, 1), keys)
+            Else
+                System.Windows.Forms.SendKeys.Send(keys)
+            End If
+        End Sub
+    End Class
 End Class

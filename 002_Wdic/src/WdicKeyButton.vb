@@ -192,7 +192,6 @@ Partial Public Class WdicKeyButton
     Private Sub UserControl1_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
         With e.Graphics
             .Clear(Color.White)
-            InitializeGraphics()
             Draw(e.Graphics)
         End With
     End Sub
@@ -206,6 +205,18 @@ Partial Public Class WdicKeyButton
 
     Protected Overrides Sub OnCreateControl()
         InitializeGraphics()
+    End Sub
+
+    ''' <summary>
+    ''' Builds the image attributes the pulsing reads, once, with identity colour matrices.
+    ''' </summary>
+    Protected Sub InitializeGraphics()
+        cmDefault = New ColorMatrix()
+        cmNormal = New ColorMatrix()
+        iaDefault = New ImageAttributes()
+        iaDefault.SetColorMatrix(cmDefault)
+        iaNormal = New ImageAttributes()
+        iaNormal.SetColorMatrix(cmNormal)
     End Sub
     Protected Sub StartPulsing()
         ' Pulsing runs only for a focused button in persistent mode. Gamma starts at the

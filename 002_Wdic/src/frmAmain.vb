@@ -157,6 +157,7 @@ Public Class frmAmain
             Case Keys.S : ShowPage02()
             Case Keys.W : ShowPage(2) : m_Page2Show.lstWord.Focus()
             Case Keys.M : ShowPage(2) : m_Page2Show.lstMeaning.Focus()
+            Case Keys.O : ShowPage02() : ONScrLanguage.WdicActiveFormWindow = Text : Popup.Popup.Show(New OnScrKey, m_Page2Show.txtWord)
             Case Else : Exit Sub
         End Select
         e.Handled = True
