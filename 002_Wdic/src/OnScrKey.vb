@@ -1150,6 +1150,8 @@ Partial Public Class OnScrKey
             ONScrLanguage.SelKeyBoardType = ComboBox1.Items(0)
 
         End If
+        ' The reset above found no type in a new keyboard's empty list: load the one now selected.
+        Call KeyCommand("Normal")
 
     End Sub
 

@@ -273,9 +273,11 @@ Partial Public Class WdicKeyButton
 
     Protected Sub DrawButton(g As Graphics)
         Label1.BackColor = Color.Transparent
-        ' The label font is rebuilt from the button's Font on every paint. This replaces the
-        ' larger designer font the first time the button paints.
-        Label1.Font = New System.Drawing.Font(Font.Name, Font.Size, Font.Style, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        ' The label font is rebuilt from the button's Font when it differs. This replaces the
+        ' larger designer font the first time the button paints; setting it on every paint made the
+        ' transparent label repaint the button without end.
+        Dim f As New System.Drawing.Font(Font.Name, Font.Size, Font.Style, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        If Not f.Equals(Label1.Font) Then Label1.Font = f
 
         ' When hovered or pushed, the label takes ForeColor only while the last mouse position
         ' lies inside the button. A default button also uses ForeColor, and all others use the

@@ -31,9 +31,17 @@ void *FindWindow(const char *cls, const char *title)
 int SetForegroundWindow(void *w)
 {
     XWindowAttributes a;
+    Window root, parent, owner, *kids;
+    unsigned int n, i;
     if (!w || !(dpy || (dpy = XOpenDisplay(NULL)))) return 0;
     if (!XGetWindowAttributes(dpy, (Window)w, &a) || a.map_state != IsViewable) return 0;
     XRaiseWindow(dpy, (Window)w);
+    /* as on Windows, the windows it owns (WM_TRANSIENT_FOR it) stay above it */
+    if (XQueryTree(dpy, DefaultRootWindow(dpy), &root, &parent, &kids, &n)) {
+        for (i = 0; i < n; i++)
+            if (XGetTransientForHint(dpy, kids[i], &owner) && owner == (Window)w) XRaiseWindow(dpy, kids[i]);
+        if (kids) XFree(kids);
+    }
     XSetInputFocus(dpy, (Window)w, RevertToParent, CurrentTime);
     XSync(dpy, False);
     return 1;
