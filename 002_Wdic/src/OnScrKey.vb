@@ -1194,7 +1194,7 @@ Partial Public Class OnScrKey
     ''' keyboard map (a Sinhala letter, "\" or "[" gives nothing or an exception), into whichever
     ''' control has the focus: a key of this keyboard once the mouse has passed over it. As Windows
     ''' does on activating a window, the focus goes back to the active window's own control; key
-    ''' names such as {Enter} go on to SendKeys, other text (a "{x}" escape as x) goes into the text
+    ''' names such as {Enter} go on to SendKeys, other text (a "{x}" escape as x) goes into a text
     ''' box as typed.
     ''' </summary>
     Private NotInheritable Class SendKeys
@@ -1205,10 +1205,10 @@ Partial Public Class OnScrKey
             End While
             If c Is Nothing Then Exit Sub
             c.Focus()
-            If TypeOf c Is TextBoxBase AndAlso Not (keys.Length > 3 AndAlso keys.StartsWith("{")) Then
-                CType(c, TextBoxBase).SelectedText = If(keys.Length = 3 AndAlso keys.StartsWith("{"), keys.Substring(1, 1), keys)
-            Else
+            If keys.Length > 3 AndAlso keys.StartsWith("{") Then
                 System.Windows.Forms.SendKeys.Send(keys)
+            ElseIf TypeOf c Is TextBoxBase Then
+                CType(c, TextBoxBase).SelectedText = If(keys.Length = 3 AndAlso keys.StartsWith("{"), keys.Substring(1, 1), keys)
             End If
         End Sub
     End Class
