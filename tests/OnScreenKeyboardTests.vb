@@ -1,0 +1,36 @@
+Imports BrineRix.SearchEngine
+
+Public Class OnScreenKeyboardTests
+
+    <Fact>
+    Public Sub KeyClickTypesIntoTheTargetWindowsTextBox()
+        Dim target As New Form With {.Text = "OnScreenKeyboardTests target"}
+        Dim box As New TextBox
+        target.Controls.Add(box)
+        Dim host As New Form
+        Dim keys As New Wdic.OnScrKey
+        host.Controls.Add(keys)
+        Wdic.mAlvodor.MyFirstLanguage1 = nlanguages.Sinhala
+        Wdic.ONScrLanguage.WdicActiveFormWindow = target.Text
+        target.Show()
+        host.Show()
+        box.Focus()
+        Application.DoEvents()
+        GetType(Wdic.OnScrKey).GetMethod("key26_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(keys, {keys.key26, EventArgs.Empty})
+        Application.DoEvents()
+        host.Close()
+        target.Close()
+        Assert.Equal("අ", box.Text)
+    End Sub
+
+    <Fact>
+    Public Sub LayoutListsItsNamesAndFillsAllKeys()
+        Wdic.ONScrLanguage.LanguageKeyLayout("", nlanguages.English, "Normal")
+        Assert.Equal({"US-English"}, Wdic.ONScrLanguage.nkeyBoardType.Where(Function(n) n IsNot Nothing))
+        Wdic.ONScrLanguage.LanguageKeyLayout("US-English", nlanguages.English, "Shift")
+        Assert.Equal(61, Wdic.ONScrLanguage.nkey.Length)
+        Assert.Equal({"~", "Backspace", "Q", "Enter", "Caps Lock", "Z", "Ctrl"},
+                     {0, 13, 26, 28, 40, 51, 60}.Select(Function(i) Wdic.ONScrLanguage.nkey(i)))
+    End Sub
+
+End Class
