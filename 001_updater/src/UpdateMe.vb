@@ -115,7 +115,7 @@ Public Class UpdateMe
 
             'Downloading New Update.xml file (into update\, made here if missing)
             System.IO.Directory.CreateDirectory(AppLoca & "\update")
-            My.Computer.Network.DownloadFile(urlfile, XLocalLocation)
+            My.Computer.Network.DownloadFile(urlfile, XLocalLocation, "", "", False, 100000, True)
 
             varFileExist = True
 
@@ -674,7 +674,7 @@ Public Class UpdateMe
             Response.Close()
             Request = Nothing
 
-            My.Computer.Network.DownloadFile(urlfile, XLocalLocation)
+            My.Computer.Network.DownloadFile(urlfile, XLocalLocation, "", "", False, 100000, True)
 
             varFileExist = True
 
