@@ -9,8 +9,8 @@ Public Class P_History
     ''' </summary>
     Private rc As Integer = Nothing
     Private rc2 As Integer = Nothing
-    Private cmd As New System.Data.OleDb.OleDbCommand
-    Private adp As New OleDbDataAdapter
+    Private cmd As System.Data.OleDb.OleDbCommand
+    Private adp As OleDbDataAdapter
     Private dts As New DataSet
 
     Private TextSearchin As Boolean
@@ -18,18 +18,18 @@ Public Class P_History
 
     Private rcU As Integer = Nothing
     Private rc2U As Integer = Nothing
-    Private cmdU As New System.Data.OleDb.OleDbCommand
-    Private adpU As New OleDbDataAdapter
+    Private cmdU As System.Data.OleDb.OleDbCommand
+    Private adpU As OleDbDataAdapter
 
     Private rcU2 As Integer = Nothing
     Private rc2U2 As Integer = Nothing
-    Private cmdU2 As New System.Data.OleDb.OleDbCommand
-    Private adpU2 As New OleDbDataAdapter
+    Private cmdU2 As System.Data.OleDb.OleDbCommand
+    Private adpU2 As OleDbDataAdapter
 
     Private rcU3 As Integer = Nothing
     Private rc2U3 As Integer = Nothing
-    Private cmdU3 As New System.Data.OleDb.OleDbCommand
-    Private adpU3 As New OleDbDataAdapter
+    Private cmdU3 As System.Data.OleDb.OleDbCommand
+    Private adpU3 As OleDbDataAdapter
     Private dtsU As New DataSet
     Private dtsU2 As New DataSet
     Private dtsU3 As New DataSet
@@ -49,7 +49,7 @@ Public Class P_History
     ''' Fires both when the page is shown and when it is hidden, so all four grids are refilled each
     ''' time. Nothing happens until mAlvodor.LodingCompleted is set.
     ''' </summary>
-    Private Sub Page06_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+    Private Sub Page06_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged, Me.Load
         If mAlvodor.LodingCompleted Then
             'FILL History
             mAlvodor.CHistory.getFind(lisFind, "history")
@@ -200,6 +200,13 @@ Public Class P_History
 
     Private Sub lisAdd_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles lisAdd.CellContentClick
 
+    End Sub
+
+    ''' <summary>
+    ''' The flag cells hold the image file's bytes; they are drawn as the image.
+    ''' </summary>
+    Private Sub lis_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles lisFind.CellFormatting, lisDictations.CellFormatting, lisEdit.CellFormatting, lisAdd.CellFormatting
+        If TypeOf e.Value Is Byte() Then e.Value = New ImageConverter().ConvertFrom(e.Value) : e.FormattingApplied = True
     End Sub
 
     Private Sub lisFind_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles lisFind.CellContentClick

@@ -1,4 +1,14 @@
 Public Class P_Setting
+    ''' <summary>
+    ''' The designer's first values raise the change handlers (Mono even inside BeginInit), which
+    ''' would overwrite these settings before ReloadSetting shows them; they are put back.
+    ''' </summary>
+    Public Sub New()
+        Dim vol As Integer = mAlvodor.nSPvol, time As Integer = mAlvodor.nDisplayTime, count As Integer = mAlvodor.WEng.nViewCount, effect As Boolean = mAlvodor.nDisplayEffect
+        InitializeComponent()
+        mAlvodor.nSPvol = vol : mAlvodor.nDisplayTime = time : mAlvodor.WEng.nViewCount = count : mAlvodor.nDisplayEffect = effect
+    End Sub
+
     '/-----------------form  settings-----------------
     Private Sub Page04_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         cmb_Lan.Items.Add(New ComboxExtended.ComboBoxItem("Sinhala", mAlvodor.BmpSinhala))

@@ -102,6 +102,7 @@ Public Class frmAmain
         m_Page2Show.Arrangements()
         TimerHelp.Start()
         If nShowDictation Then GetDictation(MyFirstLanguage1, MySecondLanguage2)
+        If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Contoso Labs\" & OSName, "userName", Nothing) Is Nothing Then My.Forms.frmMail.Show()
     End Sub
 
     Private Sub cmd_lanMy_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd_lanMy.SelectedIndexChanged

@@ -128,6 +128,14 @@ Namespace ComboxExtended
       End Get
     End Property
 
+    ''' <summary>
+    ''' Windows opens the list at least as wide as the box; Mono takes DropDownWidth as it is.
+    ''' </summary>
+    Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
+      DropDownWidth = Math.Max(DropDownWidth, Width)
+      MyBase.OnHandleCreated(e)
+    End Sub
+
     Protected Overrides Sub OnDrawItem(ByVal e As DrawItemEventArgs)
       e.DrawBackground()
       If e.Index >= 0 Then
