@@ -46,7 +46,7 @@ Public Class P_History
     End Sub
 
     ''' <summary>
-    ''' Fires both when the page is shown and when it is hidden, so all four grids are refilled each
+    ''' Fires on Load and when the page is shown or hidden, so all four grids are refilled each
     ''' time. Nothing happens until mAlvodor.LodingCompleted is set.
     ''' </summary>
     Private Sub Page06_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged, Me.Load
