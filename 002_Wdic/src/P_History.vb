@@ -46,10 +46,10 @@ Public Class P_History
     End Sub
 
     ''' <summary>
-    ''' Fires both when the page is shown and when it is hidden, so all four grids are refilled each
+    ''' Fires on Load and when the page is shown or hidden, so all four grids are refilled each
     ''' time. Nothing happens until mAlvodor.LodingCompleted is set.
     ''' </summary>
-    Private Sub Page06_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+    Private Sub Page06_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged, Me.Load
         If mAlvodor.LodingCompleted Then
             'FILL History
             mAlvodor.CHistory.getFind(lisFind, "history")
@@ -200,6 +200,13 @@ Public Class P_History
 
     Private Sub lisAdd_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles lisAdd.CellContentClick
 
+    End Sub
+
+    ''' <summary>
+    ''' The flag cells hold the image file's bytes; they are drawn as the image.
+    ''' </summary>
+    Private Sub lis_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles lisFind.CellFormatting, lisDictations.CellFormatting, lisEdit.CellFormatting, lisAdd.CellFormatting
+        If TypeOf e.Value Is Byte() Then e.Value = New ImageConverter().ConvertFrom(e.Value) : e.FormattingApplied = True
     End Sub
 
     Private Sub lisFind_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles lisFind.CellContentClick

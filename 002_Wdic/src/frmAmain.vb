@@ -103,6 +103,7 @@ Public Class frmAmain
         m_Page2Show.Arrangements()
         TimerHelp.Start()
         If nShowDictation Then GetDictation(MyFirstLanguage1, MySecondLanguage2)
+        If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Contoso Labs\" & OSName, "userName", Nothing) Is Nothing Then My.Forms.frmMail.Show()
         Dim check As New Threading.Thread(AddressOf CheckUpdate)
         check.IsBackground = True
         check.Start()
