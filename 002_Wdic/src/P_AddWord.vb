@@ -204,7 +204,7 @@ Public Class P_AddWord
             If lisFind.Rows.Count > 0 Then
 
                 'Singlish Encode to UNICODE
-                Dim STxt As String = Utility.DEcodeMark(txtEng.Text, MyFirstLanguage1)
+                Dim STxt As String = Utility.DEcodeMark(txtEng.Text, AddNewLanguage)
                 ' Doubling single quotes keeps the word inside its SQL string literal. For
                 ' example, don't becomes don''t. STxt stays unescaped for the history record.
                 Dim SqlTxt As String = Replace(STxt, "'", "''")
@@ -240,13 +240,13 @@ Public Class P_AddWord
                     iHEAD = lisFind.Rows(i).Cells(0).Value
                     ' The meaning is trimmed and passed through DEcodeMark with the same language
                     ' as the English word before it is escaped.
-                    iHEAD = Utility.DEcodeMark(iHEAD.Trim, MyFirstLanguage1)
+                    iHEAD = Utility.DEcodeMark(iHEAD.Trim, AddNewLanguage)
                     Dim SqlHead As String = Replace(iHEAD, "'", "''")
 
 
                     ' nlanguages.English and nlanguages.Sinhala both write to English_Sinhala. The
-                    ' table follows MyFirstLanguage1, not AddNewLanguage.
-                    Select Case MyFirstLanguage1
+                    ' table follows AddNewLanguage, the language the screen labels and searches.
+                    Select Case AddNewLanguage
                         Case nlanguages.Arabic
                             ' In SQLite, LIKE with no wildcard compares case-insensitively for
                             ' ASCII, and a % or _ in the word acts as a wildcard. The UPDATE below
@@ -327,7 +327,7 @@ Public Class P_AddWord
 
                     'Qstring first Table
                     ModelTable = ""
-                    Select Case MyFirstLanguage1
+                    Select Case AddNewLanguage
                         Case nlanguages.Arabic
                             If RowText <> "" Then
                                 ' RowText comes raw from the database, so its quotes are doubled
@@ -443,7 +443,7 @@ Public Class P_AddWord
                     ' holds the foreign word in the reverse table.
                     Dim O_SelectLang As String = "SINHALA"
 
-                    Select Case MyFirstLanguage1
+                    Select Case AddNewLanguage
                         Case nlanguages.Arabic
                             cmd.CommandText = "SELECT * FROM Arabic_English Where Arabic LIKE '" & SqlHead & "';"
                             O_SelectLang = "Arabic"
@@ -528,7 +528,7 @@ Public Class P_AddWord
                     End If
 
                     ModelTable = ""
-                    Select Case MyFirstLanguage1
+                    Select Case AddNewLanguage
                         Case nlanguages.Arabic
                             If RowText <> "" Then
                                 ' The reverse UPDATE filters with LIKE, so every row whose word

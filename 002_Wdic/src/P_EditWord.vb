@@ -173,10 +173,10 @@ Public Class P_EditWord
             ResualtMsg = MsgBox(user, buttons, infos)
             If ResualtMsg = MsgBoxResult.Yes Then
                 DataGridView1.Rows.Clear()
-                Button1.Enabled = False
+                Button2.Enabled = False
                 cmdUpdate.Enabled = False
             Else
-                Button1.Enabled = True
+                Button2.Enabled = True
                 cmdUpdate.Enabled = True
             End If
         End If
@@ -564,7 +564,7 @@ Public Class P_EditWord
                                 mAlvodor.WEng.eg_Dic.Adverb = mAlvodor.WEng.eg_Dic.Adverb & " | " & MeanE
                             End If
 
-                        Case "communicative"
+                        Case "Communicative"
                             If mAlvodor.WEng.eg_Dic.communicative = "" Then
                                 mAlvodor.WEng.eg_Dic.communicative = MeanE
                             Else
@@ -658,10 +658,10 @@ Public Class P_EditWord
 
 
                         Case "Prepositional Particle"
-                            If mAlvodor.WEng.eg_Dic.pp = "" Then
-                                mAlvodor.WEng.eg_Dic.pp = MeanE
+                            If mAlvodor.WEng.eg_Dic.part = "" Then
+                                mAlvodor.WEng.eg_Dic.part = MeanE
                             Else
-                                mAlvodor.WEng.eg_Dic.pp = mAlvodor.WEng.eg_Dic.pp & " | " & MeanE
+                                mAlvodor.WEng.eg_Dic.part = mAlvodor.WEng.eg_Dic.part & " | " & MeanE
                             End If
 
 
@@ -815,8 +815,6 @@ Public Class P_EditWord
                     cmd.Connection = mAlvodor.dbHelper.CN
                     adp.UpdateCommand = cmd
                     adp.UpdateCommand.ExecuteNonQuery()
-                    adp.Dispose()
-                    cmd.Dispose()
                     mAlvodor.WEng.updateOriginalDB(SQLE)
                     SQLE = ""
                 Else
@@ -916,7 +914,7 @@ Public Class P_EditWord
                     arrszInput = Split(szInput, " | ", -1, CompareMethod.Text)
                     Dim Intstrch As Short
 
-                    If UBound(arrszInput) > 0 Then
+                    If UBound(arrszInput) >= 0 Then
 
                         For Intstrch = 0 To UBound(arrszInput)
                             If arrszInput(Intstrch) = ListE Then
@@ -930,6 +928,7 @@ Public Class P_EditWord
                             End If
                         Next
                     End If
+                    If SearchResualta = SearchResualtz Then Searchtext = task
                     SQLE = "UPDATE " & WordE & " SET " & SearchResualtz & "='" & task & "' WHERE " & WordW & " LIKE '" & MeanE & "';"
                     Dim CMD2 As New SQLite.SQLiteCommand(SQLE, dbHelper.CN)
                     CMD2.ExecuteNonQuery()
@@ -947,8 +946,6 @@ Public Class P_EditWord
                     mAlvodor.WEng.updateOriginalDB(Querry)
                 End If
                 dts.Dispose()
-                adp.Dispose()
-                cmd.Dispose()
                 Dim SQLsearchS As String = ""
                 If Searchtext = "" Then
                     SQLsearchS = "UPDATE " & WordE & " SET " & SearchResualta & " ='" & ListE & "' WHERE " & WordW & " LIKE '" & MeanE & "';"
@@ -959,14 +956,10 @@ Public Class P_EditWord
                 cmd.Connection = mAlvodor.dbHelper.CN
                 adp.UpdateCommand = cmd
                 adp.UpdateCommand.ExecuteNonQuery()
-                adp.Dispose()
-                cmd.Dispose()
                 mAlvodor.WEng.updateOriginalDB(SQLsearchS)
                 Searchtext = ""
 
                 dts.Dispose()
-                adp.Dispose()
-                cmd.Dispose()
 
 
                 'Add new database noun
