@@ -32,17 +32,17 @@ Public Class P_AddWord
     'Update DB row count
     Dim rcU As Integer = Nothing
     Dim rc2U As Integer = Nothing
-    Dim cmdU As New OleDbCommand
+    Dim cmdU As New SQLiteCommand
     Dim adpU As New OleDbDataAdapter
     '2nd table
     Dim rcU2 As Integer = Nothing
     Dim rc2U2 As Integer = Nothing
-    Dim cmdU2 As New OleDbCommand
+    Dim cmdU2 As New SQLiteCommand
     Dim adpU2 As New OleDbDataAdapter
     '3rd table 
     Dim rcU3 As Integer = Nothing
     Dim rc2U3 As Integer = Nothing
-    Dim cmdU3 As New OleDbCommand
+    Dim cmdU3 As New SQLiteCommand
     Dim adpU3 As New OleDbDataAdapter
 
     Private dtsU As New DataSet

@@ -22,7 +22,7 @@ Public Class P_EditWord
     Dim adpU2 As New SQLite.SQLiteDataAdapter
     Dim rcU3 As Integer = Nothing
     Dim rc2U3 As Integer = Nothing
-    Dim cmdU3 As New System.Data.OleDb.OleDbCommand
+    Dim cmdU3 As New SQLite.SQLiteCommand
     Dim adpU3 As New System.Data.OleDb.OleDbDataAdapter
     Dim dtsU As New DataSet
     Dim dtsU2 As New DataSet
