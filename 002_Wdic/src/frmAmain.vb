@@ -136,6 +136,16 @@ Public Class frmAmain
     Private Sub frmAmain_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F1 Then HelpSupp() : Exit Sub
         If Not e.Control Then Exit Sub
+        ' The reader's and the converter's own shortcuts, on their pages only.
+        e.Handled = True
+        If CurrentPage = 8 And e.KeyCode = Keys.P Then m_Page8Show.Button2.ShowDropDown() : Exit Sub
+        If CurrentPage = 8 And e.KeyCode = Keys.O Then m_Page8Show.OpenFile() : Exit Sub
+        If CurrentPage = 8 And e.KeyCode = Keys.S Then m_Page8Show.ExportFile() : Exit Sub
+        If CurrentPage = 8 And e.KeyCode = Keys.D Then m_Page8Show.stopSPK() : Exit Sub
+        If CurrentPage = 9 And e.KeyCode = Keys.P Then m_Page9Show.ComboBox1.Focus() : m_Page9Show.ComboBox1.DroppedDown = True : Exit Sub
+        If CurrentPage = 9 And e.KeyCode = Keys.O Then m_Page9Show.nOpenFiles() : Exit Sub
+        If CurrentPage = 9 And e.KeyCode = Keys.S Then m_Page9Show.ExportFile() : Exit Sub
+        e.Handled = False
         Select Case e.KeyCode
             Case Keys.G : ShowPage02()
             Case Keys.H : ShowPage(5)
