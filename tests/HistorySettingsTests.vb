@@ -11,7 +11,7 @@ Public Class HistorySettingsTests
             mAlvodor.WEng.setUserDB(word, L.English, L.Sinhala, category, "")
         Next
         mAlvodor.WEng.setUserDB("water", L.English, L.Sinhala, "history", "")
-        Dim f = Wdic.My.MyProject.Forms.frmAmain
+        Dim f = MainWindow()
         f.Show()
         f.ShowPage(5)
         Application.DoEvents()

@@ -7,7 +7,7 @@ Imports L = BrineRix.SearchEngine.nlanguages
 Public Class MainWindowTests
 
     Private Function Started() As Wdic.frmAmain
-        Started = Wdic.My.MyProject.Forms.frmAmain
+        Started = MainWindow()
         If Not Started.Visible Then Started.Show()
         Application.DoEvents()
     End Function
@@ -53,7 +53,7 @@ Public Class MainWindowTests
         Dim closer As New Timer With {.Interval = 300}
         AddHandler closer.Tick, Sub()
                                     For Each o As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                        If o IsNot f And TypeOf o IsNot Wdic.frmAlertWindow Then opened.Add(o.Name) : o.Close()
+                                        If o IsNot f And TypeOf o IsNot Wdic.frmAlertWindow And TypeOf o IsNot Wdic.frmMail Then opened.Add(o.Name) : o.Close()
                                     Next
                                 End Sub
         closer.Start()

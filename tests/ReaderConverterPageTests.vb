@@ -39,7 +39,7 @@ startxref
 
     Public Sub New()
         Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext)
-        Main = Wdic.My.MyProject.Forms.frmAmain
+        Main = MainWindow()
         Main.Show()
         Application.DoEvents()
     End Sub
