@@ -59,11 +59,15 @@ startxref
     End Sub
 
     ' Gives the file dialog FileName and presses its Open/Save button; closes a message box, keeping its text.
+    ' The dialog is answered once its folder list has come (or after a second): Mono's folder reader must be done.
     Private Function Answer(ByVal FileName As String) As Timer
-        Dim t As New Timer With {.Interval = 100}
+        Dim t As New Timer With {.Interval = 100}, waited = 0
         AddHandler t.Tick, Sub()
                                For Each f In Application.OpenForms.Cast(Of Form).ToList
-                                   If f.GetType.Name = "DialogForm" Then
+                                   If f.GetType.Name = "DialogForm" AndAlso f.Controls.OfType(Of ListView).First.Items.Count = 0 AndAlso waited < 10 Then
+                                       waited += 1
+                                   ElseIf f.GetType.Name = "DialogForm" Then
+                                       waited = 0
                                        f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = FileName
                                        f.Controls.OfType(Of Button).First(Function(b) b.Text = "Open" Or b.Text = "Save").PerformClick()
                                    ElseIf f.GetType.Name = "MessageBoxForm" Then
@@ -146,6 +150,18 @@ startxref
             Main.m_Page9Show.ExportFile()
         End Using
         Assert.Empty(Directory.GetFiles(Dir))
+    End Sub
+
+    <Fact>
+    Public Sub CtrlSOnTheConverterPageSavesTheConvertedText()
+        Dim keyDown = GetType(frmAmain).GetMethod("frmAmain_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim rtf = Path.Combine(Dir, "converted.rtf")
+        Main.ShowPage(9)
+        Main.m_Page9Show.TextBox1.Text = "uu fmd; lshjuq."
+        Using Answer(rtf)
+            keyDown.Invoke(Main, {Main, New KeyEventArgs(Keys.Control Or Keys.S)})
+        End Using
+        Assert.StartsWith("{\rtf1", File.ReadAllText(rtf))
     End Sub
 
 End Class
