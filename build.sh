@@ -9,9 +9,11 @@ set +e
 # A fresh settings folder for each run: the engine copies its databases there, the program its settings.
 export XDG_CONFIG_HOME=$(mktemp -d)
 # The runner starts from the tests' own folder, so the program's files (Help, Skin) sit beside it.
+# It runs them in its own domain, with the tests' binding redirects, so Mono has no domain to unload.
 cp ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit* tests/bin/Debug/net48/
+cp tests/bin/Debug/net48/Tests.dll.config tests/bin/Debug/net48/xunit.console.exe.config
 rm -f tests/bin/results.xml
-mono tests/bin/Debug/net48/xunit.console.exe tests/bin/Debug/net48/Tests.dll -noshadow -parallel none -xml tests/bin/results.xml
+mono tests/bin/Debug/net48/xunit.console.exe tests/bin/Debug/net48/Tests.dll -noshadow -appdomains denied -parallel none -xml tests/bin/results.xml
 rc=$?
 python3 - <<'PY' || rc=1
 import xml.etree.ElementTree as E
