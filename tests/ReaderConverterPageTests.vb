@@ -38,6 +38,8 @@ startxref
 %%EOF"
 
     Public Sub New()
+        ' Mono's file dialog falls back to the desktop folder when its last folder is gone.
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
         Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext)
         Main = MainWindow()
         Main.Show()
