@@ -115,7 +115,7 @@ Public Class UpdateMe
 
             'Downloading New Update.xml file (into update\, made here if missing)
             System.IO.Directory.CreateDirectory(AppLoca & "\update")
-            My.Computer.Network.DownloadFile(urlfile, XLocalLocation, "", "", False, 100000, True)
+            My.Computer.Network.DownloadFile(urlfile, XLocalLocation)
 
             varFileExist = True
 
@@ -674,7 +674,10 @@ Public Class UpdateMe
             Response.Close()
             Request = Nothing
 
-            My.Computer.Network.DownloadFile(urlfile, XLocalLocation, "", "", False, 100000, True)
+            '' Delete the old Update.xml file
+            If System.IO.File.Exists(XLocalLocation) Then System.IO.File.Delete(XLocalLocation)
+
+            My.Computer.Network.DownloadFile(urlfile, XLocalLocation)
 
             varFileExist = True
 

@@ -67,8 +67,9 @@ Public Class SinhalaKeyAdapt
     ''' <summary>Index of the longest of keys that text holds at position i, or -1.</summary>
     Private Function KeyAt(ByVal text As String, ByVal i As Integer, ByVal keys() As String) As Integer
         KeyAt = -1
+        Dim rest As String = text.Substring(i)
         For j As Integer = 0 To keys.Length - 1
-            If text.Substring(i).StartsWith(keys(j), StringComparison.Ordinal) AndAlso (KeyAt < 0 OrElse keys(j).Length > keys(KeyAt).Length) Then KeyAt = j
+            If rest.StartsWith(keys(j), StringComparison.Ordinal) AndAlso (KeyAt < 0 OrElse keys(j).Length > keys(KeyAt).Length) Then KeyAt = j
         Next
     End Function
 

@@ -307,7 +307,7 @@ Public Class TopControls
     Protected Sub LoadImages()
         ' Throws if the file is absent or not a readable image. GDI+ keeps the file open while
         ' this Bitmap exists.
-        imgICO = New Bitmap((Application.StartupPath + "\Skin\Buttons\ico.png").Replace("\", IO.Path.DirectorySeparatorChar))
+        imgICO = New Bitmap((Application.StartupPath + "\Skin\Buttons\ico.png").Replace("\", "/"))
     End Sub
 
     ''' <summary>
