@@ -12,14 +12,6 @@ Public Class MainWindowTests
         Application.DoEvents()
     End Function
 
-    Private Sub Pump(ByVal ms As Integer, Optional ByVal until As Func(Of Boolean) = Nothing)
-        Dim t As Date = Now.AddMilliseconds(ms)
-        Do While Now < t And Not (until IsNot Nothing AndAlso until())
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-    End Sub
-
     Private Sub Press(ByVal f As Wdic.frmAmain, ByVal k As Keys)
         f.GetType().GetMethod("frmAmain_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, New KeyEventArgs(Keys.Control Or k)})
     End Sub
@@ -111,7 +103,7 @@ Public Class MainWindowTests
     Public Sub ClipboardTextPopsUpItsMeaning()
         Started()
         Clipboard.SetText("tree")
-        Pump(3000, Function() Alert("tree") IsNot Nothing)
+        Pump(Function() Alert("tree") IsNot Nothing, 3)
         Dim a = Alert("tree")
         a.Close()
         Assert.Equal("n. ගස", a.lblReson.Text)

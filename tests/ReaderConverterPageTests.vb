@@ -52,14 +52,6 @@ startxref
         Threading.SynchronizationContext.SetSynchronizationContext(Saved)
     End Sub
 
-    Private Shared Sub Pump(ByVal Done As Func(Of Boolean))
-        Dim t = Date.Now.AddSeconds(20)
-        Do Until Done() OrElse Date.Now > t
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-    End Sub
-
     ' Gives the file dialog FileName and presses its Open/Save button; closes a message box, keeping its text.
     ' The dialog is answered once its folder list has come (or after a second): Mono's folder reader must be done.
     Private Function Answer(ByVal FileName As String) As Timer
@@ -94,7 +86,7 @@ startxref
         AddHandler WEngReader.onSpeechWord, h
         page.TextBox1.Text = "one two three four"
         page.startSpk()
-        Pump(Function() WEngReader.Voice Is Nothing)
+        Pump(Function() WEngReader.Voice Is Nothing, 20)
         RemoveHandler WEngReader.onSpeechWord, h
         Assert.Equal({"one", "two"}, seen)
         Assert.StartsWith("Status: Reading word ", status)

@@ -16,14 +16,6 @@ Public Class SpeechTests
         Threading.SynchronizationContext.SetSynchronizationContext(Saved)
     End Sub
 
-    Private Shared Sub Pump(ByVal Done As Func(Of Boolean), ByVal Seconds As Integer)
-        Dim t = Date.Now.AddSeconds(Seconds)
-        Do Until Done() OrElse Date.Now > t
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-    End Sub
-
     <Fact>
     Public Sub ReadEnglishRaisesEachWordThenStop()
         Const text = "Read these four words."

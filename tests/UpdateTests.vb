@@ -75,11 +75,7 @@ Public Class UpdateTests
         f.Show()
         Try
             page.fnUpdate()
-            Dim limit = Now.AddSeconds(60)
-            Do Until (File.Exists(Path.Combine(prog, "data", "words.txt")) AndAlso Not Directory.Exists(Path.Combine(prog, "update"))) OrElse Now > limit
-                Application.DoEvents()
-                Threading.Thread.Sleep(50)
-            Loop
+            Pump(Function() File.Exists(Path.Combine(prog, "data", "words.txt")) AndAlso Not Directory.Exists(Path.Combine(prog, "update")), 60)
             Assert.Equal("new words" & vbLf, File.ReadAllText(Path.Combine(prog, "data", "words.txt")))
             Assert.Contains("Downloading Newer Version.", page.lstInfo.Items.Cast(Of String))
         Finally
