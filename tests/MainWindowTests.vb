@@ -73,10 +73,11 @@ Public Class MainWindowTests
         Assert.NotNull(p.lstWord.SmallImageList.Images(2))
         Assert.Equal({"n. ජලය", "n. වතුර", "v. වතුර දමනවා"}, p.lstMeaning.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
         Assert.True(UserCount("water", "history") > before)
+        Assert.Equal("Searching 100%", MainWindow().lblFindPrecent.Text)
     End Sub
 
     <Fact>
-    Public Sub EmptyOrRejectedWordLeavesTheLists()
+    Public Sub EmptyOrRejectedWordLeavesTheListsAndUnknownWordEmptiesThem()
         Dim p = Search("watch")
         Dim meanings As String = p.lstMeaning.Items(0).Text
         For Each word As String In {"", "wat%"}
@@ -85,6 +86,10 @@ Public Class MainWindowTests
             Assert.Equal("watch", p.lstWord.Items.Cast(Of ListViewItem).Single().Text)
             Assert.Equal(meanings, p.lstMeaning.Items(0).Text)
         Next
+        p.txtWord.Text = "xyzzy"
+        p.enterPress()
+        Assert.Empty(p.lstWord.Items)
+        Assert.Empty(p.lstMeaning.Items)
     End Sub
 
     <Fact>
@@ -100,13 +105,16 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub ClipboardTextPopsUpItsMeaning()
-        Started()
-        Clipboard.SetText("tree")
-        Pump(Function() Alert("tree") IsNot Nothing, 3)
-        Dim a = Alert("tree")
+    Public Sub ClipboardTextPopsUpItsMeaningAndSkipsWhatItCantPlace()
+        Dim f = Started()
+        Clipboard.SetText("вода")
+        Pump(Function() False, 1)
+        Assert.True(f.TimerClip.Enabled)
+        Clipboard.SetText("water")
+        Pump(Function() Alert("water") IsNot Nothing, 3)
+        Dim a = Alert("water")
         a.Close()
-        Assert.Equal("n. ගස", a.lblReson.Text)
+        Assert.Equal("n. ජලය, n. වතුර, v. වතුර දමනවා", a.lblReson.Text)
     End Sub
 
 End Class

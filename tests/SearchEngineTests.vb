@@ -71,9 +71,10 @@ Public Class SearchEngineTests
     End Sub
 
     <Fact>
-    Public Sub DayWordsGivesAHeadwordOfTheLanguage()
-        Assert.Contains(eng.DayWords(L.English), {"water", "watch", "tree"})
-        Assert.Contains(eng.DayWords(L.Sinhala), {"ජලය", "වතුර", "බලනවා"})
+    Public Sub DayWordsDrawsEveryHeadwordOfTheLanguage()
+        Dim drawn = Enumerable.Range(0, 100).Select(Function(i) eng.DayWords(L.English)).Distinct().OrderBy(Function(w) w)
+        Assert.Equal({"good morning", "tree", "watch", "water"}, drawn)
+        Assert.Contains(eng.DayWords(L.Sinhala), {"ජලය", "වතුර", "බලනවා", "ගස"})
     End Sub
 
     <Fact>
@@ -89,9 +90,9 @@ Public Class SearchEngineTests
 
     <Fact>
     Public Sub GetClipWordFillsClipForKnownWordOnly()
-        Assert.True(eng.GetClipWord("tre", L.English, True))
-        Assert.Equal("tree", eng.eg_Clip.nClipText)
-        Assert.Equal("n. ගස", eng.eg_Clip.nFirstTExt)
+        Assert.True(eng.GetClipWord("wate", L.English, True))
+        Assert.Equal("water", eng.eg_Clip.nClipText)
+        Assert.Equal("n. ජලය, n. වතුර, v. වතුර දමනවා", eng.eg_Clip.nFirstTExt)
         Assert.False(eng.GetClipWord("zzz", L.English, True))
     End Sub
 

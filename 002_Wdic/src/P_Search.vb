@@ -18,7 +18,7 @@ Public Class P_Search
     ''' </summary>
     Public Sub enterPress()
         WEng.GetLetterWord(txtWord.Text, lstWord, MyFirstLanguage1, MySecondLanguage2, nSearchPattern)
-        If lstWord.Items.Count > 0 Then lstWord.Items(0).Selected = True
+        If lstWord.Items.Count > 0 Then lstWord.Items(0).Selected = True Else lstMeaning.Items.Clear()
     End Sub
 
     ''' <summary>

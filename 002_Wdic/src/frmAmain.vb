@@ -136,11 +136,17 @@ Public Class frmAmain
     ''' New text on the clipboard is looked up in the language it is written in.
     ''' </summary>
     Private Sub TimerClip_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerClip.Tick
-        If Not Clipboard.ContainsText Then Exit Sub
-        Dim nText As String = Clipboard.GetText.Trim
-        If nText = "" Or nText = SClipText Then Exit Sub
-        SClipText = nText
-        Dim nLang As nlanguages = WEng.landetect(nText)
+        Dim nText As String, nLang As nlanguages
+        ' Text that can't be read, or in a script the engine can't place, is skipped.
+        Try
+            If Not Clipboard.ContainsText Then Exit Sub
+            nText = Clipboard.GetText.Trim
+            If nText = "" Or nText = SClipText Then Exit Sub
+            SClipText = nText
+            nLang = WEng.landetect(nText)
+        Catch ex As Exception
+            Exit Sub
+        End Try
         Dim toEnglish As Boolean = (nLang = nlanguages.English)
         If WEng.GetClipWord(nText, nLang, toEnglish) Then
             Masseges(WEng.eg_Clip.nFirstTExt, WEng.eg_Clip.nClipText, "Clipboard word", nLang, toEnglish, WEng.eg_Clip.nSpeakerText)

@@ -466,9 +466,8 @@ RunQuerys:
                         For y As Int16 = 0 To UBound(WordListSplit)
                             lis.Items.Add(WordListSplit(y), 2)
                             ' Progress is by row, not by entry. Example: 5 rows, row 2 gives 2 / 4
-                            ' * 100 = 50. With one row this is 0 / 0, which in Double gives NaN
-                            ' rather than an error.
-                            Dim percent As Double = ((i / (Running - 1)) * 100)
+                            ' * 100 = 50. One row is the whole search: 100.
+                            Dim percent As Double = If(Running = 1, 100, (i / (Running - 1)) * 100)
                             Dim r As Object = toPercent(percent)
                             RaiseEvent onSearchWord(r, WordListSplit(y))
                         Next

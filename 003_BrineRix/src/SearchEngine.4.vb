@@ -195,8 +195,8 @@ Partial Public Class SearchEngine
         ada.Fill(ds)
         With ds
             LastRow = .Tables(0).Rows.Count - 1
-            If LastRow > 0 Then
-                RowIndex = rnd.Next(LastRow)
+            If LastRow >= 0 Then
+                RowIndex = rnd.Next(LastRow + 1)
                 Return ENcodeMark(.Tables(0).Rows(RowIndex).Item(ColumnName).ToString(), nlayer)
             End If
         End With

@@ -526,6 +526,7 @@ Partial Public Class SearchEngine
                             Dim nAddress() As String
                             Dim nAddSinhala As String = ""
                             Dim X As Integer = 0
+                            Dim nC As Integer = 0
 
                             For X = 0 To UBound(DicTable)
 
@@ -535,7 +536,6 @@ Partial Public Class SearchEngine
                                 nAddress = Split(String.Concat(ENcodeMark(.Tables(0).Rows(I).Item(nEng).ToString, nlayer), ""), " | ", -1, CompareMethod.Text)
 
                                 Dim xZ As Integer = 0
-                                Dim nC As Integer = 0
 
                                 For xZ = 0 To UBound(nAddress)
                                     If nAddress(xZ) <> "" Then
