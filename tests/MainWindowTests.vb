@@ -105,6 +105,25 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub F1HandsTheUserGuideToXdgOpen()
+        Dim f = Started()
+        Dim bin As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "xdg" & Now.Ticks)).FullName
+        File.WriteAllText(bin & "/xdg-open", "#!/bin/sh" & vbLf & "echo ""$1"" > """ & bin & "/opened""" & vbLf)
+        Process.Start("chmod", "+x " & bin & "/xdg-open").WaitForExit()
+        Dim paths As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", bin & ":" & paths)
+        Try
+            Press(f, Keys.F1)
+            Pump(Function() File.Exists(bin & "/opened") AndAlso New FileInfo(bin & "/opened").Length > 0, 5)
+        Finally
+            Environment.SetEnvironmentVariable("PATH", paths)
+        End Try
+        Dim guide As String = File.ReadAllText(bin & "/opened").Trim
+        Assert.EndsWith("/Help/Alvodor_UserGuide.pdf", guide)
+        Assert.True(File.Exists(guide))
+    End Sub
+
+    <Fact>
     Public Sub ClipboardTextPopsUpItsMeaningAndSkipsWhatItCantPlace()
         Dim f = Started()
         Clipboard.SetText("вода")

@@ -24,6 +24,27 @@ Public Class OnScreenKeyboardTests
     End Sub
 
     <Fact>
+    Public Sub ChosenLayoutLoadsAtOnceAndIsRemembered()
+        Dim host As New Form
+        Dim keys As New Wdic.OnScrKey
+        host.Controls.Add(keys)
+        Wdic.mAlvodor.MyFirstLanguage1 = nlanguages.Japanese
+        Wdic.ONScrLanguage.lastIndex = 0
+        host.Show()
+        Application.DoEvents()
+        Dim hiragana As String = keys.key26.Text
+        keys.ComboBox1.DroppedDown = True
+        keys.ComboBox1.SelectedItem = "Japanese Katakana Fullwidth"
+        keys.ComboBox1.DroppedDown = False
+        Dim katakana As String = keys.key26.Text
+        host.Close()
+        Wdic.ONScrLanguage.LanguageKeyLayout("Japanese Katakana Fullwidth", nlanguages.Japanese, "Normal")
+        Assert.Equal(Wdic.ONScrLanguage.nkey(25), katakana)
+        Assert.NotEqual(hiragana, katakana)
+        Assert.Equal(1, Wdic.ONScrLanguage.lastIndex)
+    End Sub
+
+    <Fact>
     Public Sub LayoutListsItsNamesAndFillsAllKeys()
         Wdic.ONScrLanguage.LanguageKeyLayout("", nlanguages.English, "Normal")
         Assert.Equal({"US-English"}, Wdic.ONScrLanguage.nkeyBoardType.Where(Function(n) n IsNot Nothing))

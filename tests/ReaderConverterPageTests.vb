@@ -147,15 +147,20 @@ startxref
     End Sub
 
     <Fact>
-    Public Sub CtrlSOnTheConverterPageSavesTheConvertedText()
+    Public Sub CtrlSOnTheConverterPageSavesTheConvertedTextThatOpensAgain()
         Dim keyDown = GetType(frmAmain).GetMethod("frmAmain_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Dim rtf = Path.Combine(Dir, "converted.rtf")
         Main.ShowPage(9)
-        Main.m_Page9Show.TextBox1.Text = "uu fmd; lshjuq."
+        Main.m_Page9Show.ComboBox1.SelectedItem = "Bamini > Tamil Unicode"
+        Main.m_Page9Show.TextBox1.Text = "jkpo; mk;kh"
+        Assert.Equal("தமிழ் அம்மா", Main.m_Page9Show.TextBox2.Text)
         Using Answer(rtf)
             keyDown.Invoke(Main, {Main, New KeyEventArgs(Keys.Control Or Keys.S)})
+            Main.m_Page8Show.OpenFile()
+            Main.m_Page9Show.nOpenFiles()
         End Using
         Assert.StartsWith("{\rtf1", File.ReadAllText(rtf))
+        Assert.Equal({"தமிழ் அம்மா", "தமிழ் அம்மா"}, {Main.m_Page8Show.TextBox1.Text, Main.m_Page9Show.TextBox1.Text})
     End Sub
 
 End Class

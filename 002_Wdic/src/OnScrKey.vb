@@ -1158,9 +1158,10 @@ Partial Public Class OnScrKey
 
     ''' <summary>
     ''' Marks the next selection change as coming from the user, as opposed to the code in
-    ''' VisibleChanged.
+    ''' VisibleChanged. Mono's ComboBox raises no MouseClick: there the user's opening of the list
+    ''' marks it.
     ''' </summary>
-    Private Sub ComboBox1_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles ComboBox1.MouseClick
+    Private Sub ComboBox1_MouseClick(sender As Object, e As System.EventArgs) Handles ComboBox1.MouseClick, ComboBox1.DropDown
         miClick = True
     End Sub
     ''' <summary>

@@ -172,8 +172,9 @@ Public Class P_Convert
                 .RestoreDirectory = True
                 If .ShowDialog = Windows.Forms.DialogResult.OK Then
                     ' SaveFile with only a path writes RTF, so a ".doc" name still receives RTF
-                    ' content.
-                    TextBox2.SaveFile(.FileName)
+                    ' content. Mono's RTF writer loses every character above U+00FF: there the
+                    ' text is written with RTF's \uN? escapes.
+                    If Type.GetType("Mono.Runtime") Is Nothing Then TextBox2.SaveFile(.FileName) Else IO.File.WriteAllText(.FileName, UnicodeRtf(TextBox2.Text))
                 Else : Exit Sub
                 End If
             End With
@@ -182,6 +183,22 @@ Public Class P_Convert
         End If
     End Sub
 
+
+    ''' <summary>
+    ''' The text as RTF, each character above ASCII as a \uN? escape.
+    ''' </summary>
+    Private Function UnicodeRtf(ByVal nText As String) As String
+        Dim nRtf As New System.Text.StringBuilder("{\rtf1\ansi\uc1 ")
+        For Each c As Char In nText
+            Select Case AscW(c)
+                Case 92, 123, 125 : nRtf.Append("\" & c)
+                Case 10 : nRtf.Append("\par" & vbCrLf)
+                Case Is > 127 : nRtf.Append("\u" & AscW(c) & "?")
+                Case Else : nRtf.Append(c)
+            End Select
+        Next
+        Return nRtf.Append("}").ToString
+    End Function
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ExportFile()

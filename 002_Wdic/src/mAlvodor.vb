@@ -129,7 +129,8 @@ Module mAlvodor
 
     Public Sub HelpSupp()
         On Error Resume Next
-        Process.Start(Utility.pdfAlvodor.Replace("\", "/"))
+        ' Mono's shell execute never runs the desktop's opener for a document: there xdg-open opens the guide.
+        If Type.GetType("Mono.Runtime") Is Nothing Then Process.Start(Utility.pdfAlvodor) Else Process.Start(New ProcessStartInfo("xdg-open", """" & Utility.pdfAlvodor.Replace("\", "/") & """") With {.UseShellExecute = False})
     End Sub
 
     Dim selNobe As Integer = 0

@@ -133,12 +133,13 @@ Namespace SpeechLib
             Return p
         End Function
 
-        ' espeak-ng's own voice list, read once per process.
+        ' espeak-ng's own voice list, read once per process. Its English voices come first, its preferred
+        ' ones (priority 2) ahead, so that voice 0 reads English text as on an English Windows.
         Public Function GetVoices(Optional ByVal RequiredAttributes As String = "", Optional ByVal OptionalAttributes As String = "") As List(Of ISpeechObjectToken)
             If Voices Is Nothing Then
                 Dim l As New List(Of ISpeechObjectToken)
-                For Each line In Run("--voices", "").StandardOutput.ReadToEnd.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Skip(1)
-                    Dim f = line.Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
+                Dim rows = Run("--voices", "").StandardOutput.ReadToEnd.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Skip(1).Select(Function(line) line.Split({" "c}, StringSplitOptions.RemoveEmptyEntries))
+                For Each f In rows.OrderBy(Function(r) If(r(1).StartsWith("en"), If(r(0) = "2", 0, 1), 2))
                     l.Add(New SpObjectToken With {.Name = f(3).Replace("_", " "), .Id = f(4)})
                 Next
                 Voices = l
@@ -152,7 +153,8 @@ Namespace SpeechLib
 
         ' Speaks through espeak-ng (into a temporary WAV file when there is no audio device). An
         ' asynchronous call raises the events on the caller's SynchronizationContext when it has one.
-        ' Word events follow espeak-ng's run, one word's time apart at the spoken rate.
+        ' Word events follow espeak-ng's run, one word's time apart at the spoken rate (also without a
+        ' device, where espeak-ng writes its file at once).
         Public Function Speak(ByVal Text As String, Optional ByVal Flags As SpeechVoiceSpeakFlags = SpeechVoiceSpeakFlags.SVSFDefault) As Integer
             Streams += 1
             Dim n = Streams, g = Generation, async = (Flags And SpeechVoiceSpeakFlags.SVSFlagsAsync) <> 0
@@ -176,7 +178,7 @@ Namespace SpeechLib
                                For Each m As Match In Regex.Matches(Text, "[\w\p{M}']+")
                                    Dim pos = m.Index, len = m.Length
                                    Raise(ctx, g, Sub() RaiseEvent Word(n, 0, pos, len))
-                                   Proc.WaitForExit(60000 \ wpm)
+                                   If tmp <> "" And g = Generation Then Thread.Sleep(60000 \ wpm) Else Proc.WaitForExit(60000 \ wpm)
                                Next
                                Proc.WaitForExit()
                                If tmp <> "" Then IO.File.Delete(tmp)
