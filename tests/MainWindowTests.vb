@@ -5,6 +5,7 @@ Imports L = BrineRix.SearchEngine.nlanguages
 ' The main window as My.Application starts it (its default instance, shown), its search page and
 ' the two pop-ups, on the sample words of 003_BrineRix/src/Help/dictionary.sql.
 Public Class MainWindowTests
+    Implements IDisposable
 
     Private Function Started() As Wdic.frmAmain
         Started = MainWindow()
@@ -134,6 +135,10 @@ Public Class MainWindowTests
         Dim a = Alert("water")
         a.Close()
         Assert.Equal("n. ජලය, n. වතුර, v. වතුර දමනවා", a.lblReson.Text)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        MainWindow().Close()
     End Sub
 
 End Class

@@ -72,7 +72,8 @@ Public Class UpdateTests
         Wdic.My.MySettings.Default("UpdateURL") = url
         Dim f As New Form, page As New Wdic.P_Update
         f.Controls.Add(page)
-        f.Show()
+        'Its handle, unshown: only the updater's message box paints meanwhile (libgdiplus takes one painting thread)
+        Dim handle = page.Handle
         Try
             page.fnUpdate()
             Pump(Function() File.Exists(Path.Combine(prog, "data", "words.txt")) AndAlso Not Directory.Exists(Path.Combine(prog, "update")), 60)
