@@ -27,6 +27,7 @@ Public Class HistorySettingsTests
         Assert.Equal("water", p.lblTxt.Text)
         Assert.Contains("n. ජලය", p.listHistory.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
         Assert.Equal("* last search on " & Now.ToLongDateString & " and [ " & water.Cells(5).Value & " ] time searching", p.lblDet.Text)
+        f.Close()
     End Sub
 
     <Fact>
