@@ -41,6 +41,7 @@ Public Class MailTests
         Assert.Matches("Version :\d+\.\d+\.\d+\.\d+", mail)
         Assert.Contains("OS :Debian 12", mail)
         Assert.Contains("Problem is :word missing", mail)
+        Assert.Matches("(?m)^Cc: .*reports@tests\.example", mail)
     End Sub
 
     <Fact>

@@ -95,9 +95,13 @@ Public Class UpdateTests
     End Sub
 
     <Fact>
-    Public Sub SameVersionChangesNothing()
-        Updater().SubUpdate(Serve(), app, "Wdic", "Build. 1.0.6.2")
+    Public Sub SameOrOlderVersionChangesNothing()
+        Dim url = Serve()
+        Updater().SubUpdate(url, app, "Wdic", "Build. 1.0.6.2")
         Assert.Contains("Server Version Is Equal Newer Local Version.", log)
+        'Versions compare by number: the server's 1.0.6.2 is older than 1.0.10.0
+        Updater().SubUpdate(url, app, "Wdic", "Build. 1.0.10.0")
+        Assert.Contains("Server Version Is Not Newer Local Version.", log)
         Assert.False(File.Exists(Path.Combine(app, "update", "words.txt")))
         Assert.Equal("old words", File.ReadAllText(Path.Combine(app, "data", "words.txt")))
     End Sub

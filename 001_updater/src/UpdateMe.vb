@@ -181,18 +181,18 @@ Public Class UpdateMe
 
                 'Comparing Versions
 
-                Select Case ServerVer
+                Select Case VersionOf(ServerVer).CompareTo(VersionOf(AppVer))
 
-                    Case AppVer
+                    Case 0
 
                         'Alerting The User
                         RaiseEvent onStartUpdate(2, "Server Version Is Equal Newer Local Version.")
 
-                    Case Is < AppVer
+                    Case Is < 0
 
                         RaiseEvent onStartUpdate(2, "Server Version Is Not Newer Local Version.")
 
-                    Case Is > AppVer
+                    Case Is > 0
 
                         'Alerting The User
                         Dim result = MsgBox("ALVODOR Dictionary " & ServerVer & " New Version Available Update now?", vbOKCancel, "Update Pro")
@@ -279,6 +279,9 @@ Public Class UpdateMe
                                         Catch ex As Exception
 
                                             RaiseEvent onStartUpdate(25, "Error : " & ex.Message)
+                                            'An incomplete file set is not installed
+                                            objCurFile1.Close()
+                                            Throw
 
                                         End Try
 
@@ -573,19 +576,19 @@ Public Class UpdateMe
 
                 'Comparing Versions
 
-                Select Case ServerVer
+                Select Case VersionOf(ServerVer).CompareTo(VersionOf(AppVer))
 
-                    Case AppVer
+                    Case 0
 
                         'Alerting The User
                         RaiseEvent onStartUpdate(25, "Server Version Is Equal Newer Local Version.")
 
-                    Case Is < AppVer
+                    Case Is < 0
 
                         'Alerting The User
                         RaiseEvent onStartUpdate(25, "Server Version Is Not Newer Local Version.")
 
-                    Case Is > AppVer
+                    Case Is > 0
 
                         'Alerting The User
                         RaiseEvent onStartUpdate(25, "New Version found, need restart applicaton.")
@@ -636,6 +639,11 @@ Public Class UpdateMe
         End If
 
     End Sub
+
+    'Versions compare by number, part by part ("Build. 1.0.10.0" is newer than "Build. 1.0.9.0")
+    Private Shared Function VersionOf(ByVal text As String) As Version
+        Return New Version(System.Text.RegularExpressions.Regex.Match(text, "\d+(\.\d+)+").Value)
+    End Function
 
     Private Shared Function ResolveUnder(ByVal baseDir As String, ByVal name As String) As String
         Dim root As String = Path.GetFullPath(baseDir & "\")
@@ -734,19 +742,19 @@ Public Class UpdateMe
 
                 'Comparing Versions
 
-                Select Case ServerVer
+                Select Case VersionOf(ServerVer).CompareTo(VersionOf(AppVer))
 
-                    Case AppVer
+                    Case 0
 
                         'Alerting The User
                         RaiseEvent onStartUpdate(25, "Server Version Is Equal Newer Local Version.")
                         Return False
-                    Case Is < AppVer
+                    Case Is < 0
 
                         'Alerting The User
                         RaiseEvent onStartUpdate(25, "Server Version Is Not Newer Local Version.")
                         Return False
-                    Case Is > AppVer
+                    Case Is > 0
 
                         'Alerting The User
                         RaiseEvent onStartUpdate(25, "New Version found, need restart applicaton.")

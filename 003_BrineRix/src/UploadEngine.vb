@@ -18,8 +18,9 @@ Public Class UploadEngine
     Public OSweb As String = "http://www.dictionary-site.example/"
     Public SmtpHost As String = "smtp.gmail.com"
     Public SmtpPort As Integer = 587
-    Protected uUploadMali As String = "reports@dictionary-site.example"
-    Protected uUploadMalipw As String = "YOUR_SMTP_PASSWORD"
+    ' The report account comes from the program's settings (appSettings), not from the binary.
+    Protected uUploadMali As String = System.Configuration.ConfigurationManager.AppSettings("ReportMail")
+    Protected uUploadMalipw As String = System.Configuration.ConfigurationManager.AppSettings("ReportMailPassword")
 
 
     ''' <summary>
@@ -40,9 +41,10 @@ Public Class UploadEngine
         Dim uri As New System.Uri(OSweb)
         request = System.Net.WebRequest.Create(uri)
         response = Nothing
+        Dim SmtpServer As SmtpClient = Nothing
+        Dim logmessage As New MailMessage()
 
         Try
-            Dim SmtpServer As SmtpClient
             ' GetResponse throws WebException when the site can't be reached or answers with an
             ' HTTP error status, so no mail is sent in that case.
             response = request.GetResponse()
@@ -64,7 +66,6 @@ Public Class UploadEngine
 
             Dim AtextSubject As String = appOs & " - Problem " & Now()
 
-            Dim logmessage As New MailMessage()
             logmessage.Subject = AtextSubject
             logmessage.To.Add("developer@dictionary-site.example")
             logmessage.CC.Add(uUploadMali)
@@ -85,6 +86,9 @@ Public Class UploadEngine
             If response IsNot Nothing Then response.Close()
             request = Nothing
             Return False
+        Finally
+            If SmtpServer IsNot Nothing Then SmtpServer.Dispose()
+            logmessage.Dispose()
         End Try
     End Function
 
