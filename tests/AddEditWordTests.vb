@@ -73,7 +73,11 @@ Public Class AddEditWordTests
         Assert.Equal("Complete Add New Word", said)
         p.cmbSubject.Text = "Noun" : p.txtSinhala.Text = "eau" & n : p.fnAddWord()
         Answered(AddressOf p.fnUpdate)
+        ' The shipped row is "water": a capital letter still adds to it.
+        p.txtEng.Text = "Water" : p.txtSinhala.Text = "flot" & n : p.fnAddWord()
+        Answered(AddressOf p.fnUpdate)
         f.Close()
+        Assert.Equal("eau | flot" & n, Cell("English_French", "ENGLISH", "water", "Noun", L.French))
         Assert.Equal("arbre" & n & " | eau" & n, Cell("English_French", "ENGLISH", word, "Noun", L.French))
         Assert.Equal("voir" & n, Cell("English_French", "ENGLISH", word, "Verb", L.French))
         Assert.Equal(word, Cell("French_English", "French", "eau" & n, "Noun", L.French))

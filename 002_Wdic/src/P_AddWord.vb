@@ -242,6 +242,9 @@ Public Class P_AddWord
                     ' as the English word before it is escaped.
                     iHEAD = Utility.DEcodeMark(iHEAD.Trim, AddNewLanguage)
                     Dim SqlHead As String = Replace(iHEAD, "'", "''")
+                    ' The ENGLISH value the UPDATE below matches: the typed word, or that of the row
+                    ' the LIKE lookup finds.
+                    Dim SqlKey As String = SqlTxt
 
 
                     ' nlanguages.English and nlanguages.Sinhala both write to English_Sinhala. The
@@ -250,7 +253,7 @@ Public Class P_AddWord
                         Case nlanguages.Arabic
                             ' In SQLite, LIKE with no wildcard compares case-insensitively for
                             ' ASCII, and a % or _ in the word acts as a wildcard. The UPDATE below
-                            ' matches ENGLISH with =, which is case-sensitive.
+                            ' matches ENGLISH with = on the word of the row found here.
                             cmd.CommandText = "SELECT * FROM English_Arabic Where ENGLISH LIKE '" & SqlTxt & "';"
                             ModelTable = "English_Arabic"
                         Case nlanguages.Chinese
@@ -322,6 +325,7 @@ Public Class P_AddWord
                             ' into "", so a NULL cell behaves like an empty one and the meaning is
                             ' written without a separator.
                             RowText = Convert.ToString(MainDTS.Rows(0)(allsubjective))
+                            SqlKey = Replace(Convert.ToString(MainDTS.Rows(0)("ENGLISH")), "'", "''")
                         End If
                     End If
 
@@ -333,93 +337,93 @@ Public Class P_AddWord
                                 ' RowText comes raw from the database, so its quotes are doubled
                                 ' again here. The new meaning is appended after " | ". For
                                 ' example, an existing "a" and a new "b" become "a | b".
-                                qs = "UPDATE English_Arabic SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_Arabic SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             ElseIf RowText = "" Then
-                                qs = "UPDATE English_Arabic SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_Arabic SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             End If
                         Case nlanguages.Chinese
                             If RowText <> "" Then
-                                qs = "UPDATE English_Chinese SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_Chinese SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             ElseIf RowText = "" Then
-                                qs = "UPDATE English_Chinese SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_Chinese SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             End If
                         Case nlanguages.English
                             If RowText <> "" Then
-                                qs = "UPDATE English_Sinhala SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_Sinhala SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             ElseIf RowText = "" Then
-                                qs = "UPDATE English_Sinhala SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_Sinhala SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             End If
                         Case nlanguages.French
                             If RowText <> "" Then
-                                qs = "UPDATE English_French SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_French SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             ElseIf RowText = "" Then
-                                qs = "UPDATE English_French SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_French SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             End If
                         Case nlanguages.German
                             If RowText <> "" Then
-                                qs = "UPDATE English_German SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_German SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             ElseIf RowText = "" Then
-                                qs = "UPDATE English_German SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_German SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             End If
                         Case nlanguages.Hindi
                             If RowText <> "" Then
-                                qs = "UPDATE English_Hindi SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_Hindi SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             ElseIf RowText = "" Then
-                                qs = "UPDATE English_Hindi SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_Hindi SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             End If
                         Case nlanguages.Indonesian
                             If RowText <> "" Then
-                                qs = "UPDATE English_Indonesian SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_Indonesian SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             ElseIf RowText = "" Then
-                                qs = "UPDATE English_Indonesian SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_Indonesian SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             End If
                         Case nlanguages.Italian
                             If RowText <> "" Then
-                                qs = "UPDATE English_Italian SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_Italian SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             ElseIf RowText = "" Then
-                                qs = "UPDATE English_Italian SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_Italian SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             End If
                         Case nlanguages.Japanese
                             If RowText <> "" Then
-                                qs = "UPDATE English_Japanese SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_Japanese SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             ElseIf RowText = "" Then
-                                qs = "UPDATE English_Japanese SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_Japanese SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             End If
                         Case nlanguages.Korean
                             If RowText <> "" Then
-                                qs = "UPDATE English_Korean SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_Korean SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             ElseIf RowText = "" Then
-                                qs = "UPDATE English_Korean SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_Korean SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             End If
                         Case nlanguages.Sinhala
                             If RowText <> "" Then
-                                qs = "UPDATE English_Sinhala SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_Sinhala SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             ElseIf RowText = "" Then
-                                qs = "UPDATE English_Sinhala SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_Sinhala SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             End If
                         Case nlanguages.Spanish
                             If RowText <> "" Then
-                                qs = "UPDATE English_Spanish SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_Spanish SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             ElseIf RowText = "" Then
-                                qs = "UPDATE English_Spanish SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_Spanish SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             End If
                         Case nlanguages.Tamil
                             If RowText <> "" Then
-                                qs = "UPDATE English_Tamil SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_Tamil SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             ElseIf RowText = "" Then
-                                qs = "UPDATE English_Tamil SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_Tamil SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             End If
                         Case nlanguages.Telugu
                             If RowText <> "" Then
-                                qs = "UPDATE English_Telugu SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_Telugu SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             ElseIf RowText = "" Then
-                                qs = "UPDATE English_Telugu SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_Telugu SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             End If
                         Case nlanguages.Urdu
                             If RowText <> "" Then
-                                qs = "UPDATE English_Urdu SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_Urdu SET " & allsubjective & " ='" & Replace(RowText, "'", "''") & " | " & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             ElseIf RowText = "" Then
-                                qs = "UPDATE English_Urdu SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlTxt & "';"
+                                qs = "UPDATE English_Urdu SET " & allsubjective & " ='" & SqlHead & "' WHERE ENGLISH='" & SqlKey & "';"
                             End If
                     End Select
 
