@@ -56,6 +56,20 @@ Public Class HistorySettingsTests
     End Sub
 
     <Fact>
+    Public Sub SavedDayWordKeepsTheOtherSettings()
+        mAlvodor.FirstSetup()
+        Dim before As String = mAlvodor.ntodayDic, count As Integer = mAlvodor.WEng.nViewCount
+        mAlvodor.ntodayDic = "tree"
+        mAlvodor.SaveDictation()
+        mAlvodor.ntodayDic = "" : mAlvodor.WEng.nViewCount = 1
+        mAlvodor.FirstSetup()
+        Assert.Equal("tree", mAlvodor.ntodayDic)
+        Assert.Equal(count, mAlvodor.WEng.nViewCount)
+        mAlvodor.ntodayDic = before
+        mAlvodor.SaveDictation()
+    End Sub
+
+    <Fact>
     Public Sub UserInformationIsStoredAndAnEmptyFieldRefused()
         Dim key As String = "Software\Contoso Labs\" & BrineRix.SearchEngine.OSName
         Dim shown As String = Nothing

@@ -4,8 +4,8 @@ Imports System.Xml
 
 ''' <summary>
 ''' Shared state and helpers for the whole app. Settings live both in these fields and in
-''' WSetting.xml, so a new setting needs the field, a written element in SaveReg and a matching
-''' index in FirstSetup.
+''' WSetting.xml, so a new setting needs the field, a written element in SaveReg and SaveDictation
+''' and a matching index in FirstSetup.
 ''' </summary>
 Module mAlvodor
 
@@ -443,10 +443,27 @@ Module mAlvodor
         If Not System.IO.Directory.Exists(loaclAppData) Then System.IO.Directory.CreateDirectory(loaclAppData)
 
         Dim filepath As String = loaclAppData & "\WSetting.xml"
-        ' Writes a setting element that holds only todayDic, replacing the whole file.
+        ' Writes the whole setting element in SaveReg's order, so FirstSetup reads every setting back.
         Using writer As XmlWriter = XmlWriter.Create(filepath, settings)
             writer.WriteStartElement("setting")
+            writer.WriteElementString("MotherTongue", nMotherTongue)
             writer.WriteElementString("todayDic", ntodayDic)
+            writer.WriteElementString("GadgetWordRead", nGadgetWordRead)
+            writer.WriteElementString("ShowDictation", nShowDictation)
+            writer.WriteElementString("allDataDelete", 0)
+            writer.WriteElementString("Web", nWebWordRead)
+            writer.WriteElementString("ClipRead", nClipRead)
+            writer.WriteElementString("DisplayEffect", nDisplayEffect)
+            writer.WriteElementString("ShowError", nShowError)
+            writer.WriteElementString("Startup", nStartup)
+            writer.WriteElementString("DisplayTime", nDisplayTime)
+            writer.WriteElementString("SPrate", nSPrate)
+            writer.WriteElementString("spvol", nSPvol)
+            writer.WriteElementString("sResult", WEng.nViewCount)
+            writer.WriteElementString("sPattern", nSearchPattern)
+            writer.WriteElementString("MouseClciked", nFocusMouseSearch)
+            writer.WriteElementString("Voices", nVoicelist)
+            writer.WriteElementString("Suggest", AutomaticSuggest)
             writer.WriteEndElement()
             writer.Flush()
         End Using
