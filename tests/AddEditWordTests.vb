@@ -122,6 +122,7 @@ Public Class AddEditWordTests
         Assert.Equal("Add New Word", said)
         p.txtEng.Text = "" : p.txtSinhala.Text = "ගස" : p.fnAddWord()
         p.txtEng.Text = "zqnone" & n : p.txtSinhala.Text = "" : p.fnAddWord()
+        p.txtSinhala.Text = "ගස" : p.cmbSubject.Text = "Nouns" : p.fnAddWord()
         Assert.Equal(0, p.lisFind.Rows.Count)
         f.Close()
     End Sub

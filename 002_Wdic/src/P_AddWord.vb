@@ -144,7 +144,7 @@ Public Class P_AddWord
     End Sub
 
     ''' <summary>
-    ''' Addon is set before the empty-text check, so it becomes True even when no row is staged.
+    ''' Addon is set before the text and class check, so it becomes True even when no row is staged.
     ''' </summary>
     Public Sub fnAddWord()
 
@@ -153,7 +153,7 @@ Public Class P_AddWord
         Button1.Enabled = True
         ' // reset
 
-        If txtEng.Text <> "" And txtSinhala.Text <> "" Then
+        If txtEng.Text <> "" And txtSinhala.Text <> "" And cmbSubject.Items.Contains(cmbSubject.Text) Then
             ' The grid still holds search results, so they are cleared before staging. Setting
             ' ChSearch.Checked to False fires CheckedChanged, which keeps TextSearchin False and
             ' stops later typing in txtEng from wiping staged rows.
@@ -229,8 +229,8 @@ Public Class P_AddWord
                     For jj = 0 To UBound(Utility.DicTableDefini, 1)
                         ' The match is on the display text, not the position. cmbSubject is
                         ' Sorted, so its item order differs from DicTableDefini. The loop does not
-                        ' stop at the first match, so the last matching index wins. If the typed
-                        ' class matches no entry, allsubjective keeps the value it had before.
+                        ' stop at the first match, so the last matching index wins. fnAddWord
+                        ' stages only a class of the list, so one entry always matches.
                         If iHEADOL = Utility.DicTableDefini(jj, 0) Then
                             allsubjective = Utility.DicTable(jj, 0)
                         End If
