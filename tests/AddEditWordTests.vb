@@ -83,6 +83,11 @@ Public Class AddEditWordTests
         Assert.Equal(word, Cell("French_English", "French", "eau" & n, "Noun", L.French))
         Assert.Equal(word, Cell("French_English", "French", "voir" & n, "Verb", L.French))
         Assert.True(InHistory(word, "new"))
+        Dim h As New Wdic.P_History
+        Wdic.mAlvodor.CHistory.getFind(h.lisAdd, "new")
+        h.showselectNew(h.lisAdd.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = word).Index)
+        Assert.Contains("v. voir" & n, h.listNew.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+        h.Dispose()
     End Sub
 
     <Fact>

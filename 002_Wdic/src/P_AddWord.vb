@@ -651,7 +651,7 @@ Public Class P_AddWord
                 Addon = False
 
                 ' One history call covers all rows of this save, using the unescaped English text.
-                WEng.setUserDB(STxt, MySecondLanguage2, MyFirstLanguage1, "new", STxt & "|" & mysubjective)
+                WEng.setUserDB(STxt, nlanguages.English, AddNewLanguage, "new", STxt & "|" & mysubjective)
 
                 If My.Computer.Network.IsAvailable = True Then
                 End If
