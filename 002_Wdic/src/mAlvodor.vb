@@ -296,6 +296,7 @@ Module mAlvodor
         frmAmain.lblFindPrecent.Text = nStatus
         ' Refresh repaints the label at once instead of waiting for the message loop.
         frmAmain.lblFindPrecent.Refresh()
+        Dim shown As Image = frmAmain.picPrentView.Image
 
         If nType = StatusType.search Then
             If cAuto = 1 Then
@@ -322,6 +323,7 @@ Module mAlvodor
             Dim bmp As New Bitmap(My.Resources.search_48_bl, 20, 20)
             frmAmain.picPrentView.Image = bmp
         End If
+        If shown IsNot Nothing Then shown.Dispose()
 
         frmAmain.picPrentView.Refresh()
     End Sub
@@ -336,8 +338,8 @@ Module mAlvodor
         If System.IO.File.Exists(filepath) = False Then
             SaveReg()
         Else
+            Dim fileS As FileStream = Nothing
             Try
-                Dim fileS As FileStream = Nothing
                 fileS = New FileStream(filepath, FileMode.Open, FileAccess.Read)
 
                 Dim xmlDoc As New XmlDataDocument
@@ -378,6 +380,7 @@ Module mAlvodor
                 fileS.Close()
                 frmAmain.timerFrequnceEnable()
             Catch ex As Exception
+                If fileS IsNot Nothing Then fileS.Close()
                 frmAmain.timerFrequnceEnable()
             End Try
         End If
@@ -507,6 +510,7 @@ Module mAlvodor
     Private Sub WEngConvert_onConvertWord(ByRef nCount As String, ByVal nWords As String) Handles WEngConvert.onConvertWord
         frmAmain.lblFindPrecent.Text = nCount & " convert"
         frmAmain.lblFindPrecent.Refresh()
+        Dim shown As Image = frmAmain.picPrentView.Image
 
         If cAuto = 1 Then
             Dim bmp As New Bitmap(My.Resources.solutions_512, 20, 20)
@@ -518,6 +522,7 @@ Module mAlvodor
             frmAmain.picPrentView.Image = bmp
             cAuto = 1
         End If
+        If shown IsNot Nothing Then shown.Dispose()
 
     End Sub
     '///////////////////////////////////////////////////////////////////////////////
