@@ -73,12 +73,21 @@ Public Class AddEditWordTests
         Assert.Equal("Complete Add New Word", said)
         p.cmbSubject.Text = "Noun" : p.txtSinhala.Text = "eau" & n : p.fnAddWord()
         Answered(AddressOf p.fnUpdate)
+        ' The shipped row is "water": a capital letter still adds to it.
+        p.txtEng.Text = "Water" : p.txtSinhala.Text = "flot" & n : p.fnAddWord()
+        Answered(AddressOf p.fnUpdate)
         f.Close()
+        Assert.Equal("eau | flot" & n, Cell("English_French", "ENGLISH", "water", "Noun", L.French))
         Assert.Equal("arbre" & n & " | eau" & n, Cell("English_French", "ENGLISH", word, "Noun", L.French))
         Assert.Equal("voir" & n, Cell("English_French", "ENGLISH", word, "Verb", L.French))
         Assert.Equal(word, Cell("French_English", "French", "eau" & n, "Noun", L.French))
         Assert.Equal(word, Cell("French_English", "French", "voir" & n, "Verb", L.French))
         Assert.True(InHistory(word, "new"))
+        Dim h As New Wdic.P_History
+        Wdic.mAlvodor.CHistory.getFind(h.lisAdd, "new")
+        h.showselectNew(h.lisAdd.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = word).Index)
+        Assert.Contains("v. voir" & n, h.listNew.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+        h.Dispose()
     End Sub
 
     <Fact>
@@ -118,6 +127,7 @@ Public Class AddEditWordTests
         Assert.Equal("Add New Word", said)
         p.txtEng.Text = "" : p.txtSinhala.Text = "ගස" : p.fnAddWord()
         p.txtEng.Text = "zqnone" & n : p.txtSinhala.Text = "" : p.fnAddWord()
+        p.txtSinhala.Text = "ගස" : p.cmbSubject.Text = "Nouns" : p.fnAddWord()
         Assert.Equal(0, p.lisFind.Rows.Count)
         f.Close()
     End Sub

@@ -4,8 +4,8 @@ Imports System.Xml
 
 ''' <summary>
 ''' Shared state and helpers for the whole app. Settings live both in these fields and in
-''' WSetting.xml, so a new setting needs the field, a written element in SaveReg and a matching
-''' index in FirstSetup.
+''' WSetting.xml, so a new setting needs the field, a written element in SaveReg and SaveDictation
+''' and a matching index in FirstSetup.
 ''' </summary>
 Module mAlvodor
 
@@ -296,6 +296,7 @@ Module mAlvodor
         frmAmain.lblFindPrecent.Text = nStatus
         ' Refresh repaints the label at once instead of waiting for the message loop.
         frmAmain.lblFindPrecent.Refresh()
+        Dim shown As Image = frmAmain.picPrentView.Image
 
         If nType = StatusType.search Then
             If cAuto = 1 Then
@@ -322,6 +323,7 @@ Module mAlvodor
             Dim bmp As New Bitmap(My.Resources.search_48_bl, 20, 20)
             frmAmain.picPrentView.Image = bmp
         End If
+        If shown IsNot Nothing Then shown.Dispose()
 
         frmAmain.picPrentView.Refresh()
     End Sub
@@ -336,8 +338,8 @@ Module mAlvodor
         If System.IO.File.Exists(filepath) = False Then
             SaveReg()
         Else
+            Dim fileS As FileStream = Nothing
             Try
-                Dim fileS As FileStream = Nothing
                 fileS = New FileStream(filepath, FileMode.Open, FileAccess.Read)
 
                 Dim xmlDoc As New XmlDataDocument
@@ -378,6 +380,7 @@ Module mAlvodor
                 fileS.Close()
                 frmAmain.timerFrequnceEnable()
             Catch ex As Exception
+                If fileS IsNot Nothing Then fileS.Close()
                 frmAmain.timerFrequnceEnable()
             End Try
         End If
@@ -443,10 +446,27 @@ Module mAlvodor
         If Not System.IO.Directory.Exists(loaclAppData) Then System.IO.Directory.CreateDirectory(loaclAppData)
 
         Dim filepath As String = loaclAppData & "\WSetting.xml"
-        ' Writes a setting element that holds only todayDic, replacing the whole file.
+        ' Writes the whole setting element in SaveReg's order, so FirstSetup reads every setting back.
         Using writer As XmlWriter = XmlWriter.Create(filepath, settings)
             writer.WriteStartElement("setting")
+            writer.WriteElementString("MotherTongue", nMotherTongue)
             writer.WriteElementString("todayDic", ntodayDic)
+            writer.WriteElementString("GadgetWordRead", nGadgetWordRead)
+            writer.WriteElementString("ShowDictation", nShowDictation)
+            writer.WriteElementString("allDataDelete", 0)
+            writer.WriteElementString("Web", nWebWordRead)
+            writer.WriteElementString("ClipRead", nClipRead)
+            writer.WriteElementString("DisplayEffect", nDisplayEffect)
+            writer.WriteElementString("ShowError", nShowError)
+            writer.WriteElementString("Startup", nStartup)
+            writer.WriteElementString("DisplayTime", nDisplayTime)
+            writer.WriteElementString("SPrate", nSPrate)
+            writer.WriteElementString("spvol", nSPvol)
+            writer.WriteElementString("sResult", WEng.nViewCount)
+            writer.WriteElementString("sPattern", nSearchPattern)
+            writer.WriteElementString("MouseClciked", nFocusMouseSearch)
+            writer.WriteElementString("Voices", nVoicelist)
+            writer.WriteElementString("Suggest", AutomaticSuggest)
             writer.WriteEndElement()
             writer.Flush()
         End Using
@@ -490,6 +510,7 @@ Module mAlvodor
     Private Sub WEngConvert_onConvertWord(ByRef nCount As String, ByVal nWords As String) Handles WEngConvert.onConvertWord
         frmAmain.lblFindPrecent.Text = nCount & " convert"
         frmAmain.lblFindPrecent.Refresh()
+        Dim shown As Image = frmAmain.picPrentView.Image
 
         If cAuto = 1 Then
             Dim bmp As New Bitmap(My.Resources.solutions_512, 20, 20)
@@ -501,6 +522,7 @@ Module mAlvodor
             frmAmain.picPrentView.Image = bmp
             cAuto = 1
         End If
+        If shown IsNot Nothing Then shown.Dispose()
 
     End Sub
     '///////////////////////////////////////////////////////////////////////////////
