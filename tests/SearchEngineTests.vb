@@ -68,6 +68,11 @@ Public Class SearchEngineTests
         Assert.EndsWith(" Result on here...", eng.getHistoryFind(lis, "history", L.English, 0))
         Dim item = lis.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = word)
         Assert.Equal("2", item.SubItems(4).Text)
+        eng.setUserDB(word, L.English, L.Sinhala, "dic", "")
+        eng.setUserDB(word, L.English, L.Sinhala, "dic", "")
+        Dim stored As String = SearchEngine.DEcodeMark(word, L.English)
+        Assert.Equal(2L, UserCount("SELECT nCount FROM tblWords WHERE nWord=@w AND nCategory='history'", stored))
+        Assert.Equal(2L, UserCount("SELECT nCount FROM tblWords WHERE nWord=@w AND nCategory='dic'", stored))
     End Sub
 
     <Fact>

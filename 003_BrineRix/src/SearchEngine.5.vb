@@ -391,7 +391,7 @@ Partial Public Class SearchEngine
                 Dim sInsert1 As String
                 sInsert1 = ""
                 ' The long date text in nTime means several saves on one day leave the same value.
-                sInsert1 = "UPDATE tblWords SET nWord=@nWord,nFistLan='" & CType(iFirstLan, Integer) & "',nSecondLan='" & CType(iSecondLan, Integer) & "',[Image]=@Img,nTime='" & Now.ToLongDateString & "',nCount= nCount+1,nCategory=@nCategory WHERE nWord=@nWord;"
+                sInsert1 = "UPDATE tblWords SET nWord=@nWord,nFistLan='" & CType(iFirstLan, Integer) & "',nSecondLan='" & CType(iSecondLan, Integer) & "',[Image]=@Img,nTime='" & Now.ToLongDateString & "',nCount= nCount+1,nCategory=@nCategory WHERE nWord=@nWord AND nCategory=@nCategory;"
                 Dim dbparam1 As New SQLiteParameter
                 dbparam1.DbType = DbType.Binary
                 dbparam1.ParameterName = "Img"
