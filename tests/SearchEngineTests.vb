@@ -109,6 +109,8 @@ Public Class SearchEngineTests
         Assert.Equal({"ජනතාව", "ජලය"}, Texts(lis))
         Assert.True(SearchEngine.FindWordExsist("Water"))
         Assert.False(SearchEngine.FindWordExsist("wate"))
+        eng.AddAppend()
+        Assert.True(SearchEngine.FindWordExsist("water"))
     End Sub
 
     <Fact>

@@ -318,8 +318,9 @@ a1:
     Shared Function FindWordExsist(ByVal word As String) As Boolean
 
         If word <> "" And SqlError(word.Trim) = False Then
-            ' The shared connection is opened only when it is closed.
-            If CN.State = 0 Then LoadDataBase()
+            ' CloseHandle leaves the shared connection disposed, so it is opened again here as in
+            ' every other lookup.
+            LoadDataBase()
             ' The Sinhala marking rules are applied even though the lookup is in the English
             ' column.
             word = DEcodeMark(word.Trim, nlanguages.Sinhala)
