@@ -39,6 +39,8 @@ Public Class EngineRulesTests
         Assert.Equal(SearchEngine.nlanguages.Sinhala, eng.landetect("අම්මා"))
         Assert.Equal(SearchEngine.nlanguages.English, eng.landetect("mother"))
         Assert.Equal(SearchEngine.nlanguages.French, eng.landetect("é"))
+        Assert.Equal(SearchEngine.nlanguages.English, eng.landetect("λόγος"))
+        Assert.Equal(SearchEngine.nlanguages.Japanese, eng.landetect("ひらがなカタカナ"))
     End Sub
 
 End Class

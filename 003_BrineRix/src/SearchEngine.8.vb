@@ -5,9 +5,10 @@ Partial Public Class SearchEngine
 
 
     ''' <summary>
-    ''' Returns the language of the first row whose pattern matches any one character of nword, so a
-    ''' mixed word takes the earliest row that fits rather than its main script. Passing Nothing
-    ''' makes Regex.IsMatch throw ArgumentNullException.
+    ''' Returns the language of the first language row whose pattern matches any one character of
+    ''' nword, so a mixed word takes the earliest row that fits rather than its main script. Rows
+    ''' that hold a block name are passed over. Passing Nothing makes Regex.IsMatch throw
+    ''' ArgumentNullException.
     ''' </summary>
     Public Function landetect(ByVal nword) As nlanguages
 
@@ -196,7 +197,7 @@ Partial Public Class SearchEngine
         largeArray1(55, 0) = "Greek Extended"
         largeArray1(55, 1) = "[\u1F00-\u1FFF]"
 
-        largeArray1(56, 0) = nlanguages.Chinese
+        largeArray1(56, 0) = "General Punctuation"
         largeArray1(56, 1) = "[\u2000-\u206F]"
 
         largeArray1(57, 0) = "Superscripts and Subscripts"
@@ -412,14 +413,14 @@ Partial Public Class SearchEngine
         ' Rows are tried in index order and the first match returns, so moving a row changes the
         ' result for any word that mixes scripts.
         For xi = 0 To UBound(largeArray1)
-            If Regex.IsMatch(nword, largeArray1(xi, 1)) Then
+            If Regex.IsMatch(nword, largeArray1(xi, 1)) AndAlso IsNumeric(largeArray1(xi, 0)) Then
                 ' Column 0 text is read as a number and converted to the enum, so "11" gives
-                ' Arabic.
+                ' Arabic. A block name is no language and is not converted.
                 Return CType(largeArray1(xi, 0), nlanguages)
             End If
         Next xi
-        ' Reached when no character falls in any listed range. Examples are an empty word, or one
-        ' made only of U+0800 to U+08FF, which no row covers.
+        ' Reached when no character falls in a language row's range. Examples are an empty word, a
+        ' Greek word, or one made only of U+0800 to U+08FF, which no row covers.
         Return nlanguages.English
     End Function
 
