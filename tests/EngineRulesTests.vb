@@ -43,4 +43,9 @@ Public Class EngineRulesTests
         Assert.Equal(SearchEngine.nlanguages.Japanese, eng.landetect("ひらがなカタカナ"))
     End Sub
 
+    <Fact>
+    Public Sub FastFinLanguageKnowsItalian()
+        Assert.Equal(SearchEngine.nlanguages.Italian, New SearchEngine().FastFinLanguage("Italian"))
+    End Sub
+
 End Class

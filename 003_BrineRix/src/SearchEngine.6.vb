@@ -39,6 +39,8 @@ Partial Public Class SearchEngine
                 Return nlanguages.French
             Case "Japanese"
                 Return nlanguages.Japanese
+            Case "Italian"
+                Return nlanguages.Italian
             Case "German"
                 Return nlanguages.German
             Case "Arabic"
