@@ -17,7 +17,7 @@ Partial Public Class SearchEngine
     Public Shared OSPath As String = My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe"
     Public Shared HKEYCU As String = "HKEY_CURRENT_USER\Software\Dorrator Soft Solution\" & OSName
     Public Shared ManufactutePath As String = My.Computer.FileSystem.SpecialDirectories.ProgramFiles.ToString & "\Dorrator Soft Solution"
-    Public Shared ManufactutePathx86 As String = My.Computer.FileSystem.SpecialDirectories.ProgramFiles.ToString & "(x86)\Dorrator Soft Solution"
+    Public Shared ManufactutePathx86 As String = My.Computer.FileSystem.SpecialDirectories.ProgramFiles.ToString & " (x86)\Dorrator Soft Solution"
     Public Shared isElevated As Boolean = True
     ''' <summary>
     ''' The connections are shared by every SearchEngine instance. Opening or closing one affects
@@ -101,15 +101,15 @@ Partial Public Class SearchEngine
                 Next
 
             Next
-            ' ZALVINIA is always ManufactutePath. Only "64-Bit" points TSSx86 at
-            ' ManufactutePathx86; an empty value, "32-Bit", any other text and an exception all
+            ' ZALVINIA is always ManufactutePath. Only "64-Bit", in any letter case, points TSSx86
+            ' at ManufactutePathx86; an empty value, "32-Bit", any other text and an exception all
             ' use ManufactutePath.
             If myValue = "" Then
                 ' The values go under HKEY_CURRENT_USER\Environment, so they are per-user
                 ' environment variables and the user can write them without elevation.
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufactutePath, RegistryValueKind.String)
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufactutePath, RegistryValueKind.String)
-            ElseIf myValue = "64-Bit" Then
+            ElseIf String.Equals(myValue, "64-Bit", StringComparison.OrdinalIgnoreCase) Then
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufactutePath, RegistryValueKind.String)
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufactutePathx86, RegistryValueKind.String)
             ElseIf myValue = "32-Bit" Then
