@@ -210,11 +210,11 @@ Partial Public Class SearchEngine
                                 End If
                             Next _infLoop
                         End If
-                        _outerCMD.Dispose()
-                        _outerDA.Dispose()
-                        _outerDS.Dispose()
                     Next _RecNumber
                 End If
+                _innerCMD.Dispose()
+                _CMDDA.Dispose()
+                _InnerDS.Dispose()
             End If
         End If
     End Function
@@ -446,11 +446,11 @@ Partial Public Class SearchEngine
                                 End If
                             Next _infLoop
                         End If
-                        _outerCMD.Dispose()
-                        _outerDA.Dispose()
-                        _outerDS.Dispose()
                     Next _RecNumber
                 End If
+                _innerCMD.Dispose()
+                _CMDDA.Dispose()
+                _InnerDS.Dispose()
             End If
         End If
     End Sub
@@ -550,6 +550,9 @@ Partial Public Class SearchEngine
                 FindSelectedWordAny = False
             End If
         End With
+        _outerCMD.Dispose()
+        _outerDA.Dispose()
+        _outerDS.Dispose()
 
     End Function
 

@@ -117,6 +117,7 @@ Partial Public Class SearchEngine
                 UserCloseHandle()
             End If
         Catch ex As Exception
+            UserCloseHandle()
         End Try
 
     End Sub
@@ -426,6 +427,7 @@ Partial Public Class SearchEngine
             cmd4.Dispose()
             da4.Dispose()
             ds4.Dispose()
+            UserCloseHandle()
         End If
     End Sub
     ''' <summary>

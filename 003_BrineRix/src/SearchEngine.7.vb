@@ -67,15 +67,16 @@ a1:
     ''' "12.5%" and 12 gives "12%".
     ''' </summary>
     Public Shared Function toPercent(ByVal nStr As Double) As String
-        ' Only text that ToString writes with a dot is cut. Any other text is returned whole with
-        ' "%" added.
-        If nStr.ToString.Contains(".") Then
-            Dim nCount As Integer = nStr.ToString.Length
-            Dim nSp() As String = nStr.ToString.Split(".")
+        ' The value is written with a dot and no exponent in every culture. Text without a dot is
+        ' returned whole with "%" added.
+        Dim nText As String = nStr.ToString("0.###############", Globalization.CultureInfo.InvariantCulture)
+        If nText.Contains(".") Then
+            Dim nCount As Integer = nText.Length
+            Dim nSp() As String = nText.Split(".")
             Dim ni As Integer = nSp(1).Length
             If ni > 2 Then Return nSp(0) & "." & nSp(1).Remove(2, nSp(1).Length - 2) & "%" Else Return nSp(0) & "." & nSp(1).Remove(ni, nSp(1).Length - ni) & "%"
         Else
-            Return nStr & "%"
+            Return nText & "%"
         End If
 
     End Function
@@ -215,6 +216,9 @@ a1:
                     da2.Dispose()
                     ds2.Dispose()
                 End If
+                cmd.Dispose()
+                da.Dispose()
+                ds.Dispose()
             ElseIf nLang = nlanguages.English Then
                 '---------------------------------English to English--------------------------------
                 'Code  for WordNet UI
