@@ -39,6 +39,13 @@ Public Class EngineRulesTests
         Assert.Equal(SearchEngine.nlanguages.Sinhala, eng.landetect("අම්මා"))
         Assert.Equal(SearchEngine.nlanguages.English, eng.landetect("mother"))
         Assert.Equal(SearchEngine.nlanguages.French, eng.landetect("é"))
+        Assert.Equal(SearchEngine.nlanguages.English, eng.landetect("λόγος"))
+        Assert.Equal(SearchEngine.nlanguages.Japanese, eng.landetect("ひらがなカタカナ"))
+    End Sub
+
+    <Fact>
+    Public Sub FastFinLanguageKnowsItalian()
+        Assert.Equal(SearchEngine.nlanguages.Italian, New SearchEngine().FastFinLanguage("Italian"))
     End Sub
 
 End Class
