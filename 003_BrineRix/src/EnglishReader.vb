@@ -53,8 +53,6 @@ Public Class EnglishReader
         Next
         If Voice.GetVoices("", "").Count > 0 Then
             Voice.Voice = Voice.GetVoices("", "").Item(Voice.GetVoices("", "").Count - 1)
-        Else
-            Voice.Voice = Voice.GetVoices("", "").Item(0)
         End If
 
     End Sub

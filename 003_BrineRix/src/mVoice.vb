@@ -43,8 +43,6 @@ Module mVoice
         If Voice.GetVoices("", "").Count > 0 Then
             ' Count - 1 is the last token; with three voices this is Item(2).
             Voice.Voice = Voice.GetVoices("", "").Item(Voice.GetVoices("", "").Count - 1) ' select the most recent engine
-        Else
-            Voice.Voice = Voice.GetVoices("", "").Item(0)
         End If
     End Sub
 
