@@ -7,7 +7,7 @@ Option Explicit On
 Module mVoice
 
     ' Get System Color
-    Public Declare Function GetSysColor Lib "user32" (ByVal index As Long) As Long
+    Public Declare Function GetSysColor Lib "user32" (ByVal index As Integer) As Integer
     ' The constant to pass to the GetSysColor API call
     Public Const COLOR_BTNFACE As Integer = 15
     Public Const COLOR_3DFACE As Integer = 15
