@@ -102,7 +102,7 @@ Module mVoice
         Dim s As String
         s = CStr(FormatCB.Count)
         FormatCB.Add(name)
-        FormatCB.Item(s - 1) = fmt  'fill in the fmt enum in the data portion of the item
+        FormatCB.Item(s) = fmt  'fill in the fmt enum in the data portion of the item
     End Sub
 
     Private Sub AddItemToFmtCB()
@@ -110,7 +110,7 @@ Module mVoice
         Dim name As String
 
         name = "SAFT8kHz8BitMono"
-        AddFmts(name, SpeechLib.SpeechAudioFormatType.SAFT8kHz16BitMono)
+        AddFmts(name, SpeechLib.SpeechAudioFormatType.SAFT8kHz8BitMono)
         name = "SAFT8kHz8BitStereo"
         AddFmts(name, SpeechLib.SpeechAudioFormatType.SAFT8kHz8BitStereo)
         name = "SAFT8kHz16BitMono"
