@@ -207,7 +207,7 @@ Module mVoice
         Dim fulldir As String
         'first get the string of the object tokens
         Category = New SpeechLib.SpObjectTokenCategoryClass()
-        catstring = My.Computer.Registry.LocalMachine.GetValue("SOFTWARE\Microsoft\Speech")
+        catstring = My.Computer.Registry.LocalMachine.Name & "\SOFTWARE\Microsoft\Speech"
         Category.SetId(catstring)
         'now get the key that holds the path
         objdir = Category.GetDataKey(SpeechLib.SpeechDataKeyLocation.SDKLDefaultLocation)
@@ -218,8 +218,8 @@ Module mVoice
         ' valid folder.
         fulldir = fulldir & "samples\common"
 _made_it_easy:
-        ' Every failure, whether in the registry read, SetId or a missing SDKPath, is reported the
-        ' same way, as an empty string.
+        ' Every failure, whether in SetId, GetDataKey or a missing SDKPath, is reported the same
+        ' way, as an empty string.
         If Err.Number Then fulldir = ""
         GetDirectory = fulldir
 
