@@ -661,9 +661,9 @@ sweept:
         If Not (word = "" Or SqlError(word.Trim)) Then
             RamClear()
             LoadDataBase()
-            ' French, German, Italian and Spanish decode with the target language, which skips the
-            ' character table. The rest decode with nLang.
-            If nSearchLang = nlanguages.French Then word = DEcodeMark(word.Trim, nSearchLang) Else If nSearchLang = nlanguages.German Then word = DEcodeMark(word.Trim, nSearchLang) Else If nSearchLang = nlanguages.Italian Then word = DEcodeMark(word.Trim, nSearchLang) Else If nSearchLang = nlanguages.Spanish Then word = DEcodeMark(word.Trim, nSearchLang) Else word = DEcodeMark(word.Trim, nLang)
+            ' From English into French, German, Italian or Spanish the word decodes with the target
+            ' language, which skips the character table. Any other pair decodes with nLang.
+            If nLang <> nlanguages.English Then word = DEcodeMark(word.Trim, nLang) Else If nSearchLang = nlanguages.French Then word = DEcodeMark(word.Trim, nSearchLang) Else If nSearchLang = nlanguages.German Then word = DEcodeMark(word.Trim, nSearchLang) Else If nSearchLang = nlanguages.Italian Then word = DEcodeMark(word.Trim, nSearchLang) Else If nSearchLang = nlanguages.Spanish Then word = DEcodeMark(word.Trim, nSearchLang) Else word = DEcodeMark(word.Trim, nLang)
             If nLang = nlanguages.English Then
 
                 Select Case nSearchLang
