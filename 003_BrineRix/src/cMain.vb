@@ -879,8 +879,9 @@ sweept:
         Dim readTOs As String
         Dim nCounterRE, mIDL, mTotalN As Integer
 
-        ' The text arrived as ENcodeMark output, so it is encoded again to match the stored form.
-        word = DEcodeMark(word.Trim, nLang)
+        ' The text arrived as ENcodeMark output, so it is encoded again to match the stored form,
+        ' which English_<target> keeps in the target language's form.
+        word = DEcodeMark(word.Trim, nSearchLang)
 
         Select Case nSearchLang
             Case nlanguages.Arabic
