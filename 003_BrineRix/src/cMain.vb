@@ -933,9 +933,6 @@ sweept:
             If sizeEng > 0 Then
                 FindSelectedWordAny = True
                 For iTanh = 0 To sizeEng - 1
-                    ' lis is cleared for each matched row. Items the caller added earlier, and
-                    ' those from earlier rows, are removed.
-                    lis.Items.Clear()
                     oEng = ""
                     Uoe = 0
                     For Uoe = 0 To UBound(DicTable)
