@@ -2135,9 +2135,8 @@ rie:
     ''' <summary>
     ''' Finds the first headword starting with word and fills eg_Clip with its category, its first
     ''' meaning and a sentence built from them. Queries only while mClipCount is below 11, and each
-    ''' query with a listed language adds 1. With mClipCount at 11 or above, the function returns
-    ''' False. English is not among the cases, so for it no query text is set and mClipCount is not
-    ''' raised.
+    ''' query adds 1. With mClipCount at 11 or above, the function returns False. English, as in
+    ''' GetClipWord, searches English_Sinhala, or Sinhala_English when nTopEng is False.
     ''' </summary>
     Public Function GetGadgetWord(ByVal word As String, ByVal nlayer As nlanguages, ByVal nTopEng As Boolean) As Boolean
         If Not (word = "" Or SqlError(word.Trim)) Then
@@ -2174,6 +2173,14 @@ rie:
                             mSql = "SELECT * FROM (Chinese_English) Where Chinese LIKE @word;"
                         Else
                             mSql = "SELECT * FROM (English_Chinese) Where English LIKE @word;"
+                        End If
+                        mClipCount = mClipCount + 1
+                    Case nlanguages.English
+                        If nTopEng = False Then
+                            mLangColumn = "SINHALA"
+                            mSql = "SELECT * FROM (Sinhala_English) Where SINHALA LIKE @word;"
+                        Else
+                            mSql = "SELECT * FROM (English_Sinhala) Where English LIKE @word;"
                         End If
                         mClipCount = mClipCount + 1
                     Case nlanguages.French
