@@ -587,9 +587,8 @@ sweepfind:
 
                                         ' Progress is counted by row, not by added item. With 5
                                         ' rows, row index 2 gives 2 / 4 * 100 = 50, shown as
-                                        ' "50%". With a single row this is 0 / 0, which in Double
-                                        ' is NaN, and toPercent then returns "NaN%".
-                                        nResult = ix / (SizeTable - 1) * 100
+                                        ' "50%". A single row is the whole search: 100.
+                                        nResult = If(SizeTable = 1, 100, ix / (SizeTable - 1) * 100)
                                         nCounts = toPercent(nResult)
                                         RaiseEvent onSearchWord(nCounts, mstxt(uHegth))
                                     Next
@@ -1011,8 +1010,8 @@ rie:
     End Function
 
     ''' <summary>
-    ''' Returns a random headword of the given language, or Nothing when the table has fewer than
-    ''' two rows. Also resets mClipCount to 1, which lets GetGadgetWord and GetClipWord query again.
+    ''' Returns a random headword of the given language, any row alike, or Nothing when the table is
+    ''' empty. Also resets mClipCount to 1, which lets GetGadgetWord and GetClipWord query again.
     ''' </summary>
     Public Function DayWords(ByVal nlayer As nlanguages) As String
         Dim mCmds As SQLiteCommand
@@ -1088,11 +1087,11 @@ rie:
         nSqlP.Fill(nDs)
 
         With nDs
-            ' Random.Next(n) returns 0 to n - 1, and n here is the row count minus one. With 100
-            ' rows the index is 0 to 98.
+            ' Random.Next(n) returns 0 to n - 1, and n here is the row count. With 100 rows the
+            ' index is 0 to 99.
             mMaxcount = .Tables(0).Rows.Count - 1
-            If mMaxcount > 0 Then
-                mAnswer = mRandm.Next(mMaxcount)
+            If mMaxcount >= 0 Then
+                mAnswer = mRandm.Next(mMaxcount + 1)
                 nSmode = ENcodeMark(.Tables(0).Rows(mAnswer).Item(Qout).ToString, nlayer)
                 DayWords = nSmode
                 mClipCount = 1
