@@ -76,6 +76,7 @@ Public Class EnglishReader
         Try
             If MainTxtBox = "" Then Exit Function
             iMainTxtBox = MainTxtBox
+            If Voice IsNot Nothing Then Voice.Pause()
             Voice = New SpeechLib.SpVoiceClass
             ' Voices whose description contains this text are slowed by 4, so nRate 2 becomes -2.
             ' ispRate keeps the rate actually applied.
