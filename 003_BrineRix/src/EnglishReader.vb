@@ -102,8 +102,9 @@ Public Class EnglishReader
     End Function
 
     ''' <summary>
-    ''' Speak blocks until the whole text is written to the file. Cancelling, empty text or an
-    ''' exception returns False. The rate is not adjusted per voice here.
+    ''' Speak blocks until the whole text is written to the file. Cancelling or empty text returns
+    ''' False; an exception closes the file and goes on to the caller. The rate is not adjusted per
+    ''' voice here.
     ''' </summary>
     Public Function ExportSpeakBtn(ByVal MainTxtBox As String, ByVal nVolume As Integer, ByVal nRate As Integer) As Boolean
         Dim nSpeedFormat, nBrowser As Object
@@ -132,7 +133,8 @@ Public Class EnglishReader
             End If
 
         Catch ex As Exception
-
+            If nSpeedFormat IsNot Nothing Then nSpeedFormat.Close()
+            Throw
         End Try
     End Function
     Public Function ReadEnglish(ByVal str As String, ByVal nvol As Integer, ByVal nRate As Integer) As Boolean
