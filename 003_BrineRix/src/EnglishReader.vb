@@ -141,7 +141,7 @@ Public Class EnglishReader
         ' Clears any stop flag left from an earlier run, which would otherwise halt the new
         ' reading at its first word.
         ineedstop = False
-        m_bSpeaking = True
+        If str <> "" Then m_bSpeaking = True
         Return SpeakBtn(str, nvol, nRate)
     End Function
 
