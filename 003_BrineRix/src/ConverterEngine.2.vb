@@ -8,12 +8,12 @@ Partial Public Class ConverterEngine
     Public Function AA_DL_Uni(ByVal nstr As String) As String
         Dim i As Integer = 0
         Dim nCount As Object
-        nstr = nstr.Replace(".", "dot")
+        nstr = nstr.Replace(".", ChrW(&HE000))
         ' The table must be filled before this call; UBound on an unset array throws.
         For i = 0 To UBound(nAA_DL_UNI)
             nstr = nstr.Replace(nAA_DL_UNI(i, 0), nAA_DL_UNI(i, 1))
         Next
-        nstr = nstr.Replace("dot", ".")
+        nstr = nstr.Replace(ChrW(&HE000), ".")
         ' Reports completion at 100 percent along with the converted text. The handler receives
         ' nCount ByRef.
         nCount = SearchEngine.toPercent(100)
@@ -55,10 +55,10 @@ Partial Public Class ConverterEngine
         Dim i As Integer = 0
         Dim dotstr As String
         For i = 0 To UBound(nAA_DL_UNI)
-            dotstr = nstr.Replace(".", "dot")
+            dotstr = nstr.Replace(".", ChrW(&HE000))
             nstr = dotstr.Replace(nAA_DL_UNI(i, 0), nAA_DL_UNI(i, 1))
         Next
-        nstr = nstr.Replace("dot", ".")
+        nstr = nstr.Replace(ChrW(&HE000), ".")
 
         'then kaputa.com
         i = 0

@@ -35,9 +35,8 @@ Partial Public Class ConverterEngine
             {"n", "h", "ொ", "N", "h", "ோ", "n", "s", "ௌ", "n", "", "ெ", "N", "", "ே", "i", "", "ை"}, {"", ""},
             {"m", "அ", "M", "ஆ", ",", "இ", "<", "ஈ", "c", "உ", "C", "ஊ", "v", "எ", "V", "ஏ", "I", "ஐ", "x", "ஒ", "X", "ஓ", "xs", "ஔ", "/", "ஃ", "h", "ா", "p", "ி", "P", "ீ", ";", "்", "n", "ெ", "N", "ே", "i", "ை",
              "F", "கு", "R", "சு", "L", "டு", "Z", "ணு", "J", "து", "E", "நு", "G", "பு", "K", "மு", "A", "யு", "U", "ரு", "Y", "லு", "T", "வு", "O", "ழு", "S", "ளு", "W", "று", "D", "னு", "b", "டி", "B", "டீ"})
-        ' AA_DL_Uni keeps "." as "dot" while the table runs: the first row shelters it from the
-        ' d, o and t rows and the last row gives it back.
-        nAA_DL_UNI = Table(sin, 0, "dot", ChrW(&HE000))
+        ' AA_DL_Uni keeps "." as U+E000 while the table runs, a character that no row reads.
+        nAA_DL_UNI = Table(sin, 0)
         FMAbhaya = Table(sin, 0)
         Kaputa_Uni = Table(sin, 0)
         Bamini_Uni = Table(tam, 0)
