@@ -53,8 +53,6 @@ Public Class EnglishReader
         Next
         If Voice.GetVoices("", "").Count > 0 Then
             Voice.Voice = Voice.GetVoices("", "").Item(Voice.GetVoices("", "").Count - 1)
-        Else
-            Voice.Voice = Voice.GetVoices("", "").Item(0)
         End If
 
     End Sub
@@ -78,6 +76,7 @@ Public Class EnglishReader
         Try
             If MainTxtBox = "" Then Exit Function
             iMainTxtBox = MainTxtBox
+            If Voice IsNot Nothing Then Voice.Pause()
             Voice = New SpeechLib.SpVoiceClass
             ' Voices whose description contains this text are slowed by 4, so nRate 2 becomes -2.
             ' ispRate keeps the rate actually applied.
@@ -103,8 +102,9 @@ Public Class EnglishReader
     End Function
 
     ''' <summary>
-    ''' Speak blocks until the whole text is written to the file. Cancelling, empty text or an
-    ''' exception returns False. The rate is not adjusted per voice here.
+    ''' Speak blocks until the whole text is written to the file. Cancelling or empty text returns
+    ''' False; an exception closes the file and goes on to the caller. The rate is not adjusted per
+    ''' voice here.
     ''' </summary>
     Public Function ExportSpeakBtn(ByVal MainTxtBox As String, ByVal nVolume As Integer, ByVal nRate As Integer) As Boolean
         Dim nSpeedFormat, nBrowser As Object
@@ -133,14 +133,15 @@ Public Class EnglishReader
             End If
 
         Catch ex As Exception
-
+            If nSpeedFormat IsNot Nothing Then nSpeedFormat.Close()
+            Throw
         End Try
     End Function
     Public Function ReadEnglish(ByVal str As String, ByVal nvol As Integer, ByVal nRate As Integer) As Boolean
         ' Clears any stop flag left from an earlier run, which would otherwise halt the new
         ' reading at its first word.
         ineedstop = False
-        m_bSpeaking = True
+        If str <> "" Then m_bSpeaking = True
         Return SpeakBtn(str, nvol, nRate)
     End Function
 

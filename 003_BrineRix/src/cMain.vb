@@ -587,9 +587,8 @@ sweepfind:
 
                                         ' Progress is counted by row, not by added item. With 5
                                         ' rows, row index 2 gives 2 / 4 * 100 = 50, shown as
-                                        ' "50%". With a single row this is 0 / 0, which in Double
-                                        ' is NaN, and toPercent then returns "NaN%".
-                                        nResult = ix / (SizeTable - 1) * 100
+                                        ' "50%". A single row is the whole search: 100.
+                                        nResult = If(SizeTable = 1, 100, ix / (SizeTable - 1) * 100)
                                         nCounts = toPercent(nResult)
                                         RaiseEvent onSearchWord(nCounts, mstxt(uHegth))
                                     Next
@@ -661,9 +660,9 @@ sweept:
         If Not (word = "" Or SqlError(word.Trim)) Then
             RamClear()
             LoadDataBase()
-            ' French, German, Italian and Spanish decode with the target language, which skips the
-            ' character table. The rest decode with nLang.
-            If nSearchLang = nlanguages.French Then word = DEcodeMark(word.Trim, nSearchLang) Else If nSearchLang = nlanguages.German Then word = DEcodeMark(word.Trim, nSearchLang) Else If nSearchLang = nlanguages.Italian Then word = DEcodeMark(word.Trim, nSearchLang) Else If nSearchLang = nlanguages.Spanish Then word = DEcodeMark(word.Trim, nSearchLang) Else word = DEcodeMark(word.Trim, nLang)
+            ' From English into French, German, Italian or Spanish the word decodes with the target
+            ' language, which skips the character table. Any other pair decodes with nLang.
+            If nLang <> nlanguages.English Then word = DEcodeMark(word.Trim, nLang) Else If nSearchLang = nlanguages.French Then word = DEcodeMark(word.Trim, nSearchLang) Else If nSearchLang = nlanguages.German Then word = DEcodeMark(word.Trim, nSearchLang) Else If nSearchLang = nlanguages.Italian Then word = DEcodeMark(word.Trim, nSearchLang) Else If nSearchLang = nlanguages.Spanish Then word = DEcodeMark(word.Trim, nSearchLang) Else word = DEcodeMark(word.Trim, nLang)
             If nLang = nlanguages.English Then
 
                 Select Case nSearchLang
@@ -879,8 +878,9 @@ sweept:
         Dim readTOs As String
         Dim nCounterRE, mIDL, mTotalN As Integer
 
-        ' The text arrived as ENcodeMark output, so it is encoded again to match the stored form.
-        word = DEcodeMark(word.Trim, nLang)
+        ' The text arrived as ENcodeMark output, so it is encoded again to match the stored form,
+        ' which English_<target> keeps in the target language's form.
+        word = DEcodeMark(word.Trim, nSearchLang)
 
         Select Case nSearchLang
             Case nlanguages.Arabic
@@ -932,9 +932,6 @@ sweept:
             If sizeEng > 0 Then
                 FindSelectedWordAny = True
                 For iTanh = 0 To sizeEng - 1
-                    ' lis is cleared for each matched row. Items the caller added earlier, and
-                    ' those from earlier rows, are removed.
-                    lis.Items.Clear()
                     oEng = ""
                     Uoe = 0
                     For Uoe = 0 To UBound(DicTable)
@@ -1013,8 +1010,8 @@ rie:
     End Function
 
     ''' <summary>
-    ''' Returns a random headword of the given language, or Nothing when the table has fewer than
-    ''' two rows. Also resets mClipCount to 1, which lets GetGadgetWord and GetClipWord query again.
+    ''' Returns a random headword of the given language, any row alike, or Nothing when the table is
+    ''' empty. Also resets mClipCount to 1, which lets GetGadgetWord and GetClipWord query again.
     ''' </summary>
     Public Function DayWords(ByVal nlayer As nlanguages) As String
         Dim mCmds As SQLiteCommand
@@ -1090,11 +1087,11 @@ rie:
         nSqlP.Fill(nDs)
 
         With nDs
-            ' Random.Next(n) returns 0 to n - 1, and n here is the row count minus one. With 100
-            ' rows the index is 0 to 98.
+            ' Random.Next(n) returns 0 to n - 1, and n here is the row count. With 100 rows the
+            ' index is 0 to 99.
             mMaxcount = .Tables(0).Rows.Count - 1
-            If mMaxcount > 0 Then
-                mAnswer = mRandm.Next(mMaxcount)
+            If mMaxcount >= 0 Then
+                mAnswer = mRandm.Next(mMaxcount + 1)
                 nSmode = ENcodeMark(.Tables(0).Rows(mAnswer).Item(Qout).ToString, nlayer)
                 DayWords = nSmode
                 mClipCount = 1
@@ -2137,9 +2134,8 @@ rie:
     ''' <summary>
     ''' Finds the first headword starting with word and fills eg_Clip with its category, its first
     ''' meaning and a sentence built from them. Queries only while mClipCount is below 11, and each
-    ''' query with a listed language adds 1. With mClipCount at 11 or above, the function returns
-    ''' False. English is not among the cases, so for it no query text is set and mClipCount is not
-    ''' raised.
+    ''' query adds 1. With mClipCount at 11 or above, the function returns False. English, as in
+    ''' GetClipWord, searches English_Sinhala, or Sinhala_English when nTopEng is False.
     ''' </summary>
     Public Function GetGadgetWord(ByVal word As String, ByVal nlayer As nlanguages, ByVal nTopEng As Boolean) As Boolean
         If Not (word = "" Or SqlError(word.Trim)) Then
@@ -2176,6 +2172,14 @@ rie:
                             mSql = "SELECT * FROM (Chinese_English) Where Chinese LIKE @word;"
                         Else
                             mSql = "SELECT * FROM (English_Chinese) Where English LIKE @word;"
+                        End If
+                        mClipCount = mClipCount + 1
+                    Case nlanguages.English
+                        If nTopEng = False Then
+                            mLangColumn = "SINHALA"
+                            mSql = "SELECT * FROM (Sinhala_English) Where SINHALA LIKE @word;"
+                        Else
+                            mSql = "SELECT * FROM (English_Sinhala) Where English LIKE @word;"
                         End If
                         mClipCount = mClipCount + 1
                     Case nlanguages.French

@@ -7,7 +7,7 @@ Option Explicit On
 Module mVoice
 
     ' Get System Color
-    Public Declare Function GetSysColor Lib "user32" (ByVal index As Long) As Long
+    Public Declare Function GetSysColor Lib "user32" (ByVal index As Integer) As Integer
     ' The constant to pass to the GetSysColor API call
     Public Const COLOR_BTNFACE As Integer = 15
     Public Const COLOR_3DFACE As Integer = 15
@@ -43,8 +43,6 @@ Module mVoice
         If Voice.GetVoices("", "").Count > 0 Then
             ' Count - 1 is the last token; with three voices this is Item(2).
             Voice.Voice = Voice.GetVoices("", "").Item(Voice.GetVoices("", "").Count - 1) ' select the most recent engine
-        Else
-            Voice.Voice = Voice.GetVoices("", "").Item(0)
         End If
     End Sub
 
@@ -104,7 +102,7 @@ Module mVoice
         Dim s As String
         s = CStr(FormatCB.Count)
         FormatCB.Add(name)
-        FormatCB.Item(s - 1) = fmt  'fill in the fmt enum in the data portion of the item
+        FormatCB.Item(s) = fmt  'fill in the fmt enum in the data portion of the item
     End Sub
 
     Private Sub AddItemToFmtCB()
@@ -112,7 +110,7 @@ Module mVoice
         Dim name As String
 
         name = "SAFT8kHz8BitMono"
-        AddFmts(name, SpeechLib.SpeechAudioFormatType.SAFT8kHz16BitMono)
+        AddFmts(name, SpeechLib.SpeechAudioFormatType.SAFT8kHz8BitMono)
         name = "SAFT8kHz8BitStereo"
         AddFmts(name, SpeechLib.SpeechAudioFormatType.SAFT8kHz8BitStereo)
         name = "SAFT8kHz16BitMono"
@@ -209,7 +207,7 @@ Module mVoice
         Dim fulldir As String
         'first get the string of the object tokens
         Category = New SpeechLib.SpObjectTokenCategoryClass()
-        catstring = My.Computer.Registry.LocalMachine.GetValue("SOFTWARE\Microsoft\Speech")
+        catstring = My.Computer.Registry.LocalMachine.Name & "\SOFTWARE\Microsoft\Speech"
         Category.SetId(catstring)
         'now get the key that holds the path
         objdir = Category.GetDataKey(SpeechLib.SpeechDataKeyLocation.SDKLDefaultLocation)
@@ -220,8 +218,8 @@ Module mVoice
         ' valid folder.
         fulldir = fulldir & "samples\common"
 _made_it_easy:
-        ' Every failure, whether in the registry read, SetId or a missing SDKPath, is reported the
-        ' same way, as an empty string.
+        ' Every failure, whether in SetId, GetDataKey or a missing SDKPath, is reported the same
+        ' way, as an empty string.
         If Err.Number Then fulldir = ""
         GetDirectory = fulldir
 
