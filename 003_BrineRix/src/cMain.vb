@@ -2690,8 +2690,9 @@ rie:
                             "න", "ස", "ච", "බ", "ළ", "ෂ", "ඝ", "ඳ", "ඇ", "භ", "ණ", "ඛ", _
                   vbTab & "ආ", "ධ", "ජ", "ඟ", "ඬ", "ශ", "ථ", "්", "්", "ා", "ු", "ූ", "ෑ", "ේ", "ෙ", "ි", _
                             "ැ", "ො", "ං", "ෝ", "ී", "ෘ", "ඵ", "ෞ", "ඹ", "ෛ", "ඥ", "ඖ", "ඨ", "ඕ", "ඡ", "ඈ", "ඒ", "ඤ"}
-    Protected uUploadMali As String = "updates@example.com"
-    Protected uUploadMalipw As String = "SMTP_PASSWORD_PLACEHOLDER"
+    ' The update account comes from the program's settings (appSettings), not from the binary.
+    Protected uUploadMali As String = System.Configuration.ConfigurationManager.AppSettings("UpdateMail")
+    Protected uUploadMalipw As String = System.Configuration.ConfigurationManager.AppSettings("UpdateMailPassword")
 
     ''' <summary>
     ''' Construction runs AddUserAppData and the registry writes in GetOSArchitecture. File errors
