@@ -54,4 +54,24 @@ Public Class OnScreenKeyboardTests
                      {0, 13, 26, 28, 40, 51, 60}.Select(Function(i) Wdic.ONScrLanguage.nkey(i)))
     End Sub
 
+    <Fact>
+    Public Sub HiraganaNormalShowsFullSizeKanaAndShiftTheSmallOnes()
+        Wdic.ONScrLanguage.LanguageKeyLayout("Japanese Hiragana Keyboard", nlanguages.Japanese, "Normal")
+        Assert.Equal("あ", Wdic.ONScrLanguage.nkey(3))
+        Wdic.ONScrLanguage.LanguageKeyLayout("Japanese Hiragana Keyboard", nlanguages.Japanese, "Shift")
+        Assert.Equal("ぁ", Wdic.ONScrLanguage.nkey(3))
+    End Sub
+
+    <Fact>
+    Public Sub GermanLayoutIsQwertz()
+        Wdic.ONScrLanguage.LanguageKeyLayout("German Keyboard", nlanguages.German, "Normal")
+        Assert.Equal({"´", "z", "y"}, {12, 21, 51}.Select(Function(i) Wdic.ONScrLanguage.nkey(i)))
+    End Sub
+
+    <Fact>
+    Public Sub KoreanShiftBracesSitOnTheirBracketKeys()
+        Wdic.ONScrLanguage.LanguageKeyLayout("Korean Keyboard", nlanguages.Korean, "Shift")
+        Assert.Equal({"}", "{"}, {15, 16}.Select(Function(i) Wdic.ONScrLanguage.nkey(i)))
+    End Sub
+
 End Class

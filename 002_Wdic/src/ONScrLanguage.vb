@@ -108,7 +108,7 @@ Module ONScrLanguage
                         Select Case nSetting
                             Case "Shift"
                                 ' Tamil fills all four modes.
-                                Dim numbers() As String = New String(60) {"ஒ", "1", "2", "3", "4", "5", "த்", "க்ஷ", "ஷ்", "9", "0", "ஃ", "+", "Backspace", "|", "ஞ", "ட", "ச", "த", "க", "ங", "ப", "ஊ", "ஈ", "ஆ", "ஐ", "ஔ", "Tab", "Enter", "ட", "ச", "த", "க", "ற", "ப", "உ", "இ", "அ", "ஏ", "ஓ", "Caps Lock", "Shift", "ஸ்ரீ", "ஷ", "ஷ", "ள", "ழ", "ன", "ண", "C", "எ", "Z", "Shift", "Ctrl", "P1", "W1", "Alt", "Space", "Alt", "W2", "Ctrl"}
+                                Dim numbers() As String = New String(60) {"ஒ", "1", "2", "3", "4", "5", "த்", "க்ஷ", "ஷ்", "9", "0", "ஃ", "+", "Backspace", "|", "ஞ", "ட", "ச", "த", "க", "ங", "ப", "ஊ", "ஈ", "ஆ", "ஐ", "ஔ", "Tab", "Enter", "ட", "ச", "த", "க", "ற", "ப", "உ", "இ", "அ", "ஏ", "ஓ", "Caps Lock", "Shift", "ஸ்ரீ", "ஷ", "ஷ", "ள", "ழ", "ன", "ண", "ம", "எ", "ெ", "Shift", "Ctrl", "P1", "W1", "Alt", "Space", "Alt", "W2", "Ctrl"}
                                 For i As Integer = 0 To numbers.Length - 1
                                     nkey(i) = numbers(i)
                                 Next
@@ -148,7 +148,7 @@ Module ONScrLanguage
                         ' Korean has no "AltGR" case.
                         Select Case nSetting
                             Case "Shift"
-                                Dim numbers() As String = New String(60) {"~", "!", "@", "#", "$", "%", "^", "&&", "*", "(", ")", "_", "+", "Backspace", "|", "{", "}", "ᅨ", "ᅤ", "ᅣ", "ᅧ", "ᅭ", "ᄊ", "ᄁ", "ᄄ", "ᄍ", "ᄈ", "Tab", "Enter", """", ":", "ᅵ", "ᅡ", "ᅥ", "ᅩ", "ᄒ", "ᄅ", "ᄋ", "ᄂ", "ᄆ", "Caps Lock", "Shift", "?", ">", "<", "ᅳ", "ᅮ", "ᅲ", "ᄑ", "ᄎ", "ᄐ", "ᄏ", "Shift", "Ctrl", "P1", "W1", "Alt", "Space", "Alt", "W2", "Ctrl"}
+                                Dim numbers() As String = New String(60) {"~", "!", "@", "#", "$", "%", "^", "&&", "*", "(", ")", "_", "+", "Backspace", "|", "}", "{", "ᅨ", "ᅤ", "ᅣ", "ᅧ", "ᅭ", "ᄊ", "ᄁ", "ᄄ", "ᄍ", "ᄈ", "Tab", "Enter", """", ":", "ᅵ", "ᅡ", "ᅥ", "ᅩ", "ᄒ", "ᄅ", "ᄋ", "ᄂ", "ᄆ", "Caps Lock", "Shift", "?", ">", "<", "ᅳ", "ᅮ", "ᅲ", "ᄑ", "ᄎ", "ᄐ", "ᄏ", "Shift", "Ctrl", "P1", "W1", "Alt", "Space", "Alt", "W2", "Ctrl"}
                                 For i As Integer = 0 To numbers.Length - 1
                                     nkey(i) = numbers(i)
                                 Next
@@ -275,12 +275,12 @@ Module ONScrLanguage
                                 ' "ひち" and slot 59 holds "W1". Most other layouts use "W1" and
                                 ' "W2" in those slots. Code that finds keys by label rather than
                                 ' by slot sees different strings here.
-                                Dim numbers() As String = New String(60) {"ろ", "ぬ", "ふ", "あ", "う", "え", "お", "や", "ゆ", "よ", "わ", "ほ", "へ", "Backspace", "む", "゜", "゛", "せ", "ら", "に", "な", "ん", "か", "す", "い", "て", "た", "Tab", "Enter", "け", "れ", "り", "の", "ま", "く", "き", "は", "し", "と", "ち", "Caps Lock", "Shift", "・", "。", "、", "も", "み", "こ", "ひ", "そ", "さ", "っ", "Shift", "Ctrl", "P1", "ひち", "Alt", "Space", "Alt", "W1", "Ctrl"}
+                                Dim numbers() As String = New String(60) {"ろ", "ぬ", "ふ", "ぁ", "ぅ", "ぇ", "ぉ", "ゃ", "ゅ", "ょ", "を", "ー", "へ", "Backspace", "む", "」", "「", "せ", "ら", "に", "な", "ん", "か", "す", "ぃ", "て", "た", "Tab", "Enter", "け", "れ", "り", "の", "ま", "く", "き", "は", "し", "と", "ち", "Caps Lock", "Shift", "・", "。", "、", "も", "み", "こ", "ひ", "そ", "さ", "っ", "Shift", "Ctrl", "P1", "ひち", "Alt", "Space", "Alt", "W1", "Ctrl"}
                                 For i As Integer = 0 To numbers.Length - 1
                                     nkey(i) = numbers(i)
                                 Next
                             Case "Normal"
-                                Dim numbers() As String = New String(60) {"ろ", "ぬ", "ふ", "ぁ", "ぅ", "ぇ", "ぉ", "ゃ", "ゅ", "ょ", "を", "ー", "へ", "Backspace", "む", "」", "「", "せ", "ら", "に", "な", "ん", "か", "す", "ぃ", "て", "た", "Tab", "Enter", "け", "れ", "り", "の", "ま", "く", "き", "は", "し", "と", "ち", "Caps Lock", "Shift", "め", "る", "ね", "も", "み", "こ", "ひ", "そ", "さ", "つ", "Shift", "Ctrl", "P1", "ひち", "Alt", "Space", "Alt", "W1", "Ctrl"}
+                                Dim numbers() As String = New String(60) {"ろ", "ぬ", "ふ", "あ", "う", "え", "お", "や", "ゆ", "よ", "わ", "ほ", "へ", "Backspace", "む", "゜", "゛", "せ", "ら", "に", "な", "ん", "か", "す", "い", "て", "た", "Tab", "Enter", "け", "れ", "り", "の", "ま", "く", "き", "は", "し", "と", "ち", "Caps Lock", "Shift", "め", "る", "ね", "も", "み", "こ", "ひ", "そ", "さ", "つ", "Shift", "Ctrl", "P1", "ひち", "Alt", "Space", "Alt", "W1", "Ctrl"}
                                 For i As Integer = 0 To numbers.Length - 1
                                     nkey(i) = numbers(i)
                                 Next
@@ -515,18 +515,18 @@ Module ONScrLanguage
                         ' German has no "AltGR" case.
                         Select Case nSetting
                             Case "Normal"
-                                Dim numbers() As String = New String(60) {"\", "1", "2", "3", "4", "5", "6", "7", "8", "9", "0", "'", "ì", "Backspace", "ü", "+", "ß", "p", "o", "i", "u", "y", "t", "r", "e", "w", "q", "Tab", "Enter", "ä", "ö", "l", "k", "j", "h", "g", "f", "d", "s", "a", "Caps Lock", "Shift", "-", ".", ",", "m", "n", "b", "v", "c", "x", "z", "Shift", "Ctrl", "P1", "W1", "Alt", "Space", "Alt", "W2", "Ctrl"}
+                                Dim numbers() As String = New String(60) {"\", "1", "2", "3", "4", "5", "6", "7", "8", "9", "0", "'", "´", "Backspace", "ü", "+", "ß", "p", "o", "i", "u", "z", "t", "r", "e", "w", "q", "Tab", "Enter", "ä", "ö", "l", "k", "j", "h", "g", "f", "d", "s", "a", "Caps Lock", "Shift", "-", ".", ",", "m", "n", "b", "v", "c", "x", "y", "Shift", "Ctrl", "P1", "W1", "Alt", "Space", "Alt", "W2", "Ctrl"}
                                 For i As Integer = 0 To numbers.Length - 1
                                     nkey(i) = numbers(i)
                                 Next
                             Case "Caps Lock"
-                                Dim numbers() As String = New String(60) {"\", "1", "2", "3", "4", "5", "6", "7", "8", "9", "0", "'", "ì", "Backspace", "ü", "+", "ß", "P", "O", "I", "U", "Y", "T", "R", "E", "W", "Q", "Tab", "Enter", "ä", "ö", "L", "K", "J", "H", "G", "F", "D", "S", "A", "Caps Lock", "Shift", "-", ".", ",", "M", "N", "B", "V", "C", "X", "Z", "Shift", "Ctrl", "P1", "W1", "Alt", "Space", "Alt", "W2", "Ctrl"}
+                                Dim numbers() As String = New String(60) {"\", "1", "2", "3", "4", "5", "6", "7", "8", "9", "0", "'", "´", "Backspace", "ü", "+", "ß", "P", "O", "I", "U", "Z", "T", "R", "E", "W", "Q", "Tab", "Enter", "ä", "ö", "L", "K", "J", "H", "G", "F", "D", "S", "A", "Caps Lock", "Shift", "-", ".", ",", "M", "N", "B", "V", "C", "X", "Y", "Shift", "Ctrl", "P1", "W1", "Alt", "Space", "Alt", "W2", "Ctrl"}
                                 For i As Integer = 0 To numbers.Length - 1
                                     nkey(i) = numbers(i)
                                 Next
                             Case "Shift"
                                 ' Slot 16 shows "ß" in every German mode.
-                                Dim numbers() As String = New String(60) {"|", "!", """", "£", "$", "%", "&&", "/", "(", ")", "=", "?", "^", "Backspace", "Ü", "*", "ß", "P", "O", "I", "U", "Y", "T", "R", "E", "W", "Q", "Tab", "Enter", "Ä", "Ö", "L", "K", "J", "H", "G", "F", "D", "S", "A", "Caps Lock", "Shift", "_", ":", ";", "M", "N", "B", "V", "C", "X", "Z", "Shift", "Ctrl", "P1", "W1", "Alt", "Space", "Alt", "W2", "Ctrl"}
+                                Dim numbers() As String = New String(60) {"|", "!", """", "£", "$", "%", "&&", "/", "(", ")", "=", "?", "`", "Backspace", "Ü", "*", "ß", "P", "O", "I", "U", "Z", "T", "R", "E", "W", "Q", "Tab", "Enter", "Ä", "Ö", "L", "K", "J", "H", "G", "F", "D", "S", "A", "Caps Lock", "Shift", "_", ":", ";", "M", "N", "B", "V", "C", "X", "Y", "Shift", "Ctrl", "P1", "W1", "Alt", "Space", "Alt", "W2", "Ctrl"}
                                 For i As Integer = 0 To numbers.Length - 1
                                     nkey(i) = numbers(i)
                                 Next
