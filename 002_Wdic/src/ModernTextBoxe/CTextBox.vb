@@ -41,6 +41,7 @@ Public Class CTextBox
     Private Sub RemoveWaterMark()
         If waterMarkContainer IsNot Nothing Then
             Me.Controls.Remove(Label1)
+            Label1.Dispose()
 
             ' Clearing the reference lets the next DrawWaterMark build a fresh label.
             waterMarkContainer = Nothing
@@ -143,9 +144,11 @@ Public Class CTextBox
             Return _waterMarkText
         End Get
         Set(value As String)
-            ' These setters only invalidate. An existing label keeps its text, colour and font
-            ' until it is rebuilt, for example on Enter while the box is empty.
+            ' An existing label takes the new text at once. The other setters only invalidate: an
+            ' existing label keeps its colour and font until it is rebuilt, for example on Enter
+            ' while the box is empty.
             _waterMarkText = value
+            If waterMarkContainer IsNot Nothing Then Label1.Text = value
 
             Me.Invalidate()
         End Set

@@ -2,8 +2,8 @@ Imports System.ComponentModel
 
 Namespace alvodor.Controls.TextBoxes
     ''' <summary>
-    ''' Text box that lays a hint label over itself while empty. The hint text, colours and font are
-    ''' read only when the label is built.
+    ''' Text box that lays a hint label over itself while empty. The hint colours and font are read
+    ''' only when the label is built; a new hint text also reaches a label already shown.
     ''' </summary>
     Public Class CTextBox
         Inherits System.Windows.Forms.TextBox
@@ -46,6 +46,7 @@ Namespace alvodor.Controls.TextBoxes
 
             If waterMarkContainer IsNot Nothing Then
                 Me.Controls.Remove(Label1)
+                Label1.Dispose()
                 waterMarkContainer = Nothing
             End If
 
@@ -128,7 +129,7 @@ Namespace alvodor.Controls.TextBoxes
         Protected Overrides Sub OnInvalidated(ByVal e As InvalidateEventArgs)
 
             MyBase.OnInvalidated(e)
-            ' Only the panel is invalidated. Property changes reach the label when it is next
+            ' Only the panel is invalidated. Colour and font changes reach the label when it is next
             ' rebuilt.
             If waterMarkContainer IsNot Nothing Then
                 waterMarkContainer.Invalidate()
@@ -144,6 +145,8 @@ Namespace alvodor.Controls.TextBoxes
             End Get
             Set(ByVal value As String)
                 _waterMarkText = value
+                ' An existing label takes the new text at once.
+                If waterMarkContainer IsNot Nothing Then Label1.Text = value
                 Me.Invalidate()
             End Set
         End Property
