@@ -129,7 +129,7 @@ Partial Public Class WdicKeyButton
         End Set
     End Property
 
-    <DefaultValue("false")> _
+    <DefaultValue(False)> _
     <Description("Defines if the button remains clicked after mouse button is released")> _
     <Category("Behavior")> _
     Public Property PersistantMode() As Boolean
@@ -222,7 +222,11 @@ Partial Public Class WdicKeyButton
         ' Pulsing runs only for a focused button in persistent mode. Gamma starts at the
         ' maximum and falls first.
         If (Me.Focused And PersistantMode) Then
-
+            ' The old timer is stopped and disposed first, so only one timer ever ticks.
+            If Timr IsNot Nothing Then
+                Timr.Stop()
+                Timr.Dispose()
+            End If
             Timr = New Timer()
             Timr.Interval = PulseInterval
             AddHandler Timr.Tick, AddressOf TimerOnTick
@@ -277,7 +281,7 @@ Partial Public Class WdicKeyButton
         ' larger designer font the first time the button paints; setting it on every paint made the
         ' transparent label repaint the button without end.
         Dim f As New System.Drawing.Font(Font.Name, Font.Size, Font.Style, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        If Not f.Equals(Label1.Font) Then Label1.Font = f
+        If Not f.Equals(Label1.Font) Then Label1.Font = f Else f.Dispose()
 
         ' When hovered or pushed, the label takes ForeColor only while the last mouse position
         ' lies inside the button. A default button also uses ForeColor, and all others use the
