@@ -191,7 +191,7 @@ Namespace Lantavia.Glass.Controls
       Set(ByVal Value)
         Me.sizedToLabel = Value
         ' The width is refitted straight away. This needs imgLeft and imgRight, which are loaded
-        ' only when the control is created.
+        ' only when the control is created; before that, OnCreateControl refits it.
         Me.OnTextChanged(EventArgs.Empty)
       End Set
     End Property
@@ -228,11 +228,13 @@ Namespace Lantavia.Glass.Controls
       ' without checks.
       LoadImages()
       InitializeGraphics()
+      ' A Text or SizeToLabel set before creation is fitted now that the end images are loaded.
+      Me.OnTextChanged(EventArgs.Empty)
 
     End Sub
 
-    Protected Sub OnTextChanged(ByVal e As EventArgs)
-      If Me.sizedToLabel Then
+    Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
+      If Me.sizedToLabel AndAlso Me.imgLeft IsNot Nothing Then
         Dim g As Graphics
         g = Me.CreateGraphics
         Dim size As SizeF
@@ -242,9 +244,9 @@ Namespace Lantavia.Glass.Controls
         g.Dispose()
         Me.Invalidate()
         Me.Update()
-        MyBase.OnTextChanged(e)
 
       End If
+      MyBase.OnTextChanged(e)
     End Sub
 
 
@@ -261,6 +263,8 @@ Namespace Lantavia.Glass.Controls
     Protected Overrides Sub OnMouseHover(ByVal e As EventArgs)
       MyBase.OnMouseHover(e)
       Me.mouseOn = True
+      ' The hover look tests this position, which a press dragged outside may have left there.
+      ptMousePosition = Me.PointToClient(Control.MousePosition)
       StartPulsing()
       Me.Invalidate()
       Me.Update()
@@ -290,7 +294,7 @@ Namespace Lantavia.Glass.Controls
 
     Protected Overrides Sub OnMouseMove(ByVal e As System.Windows.Forms.MouseEventArgs)
       MyBase.OnMouseMove(e)
-      If (Me.mousePressed And e.Button & MouseButtons.Left) Then
+      If (Me.mousePressed And (e.Button And MouseButtons.Left) = MouseButtons.Left) Then
         ptMousePosition.X = e.X
         ptMousePosition.Y = e.Y
       End If
@@ -472,7 +476,13 @@ Namespace Lantavia.Glass.Controls
       g.DrawString(Me.STtxt, subFont, brState, rfStateText, sf2)
 
       brBlack.Dispose()
-
+      brSubText.Dispose()
+      brState.Dispose()
+      bfDisabled.Dispose()
+      bfNormal.Dispose()
+      subFont.Dispose()
+      sf.Dispose()
+      sf2.Dispose()
 
     End Sub
 
