@@ -233,7 +233,7 @@ Public Class TopControls
 
     Protected Overrides Sub OnMouseMove(e As MouseEventArgs)
         MyBase.OnMouseMove(e)
-        If mousePressed And CStr(e.Button) + CStr(MouseButtons.Left) <> 0 Then
+        If mousePressed And (e.Button And MouseButtons.Left) = MouseButtons.Left Then
             ptMousePosition.X = e.X
             ptMousePosition.Y = e.Y
         End If
@@ -408,6 +408,11 @@ Public Class TopControls
         g.DrawString(Dtxt, Font, br3, rcMean, sfm)
         g.DrawString(STtxt, fontMean, br4, stat, sfm)
         br3.Dispose()
+        br4.Dispose()
+        fontBlack.Dispose()
+        fontMean.Dispose()
+        sf.Dispose()
+        sfm.Dispose()
     End Sub
 
     Protected Sub TimerOnTick(obj As Object, e As EventArgs)
