@@ -145,6 +145,7 @@ Public Class P_Convert
 
             End Try
         Next
+        reader.Close()
 
 
         Return txt.ToString

@@ -172,6 +172,7 @@ Public Class P_Reader
             End Try
 
         Next
+        reader.Close()
 
         Return textBuilder.ToString()
 

@@ -14,6 +14,10 @@ Namespace iTextSharp.text.pdf
                 Return Document.NumberOfPages
             End Get
         End Property
+
+        Public Sub Close()
+            Document.Dispose()
+        End Sub
     End Class
 
 End Namespace
