@@ -239,7 +239,7 @@ Partial Class P_Reader
         '
         'SaveFileDialog1
         '
-        Me.SaveFileDialog1.DefaultExt = "*.wav"
+        Me.SaveFileDialog1.DefaultExt = "wav"
         '
         'P_Reader
         '
