@@ -130,7 +130,8 @@ Partial Friend Class frmAlertWindow
             Me.TopMost = True
         Else
             'Display Normal ie: up from bottom of screen
-            If m_lWindowCount > 1 Then
+            ' The slot is taken in Load, at Show below: with slot 1 taken this notice goes above it.
+            If (m_iActiveAlertWindows And 1) <> 0 Then
                 'Since we are not starting at the bottom - speed the message up 
                 m_lChangeSpeed = 100
             Else
