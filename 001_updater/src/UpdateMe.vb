@@ -527,12 +527,12 @@ Public Class UpdateMe
 
     End Sub
 
-    Public Sub SubGetNewUpdate(ByVal UpdXmlURL As String, ByVal AppLoca As String, ByVal AppName As String, ByVal AppVer As String)
+    Public Sub SubGetNewUpdate(ByVal UpdXmlFile As String, ByVal UpdaterExe As String, ByVal AppName As String, ByVal AppVer As String)
 
         RaiseEvent onStartUpdate(0, "Connect To Update Server")
         'Initializing 
 
-        varFileExist = File.Exists(UpdXmlURL)
+        varFileExist = File.Exists(UpdXmlFile)
 
         If varFileExist = True Then
 
@@ -544,7 +544,7 @@ Public Class UpdateMe
             Dim MyXmlFileUpdate As String
 
             'Establishing Connection To MyXml File
-            objCurFile = New FileStream(UpdXmlURL, FileMode.Open, FileAccess.Read)
+            objCurFile = New FileStream(UpdXmlFile, FileMode.Open, FileAccess.Read)
 
             Dim doc As New System.Xml.XmlDataDocument
             doc.XmlResolver = Nothing
@@ -596,11 +596,11 @@ Public Class UpdateMe
                         MsgBox("System: New Version found, need restart applicaton.", MsgBoxStyle.Information, AppName)
 
                         'checking if file exists
-                        If System.IO.File.Exists(AppLoca) Then
+                        If System.IO.File.Exists(UpdaterExe) Then
 
 
                             Try
-                                System.Diagnostics.Process.Start(AppLoca, urlfile)
+                                System.Diagnostics.Process.Start(UpdaterExe, urlfile)
                             Catch ex As Exception
 
                                 RaiseEvent onStartUpdate(25, "Error : " & ex.Message)
@@ -627,7 +627,7 @@ Public Class UpdateMe
 
                 Dim getPathLocation As String
 
-                getPathLocation = Directory.GetParent(AppLoca).ToString
+                getPathLocation = Directory.GetParent(UpdaterExe).ToString
 
                 SubUpdate(urlfile, getPathLocation, AppName, AppVer)
 
