@@ -339,27 +339,27 @@ Public Class UpdateMe
             'Alerting User
             RaiseEvent onStartUpdate(0, "Start Update")
 
-            'Terminating the Parent ProcessID of the curr
-            Dim MyParentProcess() As Process
+            'Terminating the running program
+            Dim AppProcesses() As Process
 
             'Under Mono a program runs as "mono Name.exe": look for it in the command line
-            MyParentProcess = Process.GetProcesses.Where(Function(p)
-                                                             Try
-                                                                 Return p.ProcessName = AppExeName OrElse p.ProcessName.StartsWith("mono") AndAlso File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(AppExeName & ".exe")
-                                                             Catch ex As Exception
-                                                                 Return False 'it has ended meanwhile
-                                                             End Try
-                                                         End Function).ToArray
+            AppProcesses = Process.GetProcesses.Where(Function(p)
+                                                          Try
+                                                              Return p.ProcessName = AppExeName OrElse p.ProcessName.StartsWith("mono") AndAlso File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(AppExeName & ".exe")
+                                                          Catch ex As Exception
+                                                              Return False 'it has ended meanwhile
+                                                          End Try
+                                                      End Function).ToArray
 
-            Dim MyChildProcess As Process
+            Dim AppProcess As Process
 
-            'Closing Parent & Child Shells
-            For Each MyChildProcess In MyParentProcess
+            'Closing each of its processes
+            For Each AppProcess In AppProcesses
 
                 'Alerting User
-                RaiseEvent onStartUpdate(2, "Terminate " & MyChildProcess.ProcessName)
+                RaiseEvent onStartUpdate(2, "Terminate " & AppProcess.ProcessName)
 
-                MyChildProcess.Kill()
+                AppProcess.Kill()
 
             Next
 
