@@ -156,21 +156,16 @@ Public Class UpdateMe
             doc.Load(objCurFile)
 
             'Reading XML File
-            Dim xmlnode As System.Xml.XmlNodeList
-            xmlnode = Nothing
-            xmlnode = doc.GetElementsByTagName("Update")
+            Dim xmlnode As System.Xml.XmlNodeList = doc.GetElementsByTagName("Update")
 
             'Reading Server Version
-            Dim ServerVer As String = Nothing
-            ServerVer = xmlnode(0).ChildNodes.Item(1).InnerText.Trim
+            Dim ServerVer As String = xmlnode(0).ChildNodes.Item(1).InnerText.Trim
 
             'Searchin For New MyXml File
-            MyXmlFileUpdate = Nothing
             MyXmlFileUpdate = xmlnode(0).ChildNodes.Item(2).InnerText.Trim
 
             'Update Information
-            Dim mUpdateInfo As String = Nothing
-            mUpdateInfo = xmlnode(0).ChildNodes.Item(3).InnerText.Trim
+            Dim mUpdateInfo As String = xmlnode(0).ChildNodes.Item(3).InnerText.Trim
 
             'Closing File
             objCurFile.Close()
@@ -237,9 +232,7 @@ Public Class UpdateMe
                                 doc1.Load(objCurFile1)
 
                                 'Reading XML File
-                                Dim xmlnode1 As System.Xml.XmlNodeList
-                                xmlnode1 = Nothing
-                                xmlnode1 = doc1.GetElementsByTagName("Release")
+                                Dim xmlnode1 As System.Xml.XmlNodeList = doc1.GetElementsByTagName("Release")
 
                                 'Downloading Updated Files
                                 RaiseEvent onStartUpdate(25, xmlnode1.Count & " total file updating...")
@@ -366,9 +359,6 @@ Public Class UpdateMe
             Dim objCurFile As FileStream = Nothing
 
             Dim xmlnode1 As System.Xml.XmlNodeList
-
-            'Requesting The Update File
-            Dim MyXmlFileUpdate As String
 
             'Establishing Connection To MyXml File
             objCurFile = New FileStream(XLocalLocation, FileMode.Open, FileAccess.Read)
@@ -551,21 +541,16 @@ Public Class UpdateMe
             doc.Load(objCurFile)
 
             'Reading XML File
-            Dim xmlnode As System.Xml.XmlNodeList
-            xmlnode = Nothing
-            xmlnode = doc.GetElementsByTagName("Update")
+            Dim xmlnode As System.Xml.XmlNodeList = doc.GetElementsByTagName("Update")
 
             'Reading Server Version
-            Dim ServerVer As String = Nothing
-            ServerVer = xmlnode(0).ChildNodes.Item(1).InnerText.Trim
+            Dim ServerVer As String = xmlnode(0).ChildNodes.Item(1).InnerText.Trim
 
             'Searchin For New MyXml File
-            MyXmlFileUpdate = Nothing
             MyXmlFileUpdate = xmlnode(0).ChildNodes.Item(2).InnerText.Trim
 
             'Update Information
-            Dim mUpdateInfo As String = Nothing
-            mUpdateInfo = xmlnode(0).ChildNodes.Item(3).InnerText.Trim
+            Dim mUpdateInfo As String = xmlnode(0).ChildNodes.Item(3).InnerText.Trim
 
             'Closing File
             objCurFile.Close()
@@ -717,21 +702,16 @@ Public Class UpdateMe
             doc.Load(objCurFile)
 
             'Reading XML File
-            Dim xmlnode As System.Xml.XmlNodeList
-            xmlnode = Nothing
-            xmlnode = doc.GetElementsByTagName("Update")
+            Dim xmlnode As System.Xml.XmlNodeList = doc.GetElementsByTagName("Update")
 
             'Reading Server Version
-            Dim ServerVer As String = Nothing
-            ServerVer = xmlnode(0).ChildNodes.Item(1).InnerText.Trim
+            Dim ServerVer As String = xmlnode(0).ChildNodes.Item(1).InnerText.Trim
 
             'Searchin For New MyXml File
-            MyXmlFileUpdate = Nothing
             MyXmlFileUpdate = xmlnode(0).ChildNodes.Item(2).InnerText.Trim
 
             'Update Information
-            Dim mUpdateInfo As String = Nothing
-            mUpdateInfo = xmlnode(0).ChildNodes.Item(3).InnerText.Trim
+            Dim mUpdateInfo As String = xmlnode(0).ChildNodes.Item(3).InnerText.Trim
 
             'Closing File
             objCurFile.Close()
