@@ -1,5 +1,4 @@
 Imports System.Data.SQLite
-Imports WIDGET = System.Windows.Forms
 Partial Public Class SearchEngine
 
     ''' <summary>
@@ -224,7 +223,7 @@ Partial Public Class SearchEngine
     ''' English_&lt;target&gt;. Any other source queries &lt;source&gt;_English. For a non-English
     ''' target, each English result is looked up again through FindSelectedWordAny.
     ''' </summary>
-    Public Sub FindSelectedWord(ByVal word As String, ByVal lis As WIDGET.ListView, ByVal nLang As nlanguages, ByVal nSearchLang As nlanguages)
+    Public Sub FindSelectedWord(ByVal word As String, ByVal lis As ListView, ByVal nLang As nlanguages, ByVal nSearchLang As nlanguages)
         Dim _outerCMD As New SQLiteCommand
         Dim _innerCMD As New SQLiteCommand
         Dim _outerDA As New SQLiteDataAdapter
@@ -459,7 +458,7 @@ Partial Public Class SearchEngine
     ''' lis with image index 4 and the iAddre prefix. Returns True when any row matched, and False
     ''' when none did or nSearchLang is English.
     ''' </summary>
-    Public Function FindSelectedWordAny(ByVal word As String, ByVal lis As WIDGET.ListView, ByVal nLang As nlanguages, ByVal nSearchLang As nlanguages, ByVal iAddre As String) As Boolean
+    Public Function FindSelectedWordAny(ByVal word As String, ByVal lis As ListView, ByVal nLang As nlanguages, ByVal nSearchLang As nlanguages, ByVal iAddre As String) As Boolean
         Dim _outerCMD As New SQLiteCommand
         Dim _innerCMD As New SQLiteCommand
         Dim _outerDA As New SQLiteDataAdapter
