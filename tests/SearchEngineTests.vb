@@ -56,7 +56,7 @@ Public Class SearchEngineTests
     <Fact>
     Public Sub SearchHistoryIsReadBackWithCountAndTime()
         Dim word As String = "look" & Now.Ticks
-        eng.setFindeee(word, L.English)
+        eng.setFind(word, L.English)
         Assert.Equal(1, UserCount("SELECT count(*) FROM tblhistory WHERE nWord=@w", SearchEngine.DEcodeMark(word, L.English)))
         eng.setUserDB(word, L.English, L.Sinhala, "history", "")
         eng.setUserDB(word, L.English, L.Sinhala, "history", "")

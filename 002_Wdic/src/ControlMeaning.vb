@@ -21,7 +21,7 @@ Namespace ControlMeaning
             dayC.About = NotNull(WEng.GetMainWordSelected(dayC.Name, nLanguage1, nLanguage2))
             dayC.Title = dayC.Name
             If dayC.Name <> "" Then
-                WEng.setFindeee(dayC.Name, nLanguage1)
+                WEng.setFind(dayC.Name, nLanguage1)
                 WEng.setUserDB(dayC.Name, nLanguage1, nLanguage2, "dic", dayC.About)
             End If
             Return dayC

@@ -26,7 +26,7 @@ Public Class P_Search
     ''' </summary>
     Public Sub ShowMeaning(ByVal word As String)
         WEng.FindSelectedWord(word, lstMeaning, MyFirstLanguage1, MySecondLanguage2)
-        WEng.setFindeee(word, MyFirstLanguage1)
+        WEng.setFind(word, MyFirstLanguage1)
         WEng.setUserDB(word, MyFirstLanguage1, MySecondLanguage2, "history", "")
     End Sub
 

@@ -9,7 +9,7 @@ Partial Public Class SearchEngine
     ''' empty word returns at once. Any exception, such as a missing flag file or a database error,
     ''' ends the method quietly with nothing reported to the caller.
     ''' </summary>
-    Public Sub setFindeee(ByVal nWord As String, ByVal iType As nlanguages)
+    Public Sub setFind(ByVal nWord As String, ByVal iType As nlanguages)
         If nWord = "" Then Exit Sub
         Try
             If isElevated = True Then
