@@ -102,15 +102,15 @@ Public Class SearchEngineTests
     End Sub
 
     <Fact>
-    Public Sub FindEqualWordAndFindWordExsist()
+    Public Sub FindEqualWordAndFindWordExists()
         eng.FindEqualWord("wat", lis, L.English, 10, True)
         Assert.Equal({"water (v. වතුර දමනවා)", "watch (v. බලනවා)"}, Texts(lis))
         eng.FindEqualWord("ජ", lis, L.Sinhala, 10, True)
         Assert.Equal({"ජනතාව", "ජලය"}, Texts(lis))
-        Assert.True(SearchEngine.FindWordExsist("Water"))
-        Assert.False(SearchEngine.FindWordExsist("wate"))
+        Assert.True(SearchEngine.FindWordExists("Water"))
+        Assert.False(SearchEngine.FindWordExists("wate"))
         eng.AddAppend()
-        Assert.True(SearchEngine.FindWordExsist("water"))
+        Assert.True(SearchEngine.FindWordExists("water"))
     End Sub
 
     <Fact>

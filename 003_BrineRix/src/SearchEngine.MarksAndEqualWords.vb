@@ -319,7 +319,7 @@ a1:
         End If
     End Sub
 
-    Shared Function FindWordExsist(ByVal word As String) As Boolean
+    Shared Function FindWordExists(ByVal word As String) As Boolean
 
         If word <> "" And SqlError(word.Trim) = False Then
             ' CloseHandle leaves the shared connection disposed, so it is opened again here as in
