@@ -141,7 +141,7 @@ Public Class SearchEngineTests
     <Fact>
     Public Sub OwnerInfoAndGadgetWord()
         eng.UpdateInfo()
-        Assert.Equal("© Dorrator Soft Solution", eng.eg_Ownwe.OwnerName)
+        Assert.Equal("© Dorrator Soft Solution", eng.eg_Owner.OwnerName)
         Dim word As String = "gadget" & Now.Ticks
         eng.setUserGadget(word)
         Assert.Equal(1, UserCount("SELECT count(*) FROM tblGadget WHERE Gadget=@w", word))

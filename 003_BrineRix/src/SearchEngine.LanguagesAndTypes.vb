@@ -460,7 +460,7 @@ Partial Public Class SearchEngine
     ''' Fields declared without As are Object, so any value fits and no type is checked at compile
     ''' time.
     ''' </summary>
-    Public Structure sOwnwer
+    Public Structure sOwner
         Dim OwnerName
         Dim UpdateDate
         Dim OwnerInformation

@@ -423,10 +423,10 @@ Partial Public Class SearchEngine
             rowscount = ds.Tables(0).Rows.Count
             If rowscount > 0 Then
                 With ds.Tables(0)
-                    eg_Ownwe.OwnerInformation = "Database by Dorrator Soft Solution 2008-2014"
-                    eg_Ownwe.OwnerName = "© Dorrator Soft Solution"
-                    eg_Ownwe.SearchEng = "Search engine 1.0.6.0"
-                    eg_Ownwe.UpdateDate = "2014.10.28"
+                    eg_Owner.OwnerInformation = "Database by Dorrator Soft Solution 2008-2014"
+                    eg_Owner.OwnerName = "© Dorrator Soft Solution"
+                    eg_Owner.SearchEng = "Search engine 1.0.6.0"
+                    eg_Owner.UpdateDate = "2014.10.28"
                 End With
 
             End If
@@ -437,9 +437,9 @@ Partial Public Class SearchEngine
 
         Catch ex As Exception
 
-            eg_Ownwe.OwnerInformation = "Data rearrange and updating by Dorrator soft solution"
-            eg_Ownwe.OwnerName = "FDL Open Database"
-            eg_Ownwe.SearchEng = "Search engine 1.0.5.4"
+            eg_Owner.OwnerInformation = "Data rearrange and updating by Dorrator soft solution"
+            eg_Owner.OwnerName = "FDL Open Database"
+            eg_Owner.SearchEng = "Search engine 1.0.5.4"
 
         End Try
     End Sub

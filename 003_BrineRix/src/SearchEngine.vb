@@ -21,7 +21,7 @@ Partial Public Class SearchEngine
 
     Public eg_Dic As DICType
     Public eg_Clip As sClip
-    Public eg_Ownwe As sOwnwer
+    Public eg_Owner As sOwner
 
     ''' <summary>
     ''' Row i here and row i in DicTableDefini describe the same word class, so both tables must

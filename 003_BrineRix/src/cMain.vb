@@ -15,7 +15,7 @@ Imports System.Management
 Public Class cMain
     Public eg_Dic As DICType
     Public eg_Clip As sClip
-    Public eg_Ownwe As sOwnwer
+    Public eg_Owner As sOwner
     ''' <summary>
     ''' LoadDataBase replaces this object with a new connection on every call. A reference to CN
     ''' kept by a caller can therefore point at an older connection than the one later methods use.
@@ -1241,7 +1241,7 @@ rie:
         End If
     End Sub
     ''' <summary>
-    ''' Fills eg_Ownwe with fixed text when tblOwner has rows; the row contents are not read. If the
+    ''' Fills eg_Owner with fixed text when tblOwner has rows; the row contents are not read. If the
     ''' query throws, for example because the table does not exist, the alternative text is used and
     ''' UpdateDate keeps its value.
     ''' </summary>
@@ -1263,10 +1263,10 @@ rie:
             nCount = mDs.Tables(0).Rows.Count
             If nCount > 0 Then
                 With mDs.Tables(0)
-                    eg_Ownwe.OwnerInformation = "Database Arrange by Dorrator Soft Solution 2008-2014"
-                    eg_Ownwe.OwnerName = "© Dorrator Soft Solution"
-                    eg_Ownwe.SearchEng = "Search engine 1.0.5.0"
-                    eg_Ownwe.UpdateDate = "2014.07.25"
+                    eg_Owner.OwnerInformation = "Database Arrange by Dorrator Soft Solution 2008-2014"
+                    eg_Owner.OwnerName = "© Dorrator Soft Solution"
+                    eg_Owner.SearchEng = "Search engine 1.0.5.0"
+                    eg_Owner.UpdateDate = "2014.07.25"
                 End With
 
             End If
@@ -1274,9 +1274,9 @@ rie:
             mPar.Dispose()
             mDs.Dispose()
         Catch ex As Exception
-            eg_Ownwe.OwnerInformation = "Data rearrange and updating by Dorrator soft solution"
-            eg_Ownwe.OwnerName = "FDL Open Database"
-            eg_Ownwe.SearchEng = "Search engine 1.0.5.4"
+            eg_Owner.OwnerInformation = "Data rearrange and updating by Dorrator soft solution"
+            eg_Owner.OwnerName = "FDL Open Database"
+            eg_Owner.SearchEng = "Search engine 1.0.5.4"
         End Try
 
     End Sub
@@ -1355,7 +1355,7 @@ rie:
     ''' <summary>
     ''' Fields declared without As are Object; UpdateInfo fills them with text.
     ''' </summary>
-    Public Structure sOwnwer
+    Public Structure sOwner
         Public OwnerName
         Public UpdateDate
         Public OwnerInformation
