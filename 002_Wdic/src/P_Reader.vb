@@ -8,7 +8,7 @@ Public Class P_Reader
     End Sub
 
     Private Sub P_Reader_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        WEngReader.LoadViceList(Button2)
+        WEngReader.LoadVoiceList(Button2)
         TextBox1.Font = New Font("Iskoola Pota", 12)
 
 
@@ -55,7 +55,7 @@ Public Class P_Reader
         For i = 0 To Button2.DropDownItems.Count - 1
             If Button2.DropDownItems(i).Text = sel Then
                 Button2.DropDownItems(i).Select()
-                WEngReader.SetViceList(Button2.DropDownItems(i).Tag)
+                WEngReader.SetVoiceList(Button2.DropDownItems(i).Tag)
             End If
         Next
     End Sub
@@ -112,7 +112,7 @@ Public Class P_Reader
 
     Private Sub Button2_DropDownItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles Button2.DropDownItemClicked
         SelectVoice = e.ClickedItem.Tag
-        WEngReader.SetViceList(e.ClickedItem.Tag)
+        WEngReader.SetVoiceList(e.ClickedItem.Tag)
         Button2.Text = e.ClickedItem.Text
 
     End Sub
@@ -198,7 +198,7 @@ Public Class P_Reader
         For i = 0 To Button2.DropDownItems.Count - 1
             If Button2.DropDownItems(i).Text = Button2.Text Then
                 Button2.DropDownItems(i).Select()
-                WEngReader.SetViceList(Button2.DropDownItems(i).Tag)
+                WEngReader.SetVoiceList(Button2.DropDownItems(i).Tag)
             End If
 
         Next

@@ -27,7 +27,7 @@ Public Class P_Setting
 
         ' Cleared first so loading again does not duplicate the voices.
         cmbVoice.Items.Clear()
-        mAlvodor.WEngReader.LoadViceListCMB(cmbVoice)
+        mAlvodor.WEngReader.LoadVoiceListCMB(cmbVoice)
     End Sub
     ''' <summary>
     ''' Setting each control here fires its change handler, which writes the same value back to
@@ -148,10 +148,10 @@ Public Class P_Setting
 
     Private Sub cmbVoice_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbVoice.SelectedIndexChanged
         ' Index -1 happens after Items.Clear or when Text matches no item; skipping it keeps an
-        ' invalid index from reaching SetViceList.
+        ' invalid index from reaching SetVoiceList.
         If cmbVoice.SelectedIndex > -1 Then
             mAlvodor.nVoicelist = cmbVoice.Text
-            mAlvodor.WEngReader.SetViceList(cmbVoice.SelectedIndex)
+            mAlvodor.WEngReader.SetVoiceList(cmbVoice.SelectedIndex)
         End If
     End Sub
 

@@ -148,7 +148,7 @@ Public Class EnglishReader
     Public Function ExportReadEnglish(ByVal nstr As String, ByVal nvol As Integer, ByVal nRate As Integer) As Boolean
         Return ExportSpeakBtn(nstr, nvol, nRate)
     End Function
-    Public Sub LoadViceList(ByVal cb As System.Windows.Forms.ToolStripSplitButton)
+    Public Sub LoadVoiceList(ByVal cb As System.Windows.Forms.ToolStripSplitButton)
         Dim i As Integer
         LoadVoice()
         For i = 0 To VoiceCB.Count - 1
@@ -156,14 +156,14 @@ Public Class EnglishReader
             cb.DropDown.Items.Add(VoiceCB(i).ToString).Tag = i
         Next
     End Sub
-    Public Sub LoadViceListCMB(ByVal cb As System.Windows.Forms.ComboBox)
+    Public Sub LoadVoiceListCMB(ByVal cb As System.Windows.Forms.ComboBox)
         Dim i As Integer
         LoadVoice()
         For i = 0 To VoiceCB.Count - 1
             cb.Items.Add(VoiceCB(i).ToString)
         Next
     End Sub
-    Public Sub SetViceList(ByVal cb As Integer)
+    Public Sub SetVoiceList(ByVal cb As Integer)
         VoiceChangeBox(cb)
     End Sub
 End Class

@@ -958,7 +958,7 @@ rie:
     Public Function ReadEnglish(str As String, nvol As Integer, nRate As Integer) As Boolean
         Return mVoice.SpeakBtn(str, nvol, nRate)
     End Function
-    Public Sub LoadViceList(cb As ToolStripSplitButton)
+    Public Sub LoadVoiceList(cb As ToolStripSplitButton)
         mVoice.LoadVoice()
         For ix As Integer = 0 To mVoice.VoiceCB.Count - 1
             ' Tag holds the item's position in mVoice.VoiceCB.
@@ -967,14 +967,14 @@ rie:
 
     End Sub
 
-    Public Sub LoadViceListCMB(cb As Windows.Forms.ComboBox)
+    Public Sub LoadVoiceListCMB(cb As Windows.Forms.ComboBox)
         mVoice.LoadVoice()
         For ix As Integer = 0 To mVoice.VoiceCB.Count - 1
             cb.Items.Add(mVoice.VoiceCB(ix).ToString)
         Next
 
     End Sub
-    Public Sub SetViceList(cb As Integer)
+    Public Sub SetVoiceList(cb As Integer)
         mVoice.VoiceChangeBox(cb)
     End Sub
     ''' <summary>
