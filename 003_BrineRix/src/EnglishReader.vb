@@ -163,7 +163,7 @@ Public Class EnglishReader
             cb.Items.Add(VoiceCB(i).ToString)
         Next
     End Sub
-    Public Sub SetVoiceList(ByVal cb As Integer)
-        VoiceChangeBox(cb)
+    Public Sub SetVoiceList(ByVal voiceIndex As Integer)
+        VoiceChangeBox(voiceIndex)
     End Sub
 End Class

@@ -974,8 +974,8 @@ rie:
         Next
 
     End Sub
-    Public Sub SetVoiceList(cb As Integer)
-        mVoice.VoiceChangeBox(cb)
+    Public Sub SetVoiceList(voiceIndex As Integer)
+        mVoice.VoiceChangeBox(voiceIndex)
     End Sub
     ''' <summary>
     ''' Returns True only when the whole string equals one of these ten characters. A longer text
