@@ -16,8 +16,8 @@ Partial Public Class SearchEngine
     ''' </summary>
     Public Shared OSPath As String = My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe"
     Public Shared HKEYCU As String = "HKEY_CURRENT_USER\Software\Dorrator Soft Solution\" & OSName
-    Public Shared ManufactutePath As String = My.Computer.FileSystem.SpecialDirectories.ProgramFiles.ToString & "\Dorrator Soft Solution"
-    Public Shared ManufactutePathx86 As String = My.Computer.FileSystem.SpecialDirectories.ProgramFiles.ToString & " (x86)\Dorrator Soft Solution"
+    Public Shared ManufacturePath As String = My.Computer.FileSystem.SpecialDirectories.ProgramFiles.ToString & "\Dorrator Soft Solution"
+    Public Shared ManufacturePathx86 As String = My.Computer.FileSystem.SpecialDirectories.ProgramFiles.ToString & " (x86)\Dorrator Soft Solution"
     Public Shared isElevated As Boolean = True
     ''' <summary>
     ''' The connections are shared by every SearchEngine instance. Opening or closing one affects
@@ -101,27 +101,27 @@ Partial Public Class SearchEngine
                 Next
 
             Next
-            ' ZALVINIA is always ManufactutePath. Only "64-Bit", in any letter case, points TSSx86
-            ' at ManufactutePathx86; an empty value, "32-Bit", any other text and an exception all
-            ' use ManufactutePath.
+            ' ZALVINIA is always ManufacturePath. Only "64-Bit", in any letter case, points TSSx86
+            ' at ManufacturePathx86; an empty value, "32-Bit", any other text and an exception all
+            ' use ManufacturePath.
             If myValue = "" Then
                 ' The values go under HKEY_CURRENT_USER\Environment, so they are per-user
                 ' environment variables and the user can write them without elevation.
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufactutePath, RegistryValueKind.String)
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufactutePath, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufacturePath, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufacturePath, RegistryValueKind.String)
             ElseIf String.Equals(myValue, "64-Bit", StringComparison.OrdinalIgnoreCase) Then
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufactutePath, RegistryValueKind.String)
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufactutePathx86, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufacturePath, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufacturePathx86, RegistryValueKind.String)
             ElseIf myValue = "32-Bit" Then
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufactutePath, RegistryValueKind.String)
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufactutePath, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufacturePath, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufacturePath, RegistryValueKind.String)
             Else
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufactutePath, RegistryValueKind.String)
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufactutePath, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufacturePath, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufacturePath, RegistryValueKind.String)
             End If
         Catch ex As Exception
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufactutePath, RegistryValueKind.String)
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufactutePath, RegistryValueKind.String)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufacturePath, RegistryValueKind.String)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufacturePath, RegistryValueKind.String)
         End Try
     End Sub
 

@@ -62,8 +62,8 @@ Public Class cMain
     ''' construction.
     ''' </summary>
     Public isElevated As Boolean = True
-    Private ManufactutePath As String = My.Computer.FileSystem.SpecialDirectories.ProgramFiles.ToString & "\Dorrator Soft Solution"
-    Private ManufactutePathx86 As String = My.Computer.FileSystem.SpecialDirectories.ProgramFiles.ToString & "(x86)\Dorrator Soft Solution"
+    Private ManufacturePath As String = My.Computer.FileSystem.SpecialDirectories.ProgramFiles.ToString & "\Dorrator Soft Solution"
+    Private ManufacturePathx86 As String = My.Computer.FileSystem.SpecialDirectories.ProgramFiles.ToString & "(x86)\Dorrator Soft Solution"
 
     ''' <summary>
     ''' Any failure to start the browser is ignored.
@@ -2705,7 +2705,7 @@ rie:
     ''' <summary>
     ''' Besides the database copy, writes the user environment values ZALVINIA and TSSx86 under
     ''' HKEY_CURRENT_USER\Environment. Only when WMI reports "64-Bit" does TSSx86 get
-    ''' ManufactutePathx86. Any other text, an empty value or a WMI error writes ManufactutePath to
+    ''' ManufacturePathx86. Any other text, an empty value or a WMI error writes ManufacturePath to
     ''' both. Processes started afterwards read these values; the running process's environment does
     ''' not change.
     ''' </summary>
@@ -2730,21 +2730,21 @@ rie:
             Next
             ' osArch starts as "32-Bit", so it is empty only when WMI returns an empty value.
             If osArch = "" Then
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufactutePath, RegistryValueKind.String)
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufactutePath, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufacturePath, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufacturePath, RegistryValueKind.String)
             ElseIf osArch = "64-Bit" Then
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufactutePath, RegistryValueKind.String)
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufactutePathx86, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufacturePath, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufacturePathx86, RegistryValueKind.String)
             ElseIf osArch = "32-Bit" Then
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufactutePath, RegistryValueKind.String)
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufactutePath, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufacturePath, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufacturePath, RegistryValueKind.String)
             Else
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufactutePath, RegistryValueKind.String)
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufactutePath, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufacturePath, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufacturePath, RegistryValueKind.String)
             End If
         Catch ex As Exception
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufactutePath, RegistryValueKind.String)
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufactutePath, RegistryValueKind.String)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufacturePath, RegistryValueKind.String)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufacturePath, RegistryValueKind.String)
         End Try
     End Sub
 
