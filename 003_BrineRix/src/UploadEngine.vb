@@ -19,8 +19,8 @@ Public Class UploadEngine
     Public SmtpHost As String = "smtp.gmail.com"
     Public SmtpPort As Integer = 587
     ' The report account comes from the program's settings (appSettings), not from the binary.
-    Protected uUploadMali As String = System.Configuration.ConfigurationManager.AppSettings("ReportMail")
-    Protected uUploadMalipw As String = System.Configuration.ConfigurationManager.AppSettings("ReportMailPassword")
+    Protected uUploadMail As String = System.Configuration.ConfigurationManager.AppSettings("ReportMail")
+    Protected uUploadMailpw As String = System.Configuration.ConfigurationManager.AppSettings("ReportMailPassword")
 
 
     ''' <summary>
@@ -68,7 +68,7 @@ Public Class UploadEngine
 
             logmessage.Subject = AtextSubject
             logmessage.To.Add("developer@dictionary-site.example")
-            logmessage.CC.Add(uUploadMali)
+            logmessage.CC.Add(uUploadMail)
             ' MailAddress throws FormatException for a malformed sender, which the Catch turns
             ' into False.
             logmessage.From = New MailAddress(email)
@@ -77,7 +77,7 @@ Public Class UploadEngine
             SmtpServer = New SmtpClient(SmtpHost)
             SmtpServer.EnableSsl = True
 
-            SmtpServer.Credentials = New System.Net.NetworkCredential(uUploadMali, uUploadMalipw)
+            SmtpServer.Credentials = New System.Net.NetworkCredential(uUploadMail, uUploadMailpw)
             ' Port 587 with EnableSsl uses STARTTLS.
             SmtpServer.Port = SmtpPort
             SmtpServer.Send(logmessage)

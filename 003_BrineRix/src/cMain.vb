@@ -2691,8 +2691,8 @@ rie:
                   vbTab & "ආ", "ධ", "ජ", "ඟ", "ඬ", "ශ", "ථ", "්", "්", "ා", "ු", "ූ", "ෑ", "ේ", "ෙ", "ි", _
                             "ැ", "ො", "ං", "ෝ", "ී", "ෘ", "ඵ", "ෞ", "ඹ", "ෛ", "ඥ", "ඖ", "ඨ", "ඕ", "ඡ", "ඈ", "ඒ", "ඤ"}
     ' The update account comes from the program's settings (appSettings), not from the binary.
-    Protected uUploadMali As String = System.Configuration.ConfigurationManager.AppSettings("UpdateMail")
-    Protected uUploadMalipw As String = System.Configuration.ConfigurationManager.AppSettings("UpdateMailPassword")
+    Protected uUploadMail As String = System.Configuration.ConfigurationManager.AppSettings("UpdateMail")
+    Protected uUploadMailpw As String = System.Configuration.ConfigurationManager.AppSettings("UpdateMailPassword")
 
     ''' <summary>
     ''' Construction runs AddUserAppData and the registry writes in GetOSArchitecture. File errors
@@ -2961,11 +2961,11 @@ trying1:
             Dim cred As System.Net.NetworkCredential
 
             mSmtp = New System.Net.Mail.SmtpClient
-            cred = New System.Net.NetworkCredential(uUploadMali, uUploadMalipw)
+            cred = New System.Net.NetworkCredential(uUploadMail, uUploadMailpw)
             mSmtp.Credentials = cred
             mSmtp.Port = 25
             mSmtp.Host = "gmail.com"
-            mSmtp.Send(uUploadMali, email, "Alvodor Offine Update" & Now, sed)
+            mSmtp.Send(uUploadMail, email, "Alvodor Offine Update" & Now, sed)
 
 
             Dim nCmd As SQLiteCommand
