@@ -550,7 +550,7 @@ Partial Public Class SearchEngine
                                         nC += 1
 
                                         If xZ = 0 Then
-                                            eg_Clip.nnSubTextSpeaker = String.Concat(nAddress(0), " " & "subjective" & " ", DicTableDefini(X, 0))
+                                            eg_Clip.nSubTextSpeaker = String.Concat(nAddress(0), " " & "subjective" & " ", DicTableDefini(X, 0))
                                         End If
                                     End If
                                 Next xZ
@@ -567,7 +567,7 @@ Partial Public Class SearchEngine
                         Dim nCluiptext As String = LCase(nCurentSinhala)
                         Dim nSinhala As String = nlayer.ToString
                         Dim nSpeakerText As String = CStr(eg_Clip.nClipText)
-                        Dim nSpeakerSub_Text As String = eg_Clip.nnSubTextSpeaker.ToString
+                        Dim nSpeakerSub_Text As String = eg_Clip.nSubTextSpeaker.ToString
 
                         If toEnglish = True Then
                             nCluiptext = LCase(nlayer.ToString)

@@ -639,7 +639,7 @@ Partial Public Class SearchEngine
         Dim nAddreName
         Dim nAddreInt
         Dim nSpeakerText
-        Dim nnSubTextSpeaker
+        Dim nSubTextSpeaker
     End Structure
 
 #Region "Event"

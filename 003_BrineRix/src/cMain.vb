@@ -1374,7 +1374,7 @@ rie:
         Public nAddreName
         Public nAddreInt
         Public nSpeakerText
-        Public nnSubTextSpeaker
+        Public nSubTextSpeaker
     End Structure
 
     Public Structure WdicCounting
@@ -2319,7 +2319,7 @@ rie:
                                     eg_Clip.nAddreInt = DicTable(LoopCounter, 1)
 
                                     eg_Clip.nFirstTExt = AddreName & ElistName(0)
-                                    eg_Clip.nnSubTextSpeaker = ElistName(0)
+                                    eg_Clip.nSubTextSpeaker = ElistName(0)
                                 ElseIf UBound(ElistName) > 0 Then
                                     For ix = 0 To CShort(UBound(ElistName))
                                         eg_Clip.nSubText = AddreName & ElistName(ix)
@@ -2335,7 +2335,7 @@ rie:
                         mLangx = LCase(mLangColumn)
                         mTextx = CType(nlayer, System.Enum).ToString()
                         mAInTextx = CStr(eg_Clip.nClipText)
-                        mATextx = eg_Clip.nnSubTextSpeaker.ToString
+                        mATextx = eg_Clip.nSubTextSpeaker.ToString
                         If nTopEng = True Then
                             mLangx = LCase(CType(nlayer, System.Enum).ToString())
                             mTextx = "English"
@@ -2586,7 +2586,7 @@ rie:
                                     eg_Clip.nAddreName = DicTable(LoopCounter, 0)
                                     eg_Clip.nAddreInt = DicTable(LoopCounter, 1)
                                     eg_Clip.nFirstTExt = AddreName & ElistName(0)
-                                    eg_Clip.nnSubTextSpeaker = ElistName(0)
+                                    eg_Clip.nSubTextSpeaker = ElistName(0)
                                 ElseIf UBound(ElistName) > 0 Then
                                     For ix = 0 To CShort(UBound(ElistName))
                                         eg_Clip.nSubText = AddreName & ElistName(ix)
@@ -2600,7 +2600,7 @@ rie:
                         mLangx = LCase(mLangColumn)
                         mTextx = CType(nlayer, System.Enum).ToString()
                         mAInTextx = CStr(eg_Clip.nClipText)
-                        mATextx = eg_Clip.nnSubTextSpeaker.ToString
+                        mATextx = eg_Clip.nSubTextSpeaker.ToString
                         If toEnglish = True Then
                             mLangx = LCase(CType(nlayer, System.Enum).ToString())
                             mTextx = "English"
