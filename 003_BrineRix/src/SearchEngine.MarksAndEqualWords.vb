@@ -66,10 +66,10 @@ a1:
     ''' The value is cut, not rounded, to at most two decimals: 12.3456 gives "12.34%", 12.5 gives
     ''' "12.5%" and 12 gives "12%".
     ''' </summary>
-    Public Shared Function toPercent(ByVal nStr As Double) As String
+    Public Shared Function toPercent(ByVal nValue As Double) As String
         ' The value is written with a dot and no exponent in every culture. Text without a dot is
         ' returned whole with "%" added.
-        Dim nText As String = nStr.ToString("0.###############", Globalization.CultureInfo.InvariantCulture)
+        Dim nText As String = nValue.ToString("0.###############", Globalization.CultureInfo.InvariantCulture)
         If nText.Contains(".") Then
             Dim nCount As Integer = nText.Length
             Dim nSp() As String = nText.Split(".")

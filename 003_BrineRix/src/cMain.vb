@@ -2873,15 +2873,15 @@ trying1:
     ''' 50 gives "50%". It looks for ".", so under a culture that writes decimals with a comma, the
     ''' full number is returned with "%".
     ''' </summary>
-    Public Function toPercent(ByVal nStr As Double) As String
+    Public Function toPercent(ByVal nValue As Double) As String
         Dim tList() As String
         Dim mMax, Minnum As Integer
-        If nStr.ToString.Contains(".") = True Then
+        If nValue.ToString.Contains(".") = True Then
             Dim tash As Char() = {"."}
 
 
-            Minnum = nStr.ToString.Length
-            tList = nStr.ToString.Split(tash)
+            Minnum = nValue.ToString.Length
+            tList = nValue.ToString.Split(tash)
             mMax = tList(1).Length
             If mMax > 2 Then
                 Return tList(0) & "." & tList(1).Remove(2, tList(1).Length - 2) & "%"
@@ -2889,7 +2889,7 @@ trying1:
                 Return tList(0) & "." & tList(1).Remove(mMax, tList(1).Length - mMax) & "%"
             End If
         Else
-            Return nStr & "%"
+            Return nValue & "%"
         End If
     End Function
     ''' <summary>
