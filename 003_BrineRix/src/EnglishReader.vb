@@ -107,7 +107,7 @@ Public Class EnglishReader
     ''' voice here.
     ''' </summary>
     Public Function ExportSpeakBtn(ByVal MainTxtBox As String, ByVal nVolume As Integer, ByVal nRate As Integer) As Boolean
-        Dim nSpeedFormat, nBrowser As Object
+        Dim nFileStream, nFileVoice As Object
         Try
             If MainTxtBox = "" Then Exit Function
             Dim SFD As New SaveFileDialog
@@ -116,24 +116,24 @@ Public Class EnglishReader
             SFD.FilterIndex = 2
             SFD.RestoreDirectory = True
             If SFD.ShowDialog = Windows.Forms.DialogResult.OK Then
-                nSpeedFormat = CreateObject("SAPI.SpFileStream")
-                nSpeedFormat.Format.Type = 39
-                nSpeedFormat.Open(SFD.FileName, 3)
+                nFileStream = CreateObject("SAPI.SpFileStream")
+                nFileStream.Format.Type = SpeechLib.SpeechAudioFormatType.SAFT48kHz16BitStereo
+                nFileStream.Open(SFD.FileName, 3)
 
-                nBrowser = CreateObject("SAPI.SpVoice")
-                nBrowser.Volume = nVolume
-                nBrowser.Rate = nRate
-                nBrowser.Voice = nBrowser.GetVoices.Item(SelectVoice)
-                nBrowser.AudioOutputStream = nSpeedFormat
-                nBrowser.Speak(MainTxtBox)
-                nSpeedFormat.Close()
+                nFileVoice = CreateObject("SAPI.SpVoice")
+                nFileVoice.Volume = nVolume
+                nFileVoice.Rate = nRate
+                nFileVoice.Voice = nFileVoice.GetVoices.Item(SelectVoice)
+                nFileVoice.AudioOutputStream = nFileStream
+                nFileVoice.Speak(MainTxtBox)
+                nFileStream.Close()
                 Return True
             Else
                 Return False
             End If
 
         Catch ex As Exception
-            If nSpeedFormat IsNot Nothing Then nSpeedFormat.Close()
+            If nFileStream IsNot Nothing Then nFileStream.Close()
             Throw
         End Try
     End Function
