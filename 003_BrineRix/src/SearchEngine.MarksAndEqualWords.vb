@@ -82,9 +82,8 @@ a1:
     End Function
     Sub updateOriginalDB(ByVal nsql As String)
         If BugMode = False Then
-            ' State 0 is Closed, so the second connection opens on first use. In BugMode nothing
-            ' is written.
-            If CN2.State = 0 Then LoadDataBase2()
+            ' The second connection opens on first use. In BugMode nothing is written.
+            If CN2.State = ConnectionState.Closed Then LoadDataBase2()
             Dim cm5 As New SQLiteCommand(nsql, CN2)
             ' nsql runs exactly as given, with no parameters.
             cm5.ExecuteNonQuery()
