@@ -145,7 +145,7 @@ Partial Public Class SearchEngine
             Case nlanguages.Chinese
                 ColumnName = "Chinese"
                 strSql = "SELECT " & ColumnName & " FROM (Chinese_English);"
-            Case nlanguages.ENGLISH
+            Case nlanguages.English
                 ColumnName = "ENGLISH"
                 strSql = "SELECT " & ColumnName & " FROM (English_Sinhala);"
             Case nlanguages.French
@@ -169,7 +169,7 @@ Partial Public Class SearchEngine
             Case nlanguages.Korean
                 ColumnName = "Korean"
                 strSql = "SELECT " & ColumnName & " FROM (Korean_English);"
-            Case nlanguages.SINHALA
+            Case nlanguages.Sinhala
                 ColumnName = "SINHALA"
                 strSql = "SELECT " & ColumnName & " FROM (Sinhala_English);"
             Case nlanguages.Spanish
@@ -324,7 +324,7 @@ Partial Public Class SearchEngine
                     cmd.CommandText = "SELECT * FROM (English_Arabic) Where (English) = @Word;"
                 Case nlanguages.Chinese
                     cmd.CommandText = "SELECT * FROM (English_Chinese) Where (English) = @Word;"
-                Case nlanguages.ENGLISH
+                Case nlanguages.English
                     ' ENGLISH reads the same English_Sinhala table as SINHALA.
                     cmd.CommandText = "SELECT * FROM (English_Sinhala) Where (English) = @Word;"
                 Case nlanguages.French
@@ -341,7 +341,7 @@ Partial Public Class SearchEngine
                     cmd.CommandText = "SELECT * FROM (English_Japanese) Where (English) = @Word;"
                 Case nlanguages.Korean
                     cmd.CommandText = "SELECT * FROM (English_Korean) Where (English) = @Word;"
-                Case nlanguages.SINHALA
+                Case nlanguages.Sinhala
                     cmd.CommandText = "SELECT * FROM (English_Sinhala) Where (English) = @Word;"
                 Case nlanguages.Spanish
                     cmd.CommandText = "SELECT * FROM (English_Spanish) Where (English) = @Word;"
