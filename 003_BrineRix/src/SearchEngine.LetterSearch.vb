@@ -16,12 +16,12 @@ Partial Public Class SearchEngine
         Dim sText As String
         Dim EXIT_SEARCH As Integer
         Dim sour As String
-        Dim FieldName As String
+        Dim TableName As String
         Dim ISOSingleWord As Boolean
         Dim IsoStartsWith As Boolean
         Dim nWIndex As Integer
         Dim nLangRecord As Integer
-        Dim nSourceLang As String
+        Dim nFirstMatch As String
         Dim i As Integer
 
         ' An empty word returns before the list is cleared and before any event is raised.
@@ -64,7 +64,7 @@ Partial Public Class SearchEngine
         n = UBound(strWords)
         EXIT_SEARCH = 0
         sour = ""
-        FieldName = ""
+        TableName = ""
         For nIndex = 0 To n
             ' Reset for each word. nWIndex counts the queries run for this word and sets how many
             ' characters the next stem drops. LineCount counts passes through regenerate2.
@@ -327,103 +327,103 @@ RunQuerys:
             Select Case nLang
                 Case nlanguages.Arabic
                     sour = "Arabic"
-                    FieldName = "[Arabic_English]"
+                    TableName = "[Arabic_English]"
                 Case nlanguages.Chinese
                     sour = "Chinese"
-                    FieldName = "[Chinese_English]"
+                    TableName = "[Chinese_English]"
                 Case nlanguages.English
                     Select Case nSearchLang
                         Case nlanguages.Arabic
                             sour = "ENGLISH"
-                            FieldName = "[English_Arabic]"
+                            TableName = "[English_Arabic]"
                         Case nlanguages.Chinese
                             sour = "ENGLISH"
-                            FieldName = "[English_Chinese]"
+                            TableName = "[English_Chinese]"
                         Case nlanguages.French
                             sour = "ENGLISH"
-                            FieldName = "[English_French]"
+                            TableName = "[English_French]"
                         Case nlanguages.German
                             sour = "ENGLISH"
-                            FieldName = "[English_German]"
+                            TableName = "[English_German]"
                         Case nlanguages.Hindi
                             STR_SQL = "SELECT ENGLISH FROM [English_Hindi] Where [ENGLISH]" & sWhereClause & ";"
                             sour = "ENGLISH"
-                            FieldName = "[English_Hindi]"
+                            TableName = "[English_Hindi]"
                         Case nlanguages.Indonesian
                             sour = "ENGLISH"
-                            FieldName = "[English_Indonesian]"
+                            TableName = "[English_Indonesian]"
                         Case nlanguages.Italian
                             sour = "ENGLISH"
-                            FieldName = "[English_Italian]"
+                            TableName = "[English_Italian]"
                         Case nlanguages.Japanese
                             sour = "ENGLISH"
-                            FieldName = "[English_Japanese]"
+                            TableName = "[English_Japanese]"
                         Case nlanguages.Korean
                             sour = "ENGLISH"
-                            FieldName = "[English_Korean]"
+                            TableName = "[English_Korean]"
                         Case nlanguages.Sinhala
                             sour = "ENGLISH"
-                            FieldName = "[English_Sinhala]"
+                            TableName = "[English_Sinhala]"
                         Case nlanguages.Spanish
                             sour = "ENGLISH"
-                            FieldName = "[English_Spanish]"
+                            TableName = "[English_Spanish]"
                         Case nlanguages.Tamil
                             sour = "ENGLISH"
-                            FieldName = "[English_Tamil]"
+                            TableName = "[English_Tamil]"
                         Case nlanguages.Telugu
                             sour = "ENGLISH"
-                            FieldName = "[English_Telugu]"
+                            TableName = "[English_Telugu]"
                         Case nlanguages.Urdu
                             sour = "ENGLISH"
-                            FieldName = "[English_Urdu]"
+                            TableName = "[English_Urdu]"
                         ' An English-to-English search reads the English column of the
                         ' English_Sinhala table.
                         Case nlanguages.English
                             sour = "ENGLISH"
-                            FieldName = "[English_Sinhala]"
+                            TableName = "[English_Sinhala]"
                     End Select
                 Case nlanguages.French
                     sour = "French"
-                    FieldName = "[French_English]"
+                    TableName = "[French_English]"
                 Case nlanguages.German
                     sour = "German"
-                    FieldName = "[German_English]"
+                    TableName = "[German_English]"
                 Case nlanguages.Hindi
                     sour = "Hindi"
-                    FieldName = "[Hindi_English]"
+                    TableName = "[Hindi_English]"
                 Case nlanguages.Indonesian
                     sour = "Indonesian"
-                    FieldName = "[Indonesian_English]"
+                    TableName = "[Indonesian_English]"
                 Case nlanguages.Italian
                     sour = "Italian"
-                    FieldName = "[Italian_English]"
+                    TableName = "[Italian_English]"
                 Case nlanguages.Japanese
                     sour = "Japanese"
-                    FieldName = "[Japanese_English]"
+                    TableName = "[Japanese_English]"
                 Case nlanguages.Korean
                     sour = "Korean"
-                    FieldName = "[Korean_English]"
+                    TableName = "[Korean_English]"
                 Case nlanguages.Sinhala
                     sour = "SINHALA"
-                    FieldName = "[Sinhala_English]"
+                    TableName = "[Sinhala_English]"
                 Case nlanguages.Spanish
                     sour = "Spanish"
-                    FieldName = "[Spanish_English]"
+                    TableName = "[Spanish_English]"
                 Case nlanguages.Tamil
                     sour = "Tamil"
-                    FieldName = "[Tamil_English]"
+                    TableName = "[Tamil_English]"
                 Case nlanguages.Telugu
                     sour = "Telugu"
-                    FieldName = "[Telugu_English]"
+                    TableName = "[Telugu_English]"
                 Case nlanguages.Urdu
                     sour = "Urdu"
-                    FieldName = "[Urdu_English]"
+                    TableName = "[Urdu_English]"
             End Select
 
-            ' Example: sour "ENGLISH", FieldName "[English_French]", pattern "First", word "run"
+            ' Example: sour "ENGLISH", TableName "[English_French]", pattern "First", word "run"
             ' and nViewCount 20 give SELECT ENGLISH FROM [English_French] WHERE ENGLISH LIKE
             ' 'run%' LIMIT 0,20;
-            STR_SQL = "SELECT " & sour & " FROM " & FieldName & " WHERE " & sour & sWhereClause & " LIMIT 0," & nViewCount & ";"
+            STR_SQL = "SELECT " & sour & " FROM " & TableName & " WHERE " & sour & sWhereClause & " LIMIT 0," & nViewCount & ";"
 
             cmd.CommandText = STR_SQL
             cmd.Connection = CN
@@ -435,9 +435,9 @@ RunQuerys:
             If Running > 0 Then
                 nLangRecord = 1
                 ' Only the first row is used for a multi-word result.
-                nSourceLang = ENcodeMark(ds.Tables(0).Rows(0).Item(0).ToString, nLang)
+                nFirstMatch = ENcodeMark(ds.Tables(0).Rows(0).Item(0).ToString, nLang)
                 ' An empty decoded match counts as a miss and retries with a shorter stem.
-                If nSourceLang.Length = 0 Or nSourceLang = "" Then GoTo regenerate
+                If nFirstMatch.Length = 0 Or nFirstMatch = "" Then GoTo regenerate
 
                 If ISOSingleWord = False Then
                     EXIT_SEARCH = 0
@@ -446,12 +446,12 @@ RunQuerys:
                     ' each match is listed once. Example: for "ice cream", both passes query the
                     ' whole phrase, and the second finds the first's match.
                     For i = 0 To WordList.Length - 1
-                        If nSourceLang = WordList(i) Then IsExists = True
+                        If nFirstMatch = WordList(i) Then IsExists = True
                     Next
                     If IsExists = True Then
                         WordList(nIndex) = ""
                     Else
-                        WordList(nIndex) = nSourceLang
+                        WordList(nIndex) = nFirstMatch
                     End If
                 Else
                     nLangRecord = 1
