@@ -185,7 +185,6 @@ Partial Public Class SearchEngine
             Dim ds4 As New DataSet
 
             Dim sSQLCMD As String
-            sSQLCMD = ""
 
             If iState = "history" Then
                 sSQLCMD = "SELECT * FROM tblWords WHERE nCategory=@nCategory ORDER BY nCount DESC;"
@@ -390,7 +389,6 @@ Partial Public Class SearchEngine
             MyRows1 = ds4.Tables(0).Rows.Count
             If MyRows1 > 0 Then
                 Dim sInsert1 As String
-                sInsert1 = ""
                 ' The long date text in nTime means several saves on one day leave the same value.
                 sInsert1 = "UPDATE tblWords SET nWord=@nWord,nFistLan='" & CType(iFirstLan, Integer) & "',nSecondLan='" & CType(iSecondLan, Integer) & "',[Image]=@Img,nTime='" & Now.ToLongDateString & "',nCount= nCount+1,nCategory=@nCategory WHERE nWord=@nWord AND nCategory=@nCategory;"
                 Dim dbparam1 As New SQLiteParameter
@@ -408,7 +406,6 @@ Partial Public Class SearchEngine
                 cmdInsert1.Dispose()
             Else
                 Dim sInsert1 As String
-                sInsert1 = ""
                 sInsert1 = "Insert Into tblWords(nWord,nFistLan,nSecondLan,[Image],nTime,nCount,nCategory) Values(@nWord,'" & CType(iFirstLan, Integer) & "','" & CType(iSecondLan, Integer) & "',@Img,'" & Now.ToLongDateString & "',1,@nCategory);"
                 Dim dbparam1 As New SQLiteParameter
                 dbparam1.DbType = DbType.Binary
@@ -446,7 +443,6 @@ Partial Public Class SearchEngine
                 da4 = New System.Data.SQLite.SQLiteDataAdapter
                 Dim ds4 As New DataSet
                 Dim sInsert1 As String
-                sInsert1 = ""
                 sInsert1 = "Insert Into tblGadget(Gadget) Values(@Gadget);"
                 Dim cmdInsert1 As SQLiteCommand
                 cmdInsert1 = New SQLiteCommand(sInsert1, CNu)

@@ -457,8 +457,7 @@ RunQuerys:
                     nLangRecord = 1
                     EXIT_SEARCH = 1
                     For i = 0 To Running - 1
-                        Dim SourceWord As String = ""
-                        SourceWord = ENcodeMark(ds.Tables(0).Rows(i).Item(0).ToString, nLang) & ""
+                        Dim SourceWord As String = ENcodeMark(ds.Tables(0).Rows(i).Item(0).ToString, nLang) & ""
                         Dim WordListSplit() As String
                         ' One row can hold several entries separated by " | ". Each entry becomes
                         ' its own item with image index 2.
@@ -468,8 +467,7 @@ RunQuerys:
                             ' Progress is by row, not by entry. Example: 5 rows, row 2 gives 2 / 4
                             ' * 100 = 50. One row is the whole search: 100.
                             Dim percent As Double = If(Running = 1, 100, (i / (Running - 1)) * 100)
-                            Dim r As Object = toPercent(percent)
-                            RaiseEvent onSearchWord(r, WordListSplit(y))
+                            RaiseEvent onSearchWord(toPercent(percent), WordListSplit(y))
                         Next
                     Next
                     ' A single word makes one pass, so this ends the search.

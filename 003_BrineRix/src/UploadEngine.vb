@@ -56,8 +56,7 @@ Public Class UploadEngine
             My.Application.Info.Version.Build,
             My.Application.Info.Version.Revision)
 
-            Dim Amessage As String = ""
-            Amessage = appOs & " - Problem -------------" & vbNewLine
+            Dim Amessage As String = appOs & " - Problem -------------" & vbNewLine
             Amessage = Amessage & "Version :" & version & vbNewLine
             Amessage = Amessage & "OS :" & nos & vbNewLine
             Amessage = Amessage & "Problem is :" & Problem & vbNewLine
