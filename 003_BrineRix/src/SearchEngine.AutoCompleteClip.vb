@@ -378,14 +378,14 @@ Partial Public Class SearchEngine
                 Dim SqlDa As New SQLiteDataAdapter
                 Dim Ds As New DataSet
 
-                Dim nCurentSinhala As String = "ENGLISH"
+                Dim nWordColumn As String = "ENGLISH"
 
                 Select Case nlayer
                     Case nlanguages.Arabic
                         If toEnglish = True Then
                             nsql = "SELECT * FROM (English_Arabic) Where (ENGLISH) LIKE @word;"
                         Else
-                            nCurentSinhala = "Arabic"
+                            nWordColumn = "Arabic"
                             nsql = "SELECT * FROM (Arabic_English) Where (Arabic) LIKE @word;"
                         End If
                         mClipCount += 1
@@ -393,7 +393,7 @@ Partial Public Class SearchEngine
                         If toEnglish = True Then
                             nsql = "SELECT * FROM (English_Chinese) Where (ENGLISH) LIKE @word;"
                         Else
-                            nCurentSinhala = "Chinese"
+                            nWordColumn = "Chinese"
                             nsql = "SELECT * FROM (Chinese_English) Where (Chinese) LIKE @word;"
                         End If
                         mClipCount += 1
@@ -401,7 +401,7 @@ Partial Public Class SearchEngine
                         If toEnglish = True Then
                             nsql = "SELECT * FROM (English_Sinhala) Where (ENGLISH) LIKE @word;"
                         Else
-                            nCurentSinhala = "Sinhala"
+                            nWordColumn = "Sinhala"
                             nsql = "SELECT * FROM (Sinhala_English) Where (SINHALA) LIKE @word;"
                         End If
                         mClipCount += 1
@@ -409,7 +409,7 @@ Partial Public Class SearchEngine
                         If toEnglish = True Then
                             nsql = "SELECT * FROM (English_French) Where (ENGLISH) LIKE @word;"
                         Else
-                            nCurentSinhala = "French"
+                            nWordColumn = "French"
                             nsql = "SELECT * FROM (French_English) Where (French) LIKE @word;"
                         End If
                         mClipCount += 1
@@ -417,7 +417,7 @@ Partial Public Class SearchEngine
                         If toEnglish = True Then
                             nsql = "SELECT * FROM (English_German) Where (ENGLISH) LIKE @word;"
                         Else
-                            nCurentSinhala = "German"
+                            nWordColumn = "German"
                             nsql = "SELECT * FROM (German_English) Where (German) LIKE @word;"
                         End If
                         mClipCount += 1
@@ -425,7 +425,7 @@ Partial Public Class SearchEngine
                         If toEnglish = True Then
                             nsql = "SELECT * FROM (English_Hindi) Where (ENGLISH) LIKE @word;"
                         Else
-                            nCurentSinhala = "Hindi"
+                            nWordColumn = "Hindi"
                             nsql = "SELECT * FROM (Hindi_English) Where (Hindi) LIKE @word;"
                         End If
                         mClipCount += 1
@@ -433,7 +433,7 @@ Partial Public Class SearchEngine
                         If toEnglish = True Then
                             nsql = "SELECT * FROM (English_Indonesian) Where (ENGLISH) LIKE @word;"
                         Else
-                            nCurentSinhala = "Indonesian"
+                            nWordColumn = "Indonesian"
                             nsql = "SELECT * FROM (Indonesian_English) Where (Indonesian) LIKE @word;"
                         End If
                         mClipCount += 1
@@ -441,7 +441,7 @@ Partial Public Class SearchEngine
                         If toEnglish = True Then
                             nsql = "SELECT * FROM (English_Italian) Where (ENGLISH) LIKE @word;"
                         Else
-                            nCurentSinhala = "Italian"
+                            nWordColumn = "Italian"
                             nsql = "SELECT * FROM (Italian_English) Where (Italian) LIKE @word;"
                         End If
                         mClipCount += 1
@@ -449,7 +449,7 @@ Partial Public Class SearchEngine
                         If toEnglish = True Then
                             nsql = "SELECT * FROM (English_Japanese) Where (ENGLISH) LIKE @word;"
                         Else
-                            nCurentSinhala = "Japanese"
+                            nWordColumn = "Japanese"
                             nsql = "SELECT * FROM (Japanese_English) Where (Japanese) LIKE @word;"
                         End If
                         mClipCount += 1
@@ -457,7 +457,7 @@ Partial Public Class SearchEngine
                         If toEnglish = True Then
                             nsql = "SELECT * FROM (English_Korean) Where (ENGLISH) LIKE @word;"
                         Else
-                            nCurentSinhala = "Korean"
+                            nWordColumn = "Korean"
                             nsql = "SELECT * FROM (Korean_English) Where (Korean) LIKE @word;"
                         End If
                         mClipCount += 1
@@ -465,7 +465,7 @@ Partial Public Class SearchEngine
                         If toEnglish = True Then
                             nsql = "SELECT * FROM (English_Sinhala) Where (ENGLISH) LIKE @word;"
                         Else
-                            nCurentSinhala = "SINHALA"
+                            nWordColumn = "SINHALA"
                             nsql = "SELECT * FROM (Sinhala_English) Where (SINHALA) LIKE @word;"
                         End If
                         mClipCount += 1
@@ -473,7 +473,7 @@ Partial Public Class SearchEngine
                         If toEnglish = True Then
                             nsql = "SELECT * FROM (English_Spanish) Where (ENGLISH) LIKE @word;"
                         Else
-                            nCurentSinhala = "Spanish"
+                            nWordColumn = "Spanish"
                             nsql = "SELECT * FROM (Spanish_English) Where (Spanish) LIKE @word;"
                         End If
                         mClipCount += 1
@@ -481,7 +481,7 @@ Partial Public Class SearchEngine
                         If toEnglish = True Then
                             nsql = "SELECT * FROM (English_Tamil) Where (ENGLISH) LIKE @word;"
                         Else
-                            nCurentSinhala = "Tamil"
+                            nWordColumn = "Tamil"
                             nsql = "SELECT * FROM (Tamil_English) Where (Tamil) LIKE @word;"
                         End If
                         mClipCount += 1
@@ -489,7 +489,7 @@ Partial Public Class SearchEngine
                         If toEnglish = True Then
                             nsql = "SELECT * FROM (English_Telugu) Where (ENGLISH) LIKE @word;"
                         Else
-                            nCurentSinhala = "Telugu"
+                            nWordColumn = "Telugu"
                             nsql = "SELECT * FROM (Telugu_English) Where (Telugu) LIKE @word;"
                         End If
                         mClipCount += 1
@@ -497,7 +497,7 @@ Partial Public Class SearchEngine
                         If toEnglish = True Then
                             nsql = "SELECT * FROM (English_Urdu) Where (ENGLISH) LIKE @word;"
                         Else
-                            nCurentSinhala = "Urdu"
+                            nWordColumn = "Urdu"
                             nsql = "SELECT * FROM (Urdu_English) Where (Urdu) LIKE @word;"
                         End If
                         mClipCount += 1
@@ -523,7 +523,7 @@ Partial Public Class SearchEngine
                     If rc > 0 Then
                         For I As Integer = 0 To rc - 1
 
-                            eg_Clip.nClipText = ENcodeMark(.Tables(0).Rows(I)(nCurentSinhala).ToString, nlayer)
+                            eg_Clip.nClipText = ENcodeMark(.Tables(0).Rows(I)(nWordColumn).ToString, nlayer)
 
                             Dim nAddress() As String
                             Dim nAddSinhala As String = ""
@@ -564,19 +564,19 @@ Partial Public Class SearchEngine
                         Ds.Dispose()
 
                         'Get clip text
-                        Dim nCluiptext As String = LCase(nCurentSinhala)
-                        Dim nSinhala As String = nlayer.ToString
+                        Dim nMeaningLanguage As String = LCase(nWordColumn)
+                        Dim nWordLanguage As String = nlayer.ToString
                         Dim nSpeakerText As String = CStr(eg_Clip.nClipText)
                         Dim nSpeakerSub_Text As String = eg_Clip.nSubTextSpeaker.ToString
 
                         If toEnglish = True Then
-                            nCluiptext = LCase(nlayer.ToString)
-                            nSinhala = "English"
+                            nMeaningLanguage = LCase(nlayer.ToString)
+                            nWordLanguage = "English"
                         Else
-                            nCluiptext = LCase("English")
+                            nMeaningLanguage = LCase("English")
                         End If
 
-                        eg_Clip.nSpeakerText = "Founded word is " & nSpeakerText & " on " & LCase(nSinhala) & " language, meaning is " & nSpeakerSub_Text & " from " & nCluiptext
+                        eg_Clip.nSpeakerText = "Founded word is " & nSpeakerText & " on " & LCase(nWordLanguage) & " language, meaning is " & nSpeakerSub_Text & " from " & nMeaningLanguage
 
                     Else
                         'Clear inital value
