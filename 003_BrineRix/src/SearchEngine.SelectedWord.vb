@@ -93,45 +93,45 @@ Partial Public Class SearchEngine
                     If _RecCounter > 0 Then
 
                         For _RecNumber = 0 To _RecCounter - 1
-                            Dim _aProb() As String
-                            Dim _widgCode As String
-                            Dim _outerI As Integer
+                            Dim _meanings() As String
+                            Dim _prefix As String
+                            Dim _fieldIndex As Integer
 
                             _word = ""
-                            For _outerI = 0 To UBound(DicTable)
-                                Dim _widgName As String
-                                _widgName = DicTable(_outerI, 0)
-                                _widgCode = DicTable(_outerI, 1)
+                            For _fieldIndex = 0 To UBound(DicTable)
+                                Dim _fieldName As String
+                                _fieldName = DicTable(_fieldIndex, 0)
+                                _prefix = DicTable(_fieldIndex, 1)
                                 If nSearchLang = nlanguages.French Then
                                     ' A null field becomes "" through ToString. Split of "" gives
                                     ' one empty element, which the check below skips. For example,
                                     ' "ab | cd" splits into "ab" and "cd".
-                                    _aProb = Split(ENcodeMark(.Tables(0).Rows(_RecNumber).Item(_widgName).ToString, nSearchLang) & "", " | ", , CompareMethod.Text)
+                                    _meanings = Split(ENcodeMark(.Tables(0).Rows(_RecNumber).Item(_fieldName).ToString, nSearchLang) & "", " | ", , CompareMethod.Text)
                                 ElseIf nSearchLang = nlanguages.German Then
-                                    _aProb = Split(ENcodeMark(.Tables(0).Rows(_RecNumber).Item(_widgName).ToString, nSearchLang) & "", " | ", , CompareMethod.Text)
+                                    _meanings = Split(ENcodeMark(.Tables(0).Rows(_RecNumber).Item(_fieldName).ToString, nSearchLang) & "", " | ", , CompareMethod.Text)
                                 ElseIf nSearchLang = nlanguages.Italian Then
-                                    _aProb = Split(ENcodeMark(.Tables(0).Rows(_RecNumber).Item(_widgName).ToString, nSearchLang) & "", " | ", , CompareMethod.Text)
+                                    _meanings = Split(ENcodeMark(.Tables(0).Rows(_RecNumber).Item(_fieldName).ToString, nSearchLang) & "", " | ", , CompareMethod.Text)
                                 ElseIf nSearchLang = nlanguages.Spanish Then
-                                    _aProb = Split(ENcodeMark(.Tables(0).Rows(_RecNumber).Item(_widgName).ToString, nSearchLang) & "", " | ", , CompareMethod.Text)
+                                    _meanings = Split(ENcodeMark(.Tables(0).Rows(_RecNumber).Item(_fieldName).ToString, nSearchLang) & "", " | ", , CompareMethod.Text)
                                 Else
-                                    _aProb = Split(ENcodeMark(.Tables(0).Rows(_RecNumber).Item(_widgName).ToString, nLang) & "", " | ", , CompareMethod.Text)
+                                    _meanings = Split(ENcodeMark(.Tables(0).Rows(_RecNumber).Item(_fieldName).ToString, nLang) & "", " | ", , CompareMethod.Text)
                                 End If
 
                                 ' A single non-empty entry is returned as is. With several
                                 ' entries, the loop exits on the first element. For prefix "x" and
                                 ' field "ab | cd" the result is "xab". Columns are tried in
                                 ' DicTable order and rows in query order.
-                                If UBound(_aProb) = 0 And _aProb(0) <> "" Then
-                                    GetMainWordSelected = _widgCode & _aProb(0)
+                                If UBound(_meanings) = 0 And _meanings(0) <> "" Then
+                                    GetMainWordSelected = _prefix & _meanings(0)
                                     Exit Function
-                                ElseIf UBound(_aProb) > 0 Then
-                                    For _i = 0 To UBound(_aProb)
-                                        GetMainWordSelected = _widgCode & _aProb(_i)
+                                ElseIf UBound(_meanings) > 0 Then
+                                    For _i = 0 To UBound(_meanings)
+                                        GetMainWordSelected = _prefix & _meanings(_i)
                                         Exit Function
                                     Next
                                 End If
 
-                            Next _outerI
+                            Next _fieldIndex
                         Next _RecNumber
                     End If
                 End With
@@ -188,26 +188,26 @@ Partial Public Class SearchEngine
                         ' Only translation into English is returned here. Other targets give
                         ' nothing for this row.
                         If nSearchLang = nlanguages.English Then
-                            Dim _widgCode As String
-                            Dim _widgName As String
-                            Dim _aProb() As String
-                            Dim _infLoop As Integer
+                            Dim _prefix As String
+                            Dim _fieldName As String
+                            Dim _meanings() As String
+                            Dim _fieldIndex As Integer
 
                             _mWord = ""
-                            For _infLoop = 0 To UBound(DicTable)
-                                _widgName = DicTable(_infLoop, 0)
-                                _widgCode = DicTable(_infLoop, 1)
-                                _aProb = Split(ENcodeMark(_InnerDS.Tables(0).Rows(_RecNumber).Item(_widgName).ToString, nLang) & "", " | ", , CompareMethod.Text)
-                                If UBound(_aProb) = 0 And _aProb(0) <> "" Then
-                                    GetMainWordSelected = _widgCode & _aProb(0)
+                            For _fieldIndex = 0 To UBound(DicTable)
+                                _fieldName = DicTable(_fieldIndex, 0)
+                                _prefix = DicTable(_fieldIndex, 1)
+                                _meanings = Split(ENcodeMark(_InnerDS.Tables(0).Rows(_RecNumber).Item(_fieldName).ToString, nLang) & "", " | ", , CompareMethod.Text)
+                                If UBound(_meanings) = 0 And _meanings(0) <> "" Then
+                                    GetMainWordSelected = _prefix & _meanings(0)
                                     Exit Function
-                                ElseIf UBound(_aProb) > 0 Then
-                                    For _i = 0 To UBound(_aProb)
-                                        GetMainWordSelected = _widgCode & _aProb(_i)
+                                ElseIf UBound(_meanings) > 0 Then
+                                    For _i = 0 To UBound(_meanings)
+                                        GetMainWordSelected = _prefix & _meanings(_i)
                                         Exit Function
                                     Next
                                 End If
-                            Next _infLoop
+                            Next _fieldIndex
                         End If
                     Next _RecNumber
                 End If
@@ -308,39 +308,39 @@ Partial Public Class SearchEngine
                     If _RecCounter > 0 Then
 
                         For _RecNumber = 0 To _RecCounter - 1
-                            Dim _aProb() As String
-                            Dim _widgCode As String
-                            Dim _outerI As Integer
+                            Dim _meanings() As String
+                            Dim _prefix As String
+                            Dim _fieldIndex As Integer
 
                             _word = ""
-                            For _outerI = 0 To UBound(DicTable)
-                                Dim _widgName As String
-                                _widgName = DicTable(_outerI, 0)
-                                _widgCode = DicTable(_outerI, 1)
+                            For _fieldIndex = 0 To UBound(DicTable)
+                                Dim _fieldName As String
+                                _fieldName = DicTable(_fieldIndex, 0)
+                                _prefix = DicTable(_fieldIndex, 1)
                                 If nSearchLang = nlanguages.French Then
-                                    _aProb = Split(ENcodeMark(.Tables(0).Rows(_RecNumber).Item(_widgName).ToString, nSearchLang) & "", " | ", , CompareMethod.Text)
+                                    _meanings = Split(ENcodeMark(.Tables(0).Rows(_RecNumber).Item(_fieldName).ToString, nSearchLang) & "", " | ", , CompareMethod.Text)
                                 ElseIf nSearchLang = nlanguages.German Then
-                                    _aProb = Split(ENcodeMark(.Tables(0).Rows(_RecNumber).Item(_widgName).ToString, nSearchLang) & "", " | ", , CompareMethod.Text)
+                                    _meanings = Split(ENcodeMark(.Tables(0).Rows(_RecNumber).Item(_fieldName).ToString, nSearchLang) & "", " | ", , CompareMethod.Text)
                                 ElseIf nSearchLang = nlanguages.Italian Then
-                                    _aProb = Split(ENcodeMark(.Tables(0).Rows(_RecNumber).Item(_widgName).ToString, nSearchLang) & "", " | ", , CompareMethod.Text)
+                                    _meanings = Split(ENcodeMark(.Tables(0).Rows(_RecNumber).Item(_fieldName).ToString, nSearchLang) & "", " | ", , CompareMethod.Text)
                                 ElseIf nSearchLang = nlanguages.Spanish Then
-                                    _aProb = Split(ENcodeMark(.Tables(0).Rows(_RecNumber).Item(_widgName).ToString, nSearchLang) & "", " | ", , CompareMethod.Text)
+                                    _meanings = Split(ENcodeMark(.Tables(0).Rows(_RecNumber).Item(_fieldName).ToString, nSearchLang) & "", " | ", , CompareMethod.Text)
                                 Else
 
-                                    _aProb = Split(ENcodeMark(.Tables(0).Rows(_RecNumber).Item(_widgName).ToString, nLang) & "", " | ", , CompareMethod.Text)
+                                    _meanings = Split(ENcodeMark(.Tables(0).Rows(_RecNumber).Item(_fieldName).ToString, nLang) & "", " | ", , CompareMethod.Text)
                                 End If
 
-                                If UBound(_aProb) = 0 And _aProb(0) <> "" Then
-                                    lis.Items.Add(_widgCode & _aProb(0), 2)
-                                ElseIf UBound(_aProb) > 0 Then
+                                If UBound(_meanings) = 0 And _meanings(0) <> "" Then
+                                    lis.Items.Add(_prefix & _meanings(0), 2)
+                                ElseIf UBound(_meanings) > 0 Then
                                     ' _i is a Short, so a field with more than 32768 entries would
                                     ' overflow it.
-                                    For _i = 0 To UBound(_aProb)
-                                        lis.Items.Add(_widgCode & _aProb(_i), 2)
+                                    For _i = 0 To UBound(_meanings)
+                                        lis.Items.Add(_prefix & _meanings(_i), 2)
                                     Next
                                 End If
 
-                            Next _outerI
+                            Next _fieldIndex
                         Next _RecNumber
                     End If
                 End With
@@ -397,53 +397,53 @@ Partial Public Class SearchEngine
                 If _RecCounter > 0 Then
                     For _RecNumber = 0 To _RecCounter - 1
                         If nSearchLang = nlanguages.English Then
-                            Dim _widgCode As String
-                            Dim _widgName As String
-                            Dim _aProb() As String
-                            Dim _infLoop As Integer
+                            Dim _prefix As String
+                            Dim _fieldName As String
+                            Dim _meanings() As String
+                            Dim _fieldIndex As Integer
 
                             _mWord = ""
-                            For _infLoop = 0 To UBound(DicTable)
-                                _widgName = DicTable(_infLoop, 0)
-                                _widgCode = DicTable(_infLoop, 1)
-                                _aProb = Split(ENcodeMark(_InnerDS.Tables(0).Rows(_RecNumber).Item(_widgName).ToString, nLang) & "", " | ", , CompareMethod.Text)
-                                If UBound(_aProb) = 0 And _aProb(0) <> "" Then
-                                    lis.Items.Add(_widgCode & _aProb(0), 2)
-                                ElseIf UBound(_aProb) > 0 Then
-                                    For _i = 0 To UBound(_aProb)
-                                        lis.Items.Add(_widgCode & _aProb(_i), 2)
+                            For _fieldIndex = 0 To UBound(DicTable)
+                                _fieldName = DicTable(_fieldIndex, 0)
+                                _prefix = DicTable(_fieldIndex, 1)
+                                _meanings = Split(ENcodeMark(_InnerDS.Tables(0).Rows(_RecNumber).Item(_fieldName).ToString, nLang) & "", " | ", , CompareMethod.Text)
+                                If UBound(_meanings) = 0 And _meanings(0) <> "" Then
+                                    lis.Items.Add(_prefix & _meanings(0), 2)
+                                ElseIf UBound(_meanings) > 0 Then
+                                    For _i = 0 To UBound(_meanings)
+                                        lis.Items.Add(_prefix & _meanings(_i), 2)
                                     Next
                                 End If
-                            Next _infLoop
+                            Next _fieldIndex
                         Else
-                            Dim _aProb() As String
-                            Dim _widgCode As String
-                            Dim _widgName As String
-                            Dim _infLoop As Integer
+                            Dim _meanings() As String
+                            Dim _prefix As String
+                            Dim _fieldName As String
+                            Dim _fieldIndex As Integer
 
                             _mWord = ""
-                            For _infLoop = 0 To UBound(DicTable)
-                                _widgName = DicTable(_infLoop, 0)
+                            For _fieldIndex = 0 To UBound(DicTable)
+                                _fieldName = DicTable(_fieldIndex, 0)
 
-                                _widgCode = DicTable(_infLoop, 1)
+                                _prefix = DicTable(_fieldIndex, 1)
 
-                                _aProb = Split(ENcodeMark(_InnerDS.Tables(0).Rows(_RecNumber).Item(_widgName).ToString, nLang) & "", " | ", , CompareMethod.Text)
-                                If UBound(_aProb) = 0 And _aProb(0) <> "" Then
+                                _meanings = Split(ENcodeMark(_InnerDS.Tables(0).Rows(_RecNumber).Item(_fieldName).ToString, nLang) & "", " | ", , CompareMethod.Text)
+                                If UBound(_meanings) = 0 And _meanings(0) <> "" Then
                                     ' Two-step lookup. If the English word has a match in the
                                     ' target table, FindSelectedWordAny adds those entries itself
                                     ' and returns True. Only an English word with no match is
                                     ' added here, as a fallback.
-                                    If FindSelectedWordAny(_aProb(0).Trim, lis, nLang, nSearchLang, _widgCode) = False Then
-                                        lis.Items.Add(_widgCode & _aProb(0), 2)
+                                    If FindSelectedWordAny(_meanings(0).Trim, lis, nLang, nSearchLang, _prefix) = False Then
+                                        lis.Items.Add(_prefix & _meanings(0), 2)
                                     End If
-                                ElseIf UBound(_aProb) > 0 Then
-                                    For _i = 0 To UBound(_aProb)
-                                        If FindSelectedWordAny(_aProb(_i).Trim, lis, nLang, nSearchLang, _widgCode) = False Then
-                                            lis.Items.Add(_widgCode & _aProb(_i), 2)
+                                ElseIf UBound(_meanings) > 0 Then
+                                    For _i = 0 To UBound(_meanings)
+                                        If FindSelectedWordAny(_meanings(_i).Trim, lis, nLang, nSearchLang, _prefix) = False Then
+                                            lis.Items.Add(_prefix & _meanings(_i), 2)
                                         End If
                                     Next
                                 End If
-                            Next _infLoop
+                            Next _fieldIndex
                         End If
                     Next _RecNumber
                 End If
@@ -524,23 +524,23 @@ Partial Public Class SearchEngine
                 FindSelectedWordAny = True
                 For _RecNumber = 0 To _numOfRec - 1
 
-                    Dim _aProb() As String
+                    Dim _meanings() As String
                     Dim i As Integer
-                    Dim widCode As String
+                    Dim prefix As String
 
                     _mWord = ""
                     For i = 0 To UBound(DicTable)
-                        Dim widName As String
-                        widName = DicTable(i, 0)
-                        widCode = DicTable(i, 1)
-                        _aProb = Split(ENcodeMark(.Tables(0).Rows(_RecNumber).Item(widName).ToString, nSearchLang) & "", " | ", , CompareMethod.Text)
-                        If UBound(_aProb) = 0 And _aProb(0) <> "" Then
+                        Dim fieldName As String
+                        fieldName = DicTable(i, 0)
+                        prefix = DicTable(i, 1)
+                        _meanings = Split(ENcodeMark(.Tables(0).Rows(_RecNumber).Item(fieldName).ToString, nSearchLang) & "", " | ", , CompareMethod.Text)
+                        If UBound(_meanings) = 0 And _meanings(0) <> "" Then
                             ' Entries carry the caller's prefix, not the one from this DicTable
                             ' row.
-                            lis.Items.Add(iAddre & _aProb(0), 4)
-                        ElseIf UBound(_aProb) > 0 Then
-                            For _i = 0 To UBound(_aProb)
-                                lis.Items.Add(iAddre & _aProb(_i), 4)
+                            lis.Items.Add(iAddre & _meanings(0), 4)
+                        ElseIf UBound(_meanings) > 0 Then
+                            For _i = 0 To UBound(_meanings)
+                                lis.Items.Add(iAddre & _meanings(_i), 4)
                             Next
                         End If
                     Next
