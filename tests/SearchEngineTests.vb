@@ -56,7 +56,7 @@ Public Class SearchEngineTests
     <Fact>
     Public Sub SearchHistoryIsReadBackWithCountAndTime()
         Dim word As String = "look" & Now.Ticks
-        eng.setFindeee(word, L.English)
+        eng.setFind(word, L.English)
         Assert.Equal(1, UserCount("SELECT count(*) FROM tblhistory WHERE nWord=@w", SearchEngine.DEcodeMark(word, L.English)))
         eng.setUserDB(word, L.English, L.Sinhala, "history", "")
         eng.setUserDB(word, L.English, L.Sinhala, "history", "")
@@ -102,15 +102,15 @@ Public Class SearchEngineTests
     End Sub
 
     <Fact>
-    Public Sub FindEqualWordAndFindWordExsist()
+    Public Sub FindEqualWordAndFindWordExists()
         eng.FindEqualWord("wat", lis, L.English, 10, True)
         Assert.Equal({"water (v. වතුර දමනවා)", "watch (v. බලනවා)"}, Texts(lis))
         eng.FindEqualWord("ජ", lis, L.Sinhala, 10, True)
         Assert.Equal({"ජනතාව", "ජලය"}, Texts(lis))
-        Assert.True(SearchEngine.FindWordExsist("Water"))
-        Assert.False(SearchEngine.FindWordExsist("wate"))
+        Assert.True(SearchEngine.FindWordExists("Water"))
+        Assert.False(SearchEngine.FindWordExists("wate"))
         eng.AddAppend()
-        Assert.True(SearchEngine.FindWordExsist("water"))
+        Assert.True(SearchEngine.FindWordExists("water"))
     End Sub
 
     <Fact>
@@ -141,7 +141,7 @@ Public Class SearchEngineTests
     <Fact>
     Public Sub OwnerInfoAndGadgetWord()
         eng.UpdateInfo()
-        Assert.Equal("© Dorrator Soft Solution", eng.eg_Ownwe.OwnerName)
+        Assert.Equal("© Dorrator Soft Solution", eng.eg_Owner.OwnerName)
         Dim word As String = "gadget" & Now.Ticks
         eng.setUserGadget(word)
         Assert.Equal(1, UserCount("SELECT count(*) FROM tblGadget WHERE Gadget=@w", word))

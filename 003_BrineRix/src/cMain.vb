@@ -15,7 +15,7 @@ Imports System.Management
 Public Class cMain
     Public eg_Dic As DICType
     Public eg_Clip As sClip
-    Public eg_Ownwe As sOwnwer
+    Public eg_Owner As sOwner
     ''' <summary>
     ''' LoadDataBase replaces this object with a new connection on every call. A reference to CN
     ''' kept by a caller can therefore point at an older connection than the one later methods use.
@@ -62,8 +62,8 @@ Public Class cMain
     ''' construction.
     ''' </summary>
     Public isElevated As Boolean = True
-    Private ManufactutePath As String = My.Computer.FileSystem.SpecialDirectories.ProgramFiles.ToString & "\Dorrator Soft Solution"
-    Private ManufactutePathx86 As String = My.Computer.FileSystem.SpecialDirectories.ProgramFiles.ToString & "(x86)\Dorrator Soft Solution"
+    Private ManufacturePath As String = My.Computer.FileSystem.SpecialDirectories.ProgramFiles.ToString & "\Dorrator Soft Solution"
+    Private ManufacturePathx86 As String = My.Computer.FileSystem.SpecialDirectories.ProgramFiles.ToString & "(x86)\Dorrator Soft Solution"
 
     ''' <summary>
     ''' Any failure to start the browser is ignored.
@@ -958,7 +958,7 @@ rie:
     Public Function ReadEnglish(str As String, nvol As Integer, nRate As Integer) As Boolean
         Return mVoice.SpeakBtn(str, nvol, nRate)
     End Function
-    Public Sub LoadViceList(cb As ToolStripSplitButton)
+    Public Sub LoadVoiceList(cb As ToolStripSplitButton)
         mVoice.LoadVoice()
         For ix As Integer = 0 To mVoice.VoiceCB.Count - 1
             ' Tag holds the item's position in mVoice.VoiceCB.
@@ -967,15 +967,15 @@ rie:
 
     End Sub
 
-    Public Sub LoadViceListCMB(cb As Windows.Forms.ComboBox)
+    Public Sub LoadVoiceListCMB(cb As Windows.Forms.ComboBox)
         mVoice.LoadVoice()
         For ix As Integer = 0 To mVoice.VoiceCB.Count - 1
             cb.Items.Add(mVoice.VoiceCB(ix).ToString)
         Next
 
     End Sub
-    Public Sub SetViceList(cb As Integer)
-        mVoice.VoiceChangeBox(cb)
+    Public Sub SetVoiceList(voiceIndex As Integer)
+        mVoice.VoiceChangeBox(voiceIndex)
     End Sub
     ''' <summary>
     ''' Returns True only when the whole string equals one of these ten characters. A longer text
@@ -1241,7 +1241,7 @@ rie:
         End If
     End Sub
     ''' <summary>
-    ''' Fills eg_Ownwe with fixed text when tblOwner has rows; the row contents are not read. If the
+    ''' Fills eg_Owner with fixed text when tblOwner has rows; the row contents are not read. If the
     ''' query throws, for example because the table does not exist, the alternative text is used and
     ''' UpdateDate keeps its value.
     ''' </summary>
@@ -1263,10 +1263,10 @@ rie:
             nCount = mDs.Tables(0).Rows.Count
             If nCount > 0 Then
                 With mDs.Tables(0)
-                    eg_Ownwe.OwnerInformation = "Database Arrange by Dorrator Soft Solution 2008-2014"
-                    eg_Ownwe.OwnerName = "© Dorrator Soft Solution"
-                    eg_Ownwe.SearchEng = "Search engine 1.0.5.0"
-                    eg_Ownwe.UpdateDate = "2014.07.25"
+                    eg_Owner.OwnerInformation = "Database Arrange by Dorrator Soft Solution 2008-2014"
+                    eg_Owner.OwnerName = "© Dorrator Soft Solution"
+                    eg_Owner.SearchEng = "Search engine 1.0.5.0"
+                    eg_Owner.UpdateDate = "2014.07.25"
                 End With
 
             End If
@@ -1274,9 +1274,9 @@ rie:
             mPar.Dispose()
             mDs.Dispose()
         Catch ex As Exception
-            eg_Ownwe.OwnerInformation = "Data rearrange and updating by Dorrator soft solution"
-            eg_Ownwe.OwnerName = "FDL Open Database"
-            eg_Ownwe.SearchEng = "Search engine 1.0.5.4"
+            eg_Owner.OwnerInformation = "Data rearrange and updating by Dorrator soft solution"
+            eg_Owner.OwnerName = "FDL Open Database"
+            eg_Owner.SearchEng = "Search engine 1.0.5.4"
         End Try
 
     End Sub
@@ -1355,7 +1355,7 @@ rie:
     ''' <summary>
     ''' Fields declared without As are Object; UpdateInfo fills them with text.
     ''' </summary>
-    Public Structure sOwnwer
+    Public Structure sOwner
         Public OwnerName
         Public UpdateDate
         Public OwnerInformation
@@ -1374,7 +1374,7 @@ rie:
         Public nAddreName
         Public nAddreInt
         Public nSpeakerText
-        Public nnSubTextSpeaker
+        Public nSubTextSpeaker
     End Structure
 
     Public Structure WdicCounting
@@ -2319,7 +2319,7 @@ rie:
                                     eg_Clip.nAddreInt = DicTable(LoopCounter, 1)
 
                                     eg_Clip.nFirstTExt = AddreName & ElistName(0)
-                                    eg_Clip.nnSubTextSpeaker = ElistName(0)
+                                    eg_Clip.nSubTextSpeaker = ElistName(0)
                                 ElseIf UBound(ElistName) > 0 Then
                                     For ix = 0 To CShort(UBound(ElistName))
                                         eg_Clip.nSubText = AddreName & ElistName(ix)
@@ -2335,7 +2335,7 @@ rie:
                         mLangx = LCase(mLangColumn)
                         mTextx = CType(nlayer, System.Enum).ToString()
                         mAInTextx = CStr(eg_Clip.nClipText)
-                        mATextx = eg_Clip.nnSubTextSpeaker.ToString
+                        mATextx = eg_Clip.nSubTextSpeaker.ToString
                         If nTopEng = True Then
                             mLangx = LCase(CType(nlayer, System.Enum).ToString())
                             mTextx = "English"
@@ -2586,7 +2586,7 @@ rie:
                                     eg_Clip.nAddreName = DicTable(LoopCounter, 0)
                                     eg_Clip.nAddreInt = DicTable(LoopCounter, 1)
                                     eg_Clip.nFirstTExt = AddreName & ElistName(0)
-                                    eg_Clip.nnSubTextSpeaker = ElistName(0)
+                                    eg_Clip.nSubTextSpeaker = ElistName(0)
                                 ElseIf UBound(ElistName) > 0 Then
                                     For ix = 0 To CShort(UBound(ElistName))
                                         eg_Clip.nSubText = AddreName & ElistName(ix)
@@ -2600,7 +2600,7 @@ rie:
                         mLangx = LCase(mLangColumn)
                         mTextx = CType(nlayer, System.Enum).ToString()
                         mAInTextx = CStr(eg_Clip.nClipText)
-                        mATextx = eg_Clip.nnSubTextSpeaker.ToString
+                        mATextx = eg_Clip.nSubTextSpeaker.ToString
                         If toEnglish = True Then
                             mLangx = LCase(CType(nlayer, System.Enum).ToString())
                             mTextx = "English"
@@ -2691,8 +2691,8 @@ rie:
                   vbTab & "ආ", "ධ", "ජ", "ඟ", "ඬ", "ශ", "ථ", "්", "්", "ා", "ු", "ූ", "ෑ", "ේ", "ෙ", "ි", _
                             "ැ", "ො", "ං", "ෝ", "ී", "ෘ", "ඵ", "ෞ", "ඹ", "ෛ", "ඥ", "ඖ", "ඨ", "ඕ", "ඡ", "ඈ", "ඒ", "ඤ"}
     ' The update account comes from the program's settings (appSettings), not from the binary.
-    Protected uUploadMali As String = System.Configuration.ConfigurationManager.AppSettings("UpdateMail")
-    Protected uUploadMalipw As String = System.Configuration.ConfigurationManager.AppSettings("UpdateMailPassword")
+    Protected uUploadMail As String = System.Configuration.ConfigurationManager.AppSettings("UpdateMail")
+    Protected uUploadMailpw As String = System.Configuration.ConfigurationManager.AppSettings("UpdateMailPassword")
 
     ''' <summary>
     ''' Construction runs AddUserAppData and the registry writes in GetOSArchitecture. File errors
@@ -2705,7 +2705,7 @@ rie:
     ''' <summary>
     ''' Besides the database copy, writes the user environment values ZALVINIA and TSSx86 under
     ''' HKEY_CURRENT_USER\Environment. Only when WMI reports "64-Bit" does TSSx86 get
-    ''' ManufactutePathx86. Any other text, an empty value or a WMI error writes ManufactutePath to
+    ''' ManufacturePathx86. Any other text, an empty value or a WMI error writes ManufacturePath to
     ''' both. Processes started afterwards read these values; the running process's environment does
     ''' not change.
     ''' </summary>
@@ -2730,21 +2730,21 @@ rie:
             Next
             ' osArch starts as "32-Bit", so it is empty only when WMI returns an empty value.
             If osArch = "" Then
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufactutePath, RegistryValueKind.String)
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufactutePath, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufacturePath, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufacturePath, RegistryValueKind.String)
             ElseIf osArch = "64-Bit" Then
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufactutePath, RegistryValueKind.String)
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufactutePathx86, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufacturePath, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufacturePathx86, RegistryValueKind.String)
             ElseIf osArch = "32-Bit" Then
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufactutePath, RegistryValueKind.String)
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufactutePath, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufacturePath, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufacturePath, RegistryValueKind.String)
             Else
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufactutePath, RegistryValueKind.String)
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufactutePath, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufacturePath, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufacturePath, RegistryValueKind.String)
             End If
         Catch ex As Exception
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufactutePath, RegistryValueKind.String)
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufactutePath, RegistryValueKind.String)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufacturePath, RegistryValueKind.String)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufacturePath, RegistryValueKind.String)
         End Try
     End Sub
 
@@ -2873,15 +2873,15 @@ trying1:
     ''' 50 gives "50%". It looks for ".", so under a culture that writes decimals with a comma, the
     ''' full number is returned with "%".
     ''' </summary>
-    Public Function toPercent(ByVal nStr As Double) As String
+    Public Function toPercent(ByVal nValue As Double) As String
         Dim tList() As String
         Dim mMax, Minnum As Integer
-        If nStr.ToString.Contains(".") = True Then
+        If nValue.ToString.Contains(".") = True Then
             Dim tash As Char() = {"."}
 
 
-            Minnum = nStr.ToString.Length
-            tList = nStr.ToString.Split(tash)
+            Minnum = nValue.ToString.Length
+            tList = nValue.ToString.Split(tash)
             mMax = tList(1).Length
             If mMax > 2 Then
                 Return tList(0) & "." & tList(1).Remove(2, tList(1).Length - 2) & "%"
@@ -2889,7 +2889,7 @@ trying1:
                 Return tList(0) & "." & tList(1).Remove(mMax, tList(1).Length - mMax) & "%"
             End If
         Else
-            Return nStr & "%"
+            Return nValue & "%"
         End If
     End Function
     ''' <summary>
@@ -2961,11 +2961,11 @@ trying1:
             Dim cred As System.Net.NetworkCredential
 
             mSmtp = New System.Net.Mail.SmtpClient
-            cred = New System.Net.NetworkCredential(uUploadMali, uUploadMalipw)
+            cred = New System.Net.NetworkCredential(uUploadMail, uUploadMailpw)
             mSmtp.Credentials = cred
             mSmtp.Port = 25
             mSmtp.Host = "gmail.com"
-            mSmtp.Send(uUploadMali, email, "Alvodor Offine Update" & Now, sed)
+            mSmtp.Send(uUploadMail, email, "Alvodor Offine Update" & Now, sed)
 
 
             Dim nCmd As SQLiteCommand

@@ -66,10 +66,10 @@ a1:
     ''' The value is cut, not rounded, to at most two decimals: 12.3456 gives "12.34%", 12.5 gives
     ''' "12.5%" and 12 gives "12%".
     ''' </summary>
-    Public Shared Function toPercent(ByVal nStr As Double) As String
+    Public Shared Function toPercent(ByVal nValue As Double) As String
         ' The value is written with a dot and no exponent in every culture. Text without a dot is
         ' returned whole with "%" added.
-        Dim nText As String = nStr.ToString("0.###############", Globalization.CultureInfo.InvariantCulture)
+        Dim nText As String = nValue.ToString("0.###############", Globalization.CultureInfo.InvariantCulture)
         If nText.Contains(".") Then
             Dim nCount As Integer = nText.Length
             Dim nSp() As String = nText.Split(".")
@@ -82,9 +82,8 @@ a1:
     End Function
     Sub updateOriginalDB(ByVal nsql As String)
         If BugMode = False Then
-            ' State 0 is Closed, so the second connection opens on first use. In BugMode nothing
-            ' is written.
-            If CN2.State = 0 Then LoadDataBase2()
+            ' The second connection opens on first use. In BugMode nothing is written.
+            If CN2.State = ConnectionState.Closed Then LoadDataBase2()
             Dim cm5 As New SQLiteCommand(nsql, CN2)
             ' nsql runs exactly as given, with no parameters.
             cm5.ExecuteNonQuery()
@@ -319,7 +318,7 @@ a1:
         End If
     End Sub
 
-    Shared Function FindWordExsist(ByVal word As String) As Boolean
+    Shared Function FindWordExists(ByVal word As String) As Boolean
 
         If word <> "" And SqlError(word.Trim) = False Then
             ' CloseHandle leaves the shared connection disposed, so it is opened again here as in

@@ -460,7 +460,7 @@ Partial Public Class SearchEngine
     ''' Fields declared without As are Object, so any value fits and no type is checked at compile
     ''' time.
     ''' </summary>
-    Public Structure sOwnwer
+    Public Structure sOwner
         Dim OwnerName
         Dim UpdateDate
         Dim OwnerInformation
@@ -639,7 +639,7 @@ Partial Public Class SearchEngine
         Dim nAddreName
         Dim nAddreInt
         Dim nSpeakerText
-        Dim nnSubTextSpeaker
+        Dim nSubTextSpeaker
     End Structure
 
 #Region "Event"

@@ -16,8 +16,8 @@ Partial Public Class SearchEngine
     ''' </summary>
     Public Shared OSPath As String = My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe"
     Public Shared HKEYCU As String = "HKEY_CURRENT_USER\Software\Dorrator Soft Solution\" & OSName
-    Public Shared ManufactutePath As String = My.Computer.FileSystem.SpecialDirectories.ProgramFiles.ToString & "\Dorrator Soft Solution"
-    Public Shared ManufactutePathx86 As String = My.Computer.FileSystem.SpecialDirectories.ProgramFiles.ToString & " (x86)\Dorrator Soft Solution"
+    Public Shared ManufacturePath As String = My.Computer.FileSystem.SpecialDirectories.ProgramFiles.ToString & "\Dorrator Soft Solution"
+    Public Shared ManufacturePathx86 As String = My.Computer.FileSystem.SpecialDirectories.ProgramFiles.ToString & " (x86)\Dorrator Soft Solution"
     Public Shared isElevated As Boolean = True
     ''' <summary>
     ''' The connections are shared by every SearchEngine instance. Opening or closing one affects
@@ -101,27 +101,27 @@ Partial Public Class SearchEngine
                 Next
 
             Next
-            ' ZALVINIA is always ManufactutePath. Only "64-Bit", in any letter case, points TSSx86
-            ' at ManufactutePathx86; an empty value, "32-Bit", any other text and an exception all
-            ' use ManufactutePath.
+            ' ZALVINIA is always ManufacturePath. Only "64-Bit", in any letter case, points TSSx86
+            ' at ManufacturePathx86; an empty value, "32-Bit", any other text and an exception all
+            ' use ManufacturePath.
             If myValue = "" Then
                 ' The values go under HKEY_CURRENT_USER\Environment, so they are per-user
                 ' environment variables and the user can write them without elevation.
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufactutePath, RegistryValueKind.String)
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufactutePath, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufacturePath, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufacturePath, RegistryValueKind.String)
             ElseIf String.Equals(myValue, "64-Bit", StringComparison.OrdinalIgnoreCase) Then
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufactutePath, RegistryValueKind.String)
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufactutePathx86, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufacturePath, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufacturePathx86, RegistryValueKind.String)
             ElseIf myValue = "32-Bit" Then
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufactutePath, RegistryValueKind.String)
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufactutePath, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufacturePath, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufacturePath, RegistryValueKind.String)
             Else
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufactutePath, RegistryValueKind.String)
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufactutePath, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufacturePath, RegistryValueKind.String)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufacturePath, RegistryValueKind.String)
             End If
         Catch ex As Exception
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufactutePath, RegistryValueKind.String)
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufactutePath, RegistryValueKind.String)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "ZALVINIA", ManufacturePath, RegistryValueKind.String)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Environment", "TSSx86", ManufacturePath, RegistryValueKind.String)
         End Try
     End Sub
 
@@ -145,7 +145,7 @@ Partial Public Class SearchEngine
             Case nlanguages.Chinese
                 ColumnName = "Chinese"
                 strSql = "SELECT " & ColumnName & " FROM (Chinese_English);"
-            Case nlanguages.ENGLISH
+            Case nlanguages.English
                 ColumnName = "ENGLISH"
                 strSql = "SELECT " & ColumnName & " FROM (English_Sinhala);"
             Case nlanguages.French
@@ -169,7 +169,7 @@ Partial Public Class SearchEngine
             Case nlanguages.Korean
                 ColumnName = "Korean"
                 strSql = "SELECT " & ColumnName & " FROM (Korean_English);"
-            Case nlanguages.SINHALA
+            Case nlanguages.Sinhala
                 ColumnName = "SINHALA"
                 strSql = "SELECT " & ColumnName & " FROM (Sinhala_English);"
             Case nlanguages.Spanish
@@ -324,7 +324,7 @@ Partial Public Class SearchEngine
                     cmd.CommandText = "SELECT * FROM (English_Arabic) Where (English) = @Word;"
                 Case nlanguages.Chinese
                     cmd.CommandText = "SELECT * FROM (English_Chinese) Where (English) = @Word;"
-                Case nlanguages.ENGLISH
+                Case nlanguages.English
                     ' ENGLISH reads the same English_Sinhala table as SINHALA.
                     cmd.CommandText = "SELECT * FROM (English_Sinhala) Where (English) = @Word;"
                 Case nlanguages.French
@@ -341,7 +341,7 @@ Partial Public Class SearchEngine
                     cmd.CommandText = "SELECT * FROM (English_Japanese) Where (English) = @Word;"
                 Case nlanguages.Korean
                     cmd.CommandText = "SELECT * FROM (English_Korean) Where (English) = @Word;"
-                Case nlanguages.SINHALA
+                Case nlanguages.Sinhala
                     cmd.CommandText = "SELECT * FROM (English_Sinhala) Where (English) = @Word;"
                 Case nlanguages.Spanish
                     cmd.CommandText = "SELECT * FROM (English_Spanish) Where (English) = @Word;"
@@ -423,10 +423,10 @@ Partial Public Class SearchEngine
             rowscount = ds.Tables(0).Rows.Count
             If rowscount > 0 Then
                 With ds.Tables(0)
-                    eg_Ownwe.OwnerInformation = "Database by Dorrator Soft Solution 2008-2014"
-                    eg_Ownwe.OwnerName = "© Dorrator Soft Solution"
-                    eg_Ownwe.SearchEng = "Search engine 1.0.6.0"
-                    eg_Ownwe.UpdateDate = "2014.10.28"
+                    eg_Owner.OwnerInformation = "Database by Dorrator Soft Solution 2008-2014"
+                    eg_Owner.OwnerName = "© Dorrator Soft Solution"
+                    eg_Owner.SearchEng = "Search engine 1.0.6.0"
+                    eg_Owner.UpdateDate = "2014.10.28"
                 End With
 
             End If
@@ -437,9 +437,9 @@ Partial Public Class SearchEngine
 
         Catch ex As Exception
 
-            eg_Ownwe.OwnerInformation = "Data rearrange and updating by Dorrator soft solution"
-            eg_Ownwe.OwnerName = "FDL Open Database"
-            eg_Ownwe.SearchEng = "Search engine 1.0.5.4"
+            eg_Owner.OwnerInformation = "Data rearrange and updating by Dorrator soft solution"
+            eg_Owner.OwnerName = "FDL Open Database"
+            eg_Owner.SearchEng = "Search engine 1.0.5.4"
 
         End Try
     End Sub
