@@ -1,6 +1,5 @@
 Imports System.Data.SQLite
 Imports System.Data.OleDb
-Imports Utilitys = BrineRix.SearchEngine
 Imports BrineRix.SearchEngine
 
 Public Class P_AddWord
@@ -123,7 +122,7 @@ Public Class P_AddWord
     Public Sub fnReset()
         Dim rs As MsgBoxResult
         If lisFind.Rows.Count > 0 Then
-            rs = MsgBox("Do you won’t rest list", MsgBoxStyle.YesNo + MsgBoxStyle.Information, Utilitys.OSName)
+            rs = MsgBox("Do you won’t rest list", MsgBoxStyle.YesNo + MsgBoxStyle.Information, OSName)
 
 
             If rs = MsgBoxResult.Yes Then

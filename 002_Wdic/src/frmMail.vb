@@ -1,4 +1,4 @@
-Imports Utilitys = BrineRix.SearchEngine
+Imports BrineRix.SearchEngine
 
 Public Class frmMail
     Dim AppDataPAth As String
@@ -21,9 +21,9 @@ Public Class frmMail
             Exit Sub
         End If
         ' Each value is a separate write; if a later one fails, the earlier ones stay saved.
-        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Contoso Labs\" + Utilitys.OSName, "userName", TB_Name.Text, Microsoft.Win32.RegistryValueKind.String)
-        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Contoso Labs\" + Utilitys.OSName, "EmailAddress", TB_Subject.Text, Microsoft.Win32.RegistryValueKind.String)
-        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Contoso Labs\" + Utilitys.OSName, "MotherTongue", cmb_Lan.Text, Microsoft.Win32.RegistryValueKind.String)
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Contoso Labs\" + OSName, "userName", TB_Name.Text, Microsoft.Win32.RegistryValueKind.String)
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Contoso Labs\" + OSName, "EmailAddress", TB_Subject.Text, Microsoft.Win32.RegistryValueKind.String)
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\Contoso Labs\" + OSName, "MotherTongue", cmb_Lan.Text, Microsoft.Win32.RegistryValueKind.String)
         ' The form closes only after all three values are written; it has no control box.
         Me.Close()
     End Sub
