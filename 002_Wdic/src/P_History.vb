@@ -169,7 +169,7 @@ Public Class P_History
             Dim nLang As BrineRix.SearchEngine.nlanguages = lisAdd.Rows(idx).Cells("language4").Value
             Dim nseclanguage As BrineRix.SearchEngine.nlanguages = lisAdd.Rows(idx).Cells("seclanguage4").Value
 
-            mAlvodor.WEng.FindSelectedWord(nTXT, listNew, 1, nseclanguage)
+            mAlvodor.WEng.FindSelectedWord(nTXT, listNew, BrineRix.SearchEngine.nlanguages.English, nseclanguage)
             lblAdd.Text = nTXT
 
             ' Only the time is shown here. count4 is never read.
