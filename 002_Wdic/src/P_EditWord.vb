@@ -155,7 +155,7 @@ Public Class P_EditWord
     End Sub
 
     Private Sub txtWord_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtWord.KeyDown
-        If e.KeyValue = 13 Then enterPress()
+        If e.KeyValue = Keys.Enter Then enterPress()
     End Sub
 
 
