@@ -486,10 +486,10 @@ Module mAlvodor
         frmm.DisplayMessage(title, massege, action, nDisplayTime, nDisplayEffect, EnglisgTo, nDicLang)
     End Sub
 
-    Private Sub WEng_onSpeechStart() Handles WEngReader.onSpeechStart
+    Private Sub WEngReader_onSpeechStart() Handles WEngReader.onSpeechStart
     End Sub
 
-    Private Sub WEng_onSpeechStop() Handles WEngReader.onSpeechStop
+    Private Sub WEngReader_onSpeechStop() Handles WEngReader.onSpeechStop
         frmAmain.m_Page8Show.stopSPK()
     End Sub
 
@@ -497,7 +497,7 @@ Module mAlvodor
     ''' The two values set the start and length of the selection in TextBox1, which highlights the
     ''' part being read.
     ''' </summary>
-    Private Sub WEng_onSpeechWord(ByRef nCount As Integer, ByVal nWords As Integer) Handles WEngReader.onSpeechWord
+    Private Sub WEngReader_onSpeechWord(ByRef nCount As Integer, ByVal nWords As Integer) Handles WEngReader.onSpeechWord
         frmAmain.m_Page8Show.TextBox1.SelectionStart = nCount
         frmAmain.m_Page8Show.TextBox1.SelectionLength = nWords
 
