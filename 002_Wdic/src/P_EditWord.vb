@@ -33,7 +33,7 @@ Public Class P_EditWord
     Dim UpdateID As Integer
     Dim UpCount As Integer
 
-    Private Sub Page06_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub P_EditWord_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim X As Integer = Nothing
 

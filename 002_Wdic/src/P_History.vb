@@ -41,7 +41,7 @@ Public Class P_History
     '==============End of Global Defin=============================================
 
 
-    Private Sub Page06_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub P_History_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
     End Sub
 
@@ -49,7 +49,7 @@ Public Class P_History
     ''' Fires on Load and when the page is shown or hidden, so all four grids are refilled each
     ''' time. Nothing happens until mAlvodor.LodingCompleted is set.
     ''' </summary>
-    Private Sub Page06_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged, Me.Load
+    Private Sub P_History_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged, Me.Load
         If mAlvodor.LodingCompleted Then
             'FILL History
             mAlvodor.CHistory.getFind(lisFind, "history")
