@@ -87,7 +87,7 @@ Partial Public Class OnScrKey
     End Sub
 
 
-    Private Sub UserControl1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub OnScrKey_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' The button captions hold designer placeholders until this first "Normal" load fills them
         ' from the layout.
         Call KeyCommand("Normal")

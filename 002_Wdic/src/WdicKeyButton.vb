@@ -189,7 +189,7 @@ Partial Public Class WdicKeyButton
         Me.DoubleBuffered = True
     End Sub
 
-    Private Sub UserControl1_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
+    Private Sub WdicKeyButton_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
         With e.Graphics
             .Clear(Color.White)
             Draw(e.Graphics)
