@@ -315,8 +315,8 @@ Public Class P_AddWord
 
                         Dim InsertQs As String = "INSERT INTO " & ModelTable & "(ENGLISH," & allsubjective & ") VALUES('" & SqlTxt & "','" & SqlHead & "');"
                         'Add data to database
-                        Dim sqlconn As New SQLiteCommand(InsertQs, dbHelper.CN)
-                        sqlconn.ExecuteNonQuery()
+                        Dim cmdInsert As New SQLiteCommand(InsertQs, dbHelper.CN)
+                        cmdInsert.ExecuteNonQuery()
                         WEng.updateOriginalDB(InsertQs)
                     Else
                         If MainDTS.Rows.Count > 0 Then
@@ -520,8 +520,8 @@ Public Class P_AddWord
                         ' meaning, and the word-class column gets the English word.
                         Dim InsertQs As String = "INSERT INTO " & ModelTable & "(" & O_SelectLang & "," & allsubjective & ") VALUES('" & SqlHead & "','" & SqlTxt & "');"
                         'Add data to database
-                        Dim sqlconn As New SQLiteCommand(InsertQs, dbHelper.CN)
-                        sqlconn.ExecuteNonQuery()
+                        Dim cmdInsert As New SQLiteCommand(InsertQs, dbHelper.CN)
+                        cmdInsert.ExecuteNonQuery()
                         WEng.updateOriginalDB(InsertQs)
                     Else
                         Dim MainDTS2 As DataTable = dts.Tables(0)
