@@ -180,8 +180,7 @@ Module mAlvodor
     End Sub
     Public Function GetDictation(ByVal myLanguages1 As BrineRix.SearchEngine.nlanguages, ByVal myLanguages2 As BrineRix.SearchEngine.nlanguages) As String
         FirstSetup()
-        Dim dayC As New ControlMeaning.Meanings
-        dayC = CMeaning.DayWords(myLanguages1, myLanguages2)
+        Dim dayC As ControlMeaning.Meanings = CMeaning.DayWords(myLanguages1, myLanguages2)
         Masseges(dayC.About, dayC.Name, dayC.Language1.ToString & " Dictation word", dayC.Language1, dayC.Language2, dayC.Title)
 
     End Function
@@ -346,8 +345,7 @@ Module mAlvodor
                 ' With no resolver, external DTDs and entities in the file are not fetched.
                 xmlDoc.XmlResolver = Nothing
                 xmlDoc.Load(fileS)
-                Dim xmlnodeList As XmlNodeList = Nothing
-                xmlnodeList = xmlDoc.GetElementsByTagName("setting")
+                Dim xmlnodeList As XmlNodeList = xmlDoc.GetElementsByTagName("setting")
 
                 Dim i As Integer = 0
                 ' These child indexes must follow the write order in SaveReg. Index 4
