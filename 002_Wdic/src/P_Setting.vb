@@ -51,8 +51,7 @@ Public Class P_Setting
 
         ' True maps to "Popup" and False to "Scroll"; the cmb2 handler uses the same mapping in
         ' reverse.
-        Dim xcounter As Boolean = mAlvodor.nDisplayEffect
-        If xcounter = True Then
+        If mAlvodor.nDisplayEffect = True Then
             cmb2.Text = "Popup"
         Else
             cmb2.Text = "Scroll"
