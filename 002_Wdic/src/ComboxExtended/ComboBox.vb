@@ -86,10 +86,8 @@ Namespace ComboxExtended
     End Property
 
     Public Overloads Function Add(ByVal value As ComboBoxItem) As Integer
-      Dim obj As Object
-      obj = Me.ItemsBase.Add(value)
       ' This is the index at which the combo list stored the item.
-      Return obj
+      Return Me.ItemsBase.Add(value)
     End Function
 
     Public Function IndexOf(ByVal value As ComboBoxItem) As Integer
