@@ -166,11 +166,11 @@ Public Class P_EditWord
     Public Sub fnReset()
         If Me.DataGridView1.Rows.Count > 0 Then
 
-            Dim user As String = "Do you won’t rest list"
+            Dim message As String = "Do you won’t rest list"
             Dim infos As String = OSName
             Dim buttons = MsgBoxStyle.YesNo + MsgBoxStyle.Information
             Dim ResualtMsg As MsgBoxResult
-            ResualtMsg = MsgBox(user, buttons, infos)
+            ResualtMsg = MsgBox(message, buttons, infos)
             If ResualtMsg = MsgBoxResult.Yes Then
                 DataGridView1.Rows.Clear()
                 Button2.Enabled = False
