@@ -102,8 +102,8 @@ Public Class P_Convert
         End If
     End Sub
     Public Sub nOpenFiles()
-        Dim DaliogO As New OpenFileDialog
-        With DaliogO
+        Dim fdlg As New OpenFileDialog
+        With fdlg
             .Filter = "Rich Text Format (RTF) (*.rtf)|*.rtf|Text Document (*.txt)|*.txt|Protable Document Format (*.pdf)|*.pdf|All File (*.*)|*.*"
             .Title = "Select File"
             .FilterIndex = 1
