@@ -161,7 +161,7 @@ Public Class TopControls
 
 #End Region
 
-#Region "Hoes"
+#Region "Creation and Selection"
 
     ''' <summary>
     ''' The icon must be loaded before anything paints, because DrawButtonState reads imgICO.
@@ -195,7 +195,7 @@ Public Class TopControls
         End If
     End Sub
 
-#Region "Genta"
+#Region "Focus, Mouse and Keys"
 
     ''' <summary>
     ''' The Pressing branch below runs after the pulsing check and decides the final state.
@@ -302,7 +302,7 @@ Public Class TopControls
 
 #End Region
 
-#Region "Internal Ade Migoto Kudasai"
+#Region "Images and Graphics"
 
     Protected Sub LoadImages()
         ' Throws if the file is absent or not a readable image. GDI+ keeps the file open while
@@ -335,7 +335,7 @@ Public Class TopControls
 
 #End Region
 
-#Region "Startprod"
+#Region "Pulsing"
 
     Protected Sub StartPulsing()
     End Sub
