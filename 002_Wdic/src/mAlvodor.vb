@@ -9,7 +9,7 @@ Imports System.Xml
 ''' </summary>
 Module mAlvodor
 
-#Region "Function"
+#Region "Fields"
 
     Public WithEvents WEng As New BrineRix.SearchEngine
     Public WithEvents WEngReader As New BrineRix.EnglishReader
