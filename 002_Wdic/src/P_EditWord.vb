@@ -33,7 +33,7 @@ Public Class P_EditWord
     Dim UpdateID As Integer
     Dim UpCount As Integer
 
-    Private Sub Page06_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub P_EditWord_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim X As Integer = Nothing
 
@@ -155,7 +155,7 @@ Public Class P_EditWord
     End Sub
 
     Private Sub txtWord_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtWord.KeyDown
-        If e.KeyValue = 13 Then enterPress()
+        If e.KeyValue = Keys.Enter Then enterPress()
     End Sub
 
 
@@ -166,11 +166,11 @@ Public Class P_EditWord
     Public Sub fnReset()
         If Me.DataGridView1.Rows.Count > 0 Then
 
-            Dim user As String = "Do you won’t rest list"
+            Dim message As String = "Do you won’t rest list"
             Dim infos As String = OSName
             Dim buttons = MsgBoxStyle.YesNo + MsgBoxStyle.Information
             Dim ResualtMsg As MsgBoxResult
-            ResualtMsg = MsgBox(user, buttons, infos)
+            ResualtMsg = MsgBox(message, buttons, infos)
             If ResualtMsg = MsgBoxResult.Yes Then
                 DataGridView1.Rows.Clear()
                 Button2.Enabled = False

@@ -9,7 +9,7 @@ Imports System.Xml
 ''' </summary>
 Module mAlvodor
 
-#Region "Function"
+#Region "Fields"
 
     Public WithEvents WEng As New BrineRix.SearchEngine
     Public WithEvents WEngReader As New BrineRix.EnglishReader
@@ -180,8 +180,7 @@ Module mAlvodor
     End Sub
     Public Function GetDictation(ByVal myLanguages1 As BrineRix.SearchEngine.nlanguages, ByVal myLanguages2 As BrineRix.SearchEngine.nlanguages) As String
         FirstSetup()
-        Dim dayC As New ControlMeaning.Meanings
-        dayC = CMeaning.DayWords(myLanguages1, myLanguages2)
+        Dim dayC As ControlMeaning.Meanings = CMeaning.DayWords(myLanguages1, myLanguages2)
         Masseges(dayC.About, dayC.Name, dayC.Language1.ToString & " Dictation word", dayC.Language1, dayC.Language2, dayC.Title)
 
     End Function
@@ -346,8 +345,7 @@ Module mAlvodor
                 ' With no resolver, external DTDs and entities in the file are not fetched.
                 xmlDoc.XmlResolver = Nothing
                 xmlDoc.Load(fileS)
-                Dim xmlnodeList As XmlNodeList = Nothing
-                xmlnodeList = xmlDoc.GetElementsByTagName("setting")
+                Dim xmlnodeList As XmlNodeList = xmlDoc.GetElementsByTagName("setting")
 
                 Dim i As Integer = 0
                 ' These child indexes must follow the write order in SaveReg. Index 4
@@ -486,10 +484,10 @@ Module mAlvodor
         frmm.DisplayMessage(title, massege, action, nDisplayTime, nDisplayEffect, EnglisgTo, nDicLang)
     End Sub
 
-    Private Sub WEng_onSpeechStart() Handles WEngReader.onSpeechStart
+    Private Sub WEngReader_onSpeechStart() Handles WEngReader.onSpeechStart
     End Sub
 
-    Private Sub WEng_onSpeechStop() Handles WEngReader.onSpeechStop
+    Private Sub WEngReader_onSpeechStop() Handles WEngReader.onSpeechStop
         frmAmain.m_Page8Show.stopSPK()
     End Sub
 
@@ -497,7 +495,7 @@ Module mAlvodor
     ''' The two values set the start and length of the selection in TextBox1, which highlights the
     ''' part being read.
     ''' </summary>
-    Private Sub WEng_onSpeechWord(ByRef nCount As Integer, ByVal nWords As Integer) Handles WEngReader.onSpeechWord
+    Private Sub WEngReader_onSpeechWord(ByRef nCount As Integer, ByVal nWords As Integer) Handles WEngReader.onSpeechWord
         frmAmain.m_Page8Show.TextBox1.SelectionStart = nCount
         frmAmain.m_Page8Show.TextBox1.SelectionLength = nWords
 
