@@ -4,8 +4,8 @@ Imports System.Xml
 
 ''' <summary>
 ''' Shared state and helpers for the whole app. Settings live both in these fields and in
-''' WSetting.xml, so a new setting needs the field, a written element in SaveReg and SaveDictation
-''' and a matching index in FirstSetup.
+''' WSetting.xml, so a new setting needs the field, a written element in WriteSettingFile and a
+''' matching index in FirstSetup.
 ''' </summary>
 Module mAlvodor
 
@@ -387,6 +387,23 @@ Module mAlvodor
     Public Sub SaveReg()
         ' Keeps the file's todayDic element filled with the default word when no word is set.
         If ntodayDic Is Nothing Then ntodayDic = "welcome"
+        WriteSettingFile()
+
+        ' The registry is updated after the file, so the Run entry follows the nStartup value that
+        ' was just saved.
+        If nStartup = True Then
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Microsoft\Windows\CurrentVersion\Run", Utility.OSName, """" & Utility.OSPath & """")
+        Else : My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Microsoft\Windows\CurrentVersion\Run", Utility.OSName, "")
+        End If
+        frmAmain.timerFrequnceEnable()
+    End Sub
+
+    Public Sub SaveDictation()
+        WriteSettingFile()
+    End Sub
+
+    ' Writes every setting to WSetting.xml, in the order FirstSetup reads them back.
+    Private Sub WriteSettingFile()
         Dim loaclAppData As String = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData.ToString & "\wdic"
 
         If Not System.IO.Directory.Exists(loaclAppData) Then System.IO.Directory.CreateDirectory(loaclAppData)
@@ -422,50 +439,6 @@ Module mAlvodor
             writer.WriteElementString("Suggest", AutomaticSuggest)
             writer.WriteEndElement()
 
-            writer.Flush()
-        End Using
-
-        ' The registry is updated after the file, so the Run entry follows the nStartup value that
-        ' was just saved.
-        If nStartup = True Then
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Microsoft\Windows\CurrentVersion\Run", Utility.OSName, """" & Utility.OSPath & """")
-        Else : My.Computer.Registry.SetValue("HKEY_CURRENT_USER\SOFTWARE\Microsoft\Windows\CurrentVersion\Run", Utility.OSName, "")
-        End If
-        frmAmain.timerFrequnceEnable()
-    End Sub
-
-    Public Sub SaveDictation()
-        Dim settings As New XmlWriterSettings
-        settings.Indent = True
-        settings.IndentChars = "    "
-
-        Dim loaclAppData As String = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData.ToString & "\wdic"
-
-        If Not System.IO.Directory.Exists(loaclAppData) Then System.IO.Directory.CreateDirectory(loaclAppData)
-
-        Dim filepath As String = loaclAppData & "\WSetting.xml"
-        ' Writes the whole setting element in SaveReg's order, so FirstSetup reads every setting back.
-        Using writer As XmlWriter = XmlWriter.Create(filepath, settings)
-            writer.WriteStartElement("setting")
-            writer.WriteElementString("MotherTongue", nMotherTongue)
-            writer.WriteElementString("todayDic", ntodayDic)
-            writer.WriteElementString("GadgetWordRead", nGadgetWordRead)
-            writer.WriteElementString("ShowDictation", nShowDictation)
-            writer.WriteElementString("allDataDelete", 0)
-            writer.WriteElementString("Web", nWebWordRead)
-            writer.WriteElementString("ClipRead", nClipRead)
-            writer.WriteElementString("DisplayEffect", nDisplayEffect)
-            writer.WriteElementString("ShowError", nShowError)
-            writer.WriteElementString("Startup", nStartup)
-            writer.WriteElementString("DisplayTime", nDisplayTime)
-            writer.WriteElementString("SPrate", nSPrate)
-            writer.WriteElementString("spvol", nSPvol)
-            writer.WriteElementString("sResult", WEng.nViewCount)
-            writer.WriteElementString("sPattern", nSearchPattern)
-            writer.WriteElementString("MouseClciked", nFocusMouseSearch)
-            writer.WriteElementString("Voices", nVoicelist)
-            writer.WriteElementString("Suggest", AutomaticSuggest)
-            writer.WriteEndElement()
             writer.Flush()
         End Using
     End Sub
