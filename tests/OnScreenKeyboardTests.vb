@@ -45,6 +45,30 @@ Public Class OnScreenKeyboardTests
     End Sub
 
     <Fact>
+    Public Sub PressInThePickersOpenListKeepsThePopupWhenOnTopIsOff()
+        Dim target As New Form
+        Dim box As New TextBox
+        target.Controls.Add(box)
+        target.Show()
+        Dim keys As New Wdic.OnScrKey
+        Dim shown As Form = Popup.Popup.Show(keys, box)
+        Dim filter As IMessageFilter = shown
+        keys.ShowCh(False)
+        Application.DoEvents()
+        keys.ComboBox1.DroppedDown = True
+        ' Mono's drop-down list, a window of no form; while it is open it also takes presses outside it.
+        Dim list As Control = GetType(ComboBox).GetField("listbox_ctrl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(keys.ComboBox1)
+        Dim below As New IntPtr((list.Height + 50) << 16 Or 5)
+        filter.PreFilterMessage(Message.Create(list.Handle, &H201, IntPtr.Zero, New IntPtr(5 << 16 Or 5)))
+        Dim openAfterPressInList As Boolean = shown.Visible
+        If shown.Visible Then filter.PreFilterMessage(Message.Create(list.Handle, &H201, IntPtr.Zero, below))
+        Dim openAfterPressBelowList As Boolean = shown.Visible
+        target.Close()
+        Assert.True(openAfterPressInList)
+        Assert.False(openAfterPressBelowList)
+    End Sub
+
+    <Fact>
     Public Sub LayoutListsItsNamesAndFillsAllKeys()
         Wdic.ONScrLanguage.LanguageKeyLayout("", nlanguages.English, "Normal")
         Assert.Equal({"US-English"}, Wdic.ONScrLanguage.nkeyBoardType.Where(Function(n) n IsNot Nothing))

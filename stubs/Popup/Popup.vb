@@ -41,7 +41,12 @@ Namespace Popup
             ' WM_LBUTTONDOWN, WM_RBUTTONDOWN, WM_NCLBUTTONDOWN outside this window.
             If m.Msg = &H201 OrElse m.Msg = &H204 OrElse m.Msg = &HA1 Then
                 Dim c As Control = Control.FromChildHandle(m.HWnd)
-                If (c Is Nothing OrElse c.FindForm() IsNot Me) AndAlso
+                ' Mono shows a ComboBox's drop-down list as a window of no form: a press inside the list
+                ' of a dropped ComboBox of the content is a press inside.
+                Dim inOwnList As Boolean = c IsNot Nothing AndAlso c.FindForm() Is Nothing AndAlso
+                    c.ClientRectangle.Contains(m.LParam.ToInt32() And &HFFFF, m.LParam.ToInt32() >> 16) AndAlso
+                    content.Controls.OfType(Of ComboBox)().Any(Function(b) b.DroppedDown)
+                If (c Is Nothing OrElse c.FindForm() IsNot Me AndAlso Not inOwnList) AndAlso
                    (Not TypeOf content Is IPopupUserControl OrElse CType(content, IPopupUserControl).AcceptPopupClosing()) Then Close()
             End If
             Return False
